@@ -1,0 +1,54 @@
+Partial Class f76ManutSalarialIndivNew
+    Inherits VBLibrary.VB6Form
+
+    Public WithEvents Label9 As VBLibrary.VB6Label
+    Public WithEvents lblClasse As VBLibrary.VB6Label
+    Public WithEvents Label17 As VBLibrary.VB6Label
+    Public WithEvents lblNivel As VBLibrary.VB6Label
+    Public WithEvents Line1 As VBLibrary.VB6Line
+    Public WithEvents Label10 As VBLibrary.VB6Label
+    Public WithEvents SSTab3_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents Label40 As VBLibrary.VB6Label
+    Public WithEvents Label39 As VBLibrary.VB6Label
+    Public WithEvents Label29 As VBLibrary.VB6Label
+    Public WithEvents txeDataDocumento As VBLibrary.VB6MaskEdBox
+    Public WithEvents txNumeroDocumento As VBLibrary.VB6TextBox
+    Public WithEvents Frame3 As VBLibrary.VB6Frame
+    Public WithEvents txtObservacaoDoc As VBLibrary.VB6TextBox
+    Public WithEvents cmdPList_016 As VBLibrary.VB6CommandButton
+    Public WithEvents txTipoDocumento As VBLibrary.VB6TextBox
+    Public WithEvents Label38 As VBLibrary.VB6Label
+    Public WithEvents Label37 As VBLibrary.VB6Label
+    Public WithEvents lblTipoDocumento As VBLibrary.VB6Label
+    Public WithEvents SSTab1_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents frTabSalRef As VBLibrary.VB6Frame
+    Public WithEvents optTipo_001 As VBLibrary.VB6OptionButton
+    Public WithEvents optTipo_000 As VBLibrary.VB6OptionButton
+    Public WithEvents grDistr As VBLibrary.VB6MSFlexGrid
+    Public WithEvents Label3 As VBLibrary.VB6Label
+    Public WithEvents lblIndiceRTG As VBLibrary.VB6Label
+    Public WithEvents lblDenomTbRef As VBLibrary.VB6Label
+    Public WithEvents Label16 As VBLibrary.VB6Label
+    Public WithEvents lblCodTabRef As VBLibrary.VB6Label
+    Public WithEvents lblTabRefVig As VBLibrary.VB6Label
+    Public WithEvents SSTab1_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents grCot As VBLibrary.VB6MSFlexGrid
+    Public WithEvents Label5 As VBLibrary.VB6Label
+    Public WithEvents SSTab1_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents cmdConsulta As VBLibrary.VB6CommandButton
+    Public WithEvents cmdLimpa As VBLibrary.VB6CommandButton
+    Public WithEvents TVProg As VBLibrary.VB6TreeView
+    Public WithEvents SSTab1_TabPage4 As System.Windows.Forms.TabPage
+    Public WithEvents Frame1 As VBLibrary.VB6Frame
+    Public WithEvents txAvalDesemp As VBLibrary.VB6TextBox
+    Public WithEvents Frame As VBLibrary.VB6Frame
+    Public WithEvents txLogPess As VBLibrary.VB6TextBox
+    Public WithEvents Line2 As VBLibrary.VB6Line
+    Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+    Public WithEvents Label2 As VBLibrary.VB6Label
+    Public WithEvents Label1 As VBLibrary.VB6Label
+    Public WithEvents CRMATR1 As CRSelMat80.CRMATR
+    Public WithEvents PL1 As CRPLst80.PL
+    Public WithEvents txeDataAltOriginal As VBLibrary.VB6MaskEdBox
+    Public WithEvents lblDataAltOriginal As VBLibrary.VB6Label
+End Class

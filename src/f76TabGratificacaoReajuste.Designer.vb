@@ -1,0 +1,462 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class f76TabGratificacaoReajuste
+#Region "Windows Form Designer generated code "
+	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+		MyBase.New()
+		'This call is required by the Windows Form Designer.
+		InitializeComponents()
+		AddHandler cmdEfetiva.Click, AddressOf cmdEfetiva_Click
+	End Sub
+	<System.Diagnostics.DebuggerNonUserCode()> Protected Overrides Sub InitializeComponents()
+		MyBase.ObjectIsInitializing = True
+		InitializeComponent()
+		cmdPList = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)(New VBLibrary.VB6CommandButton() {cmdPList_001, cmdPList_000})
+		MyBase.ObjectIsInitializing = False
+	End Sub
+	'Form overrides dispose to clean up the component list.
+	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		Try
+			If Disposing AndAlso components IsNot Nothing Then
+				components.Dispose()
+			End If
+		Finally
+			MyBase.Dispose(Disposing)
+		End Try
+	End Sub
+	'Required by the Windows Form Designer
+	Private components As System.ComponentModel.IContainer
+	Public cmdPList As VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)
+	Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+	Public WithEvents Label6 As VBLibrary.VB6Label
+	Public WithEvents Label5 As VBLibrary.VB6Label
+	Public WithEvents PL1 As CRPLst80.PL
+	Public WithEvents frTDest As VBLibrary.VB6Frame
+	Public WithEvents cmdPList_001 As VBLibrary.VB6CommandButton
+	Public WithEvents txNTabDest As VBLibrary.VB6TextBox
+	Public WithEvents txCTabDest As VBLibrary.VB6TextBox
+	Public WithEvents txDtVigTbDest As VBLibrary.VB6MaskEdBox
+	Public WithEvents Label3 As VBLibrary.VB6Label
+	Public WithEvents Label2 As VBLibrary.VB6Label
+	Public WithEvents Label1 As VBLibrary.VB6Label
+	Public WithEvents frTOrig As VBLibrary.VB6Frame
+	Public WithEvents cmdPList_000 As VBLibrary.VB6CommandButton
+	Public WithEvents txTabela As VBLibrary.VB6TextBox
+	Public WithEvents txVigTab As VBLibrary.VB6TextBox
+	Public WithEvents txTabNome As VBLibrary.VB6TextBox
+	Public WithEvents Label7 As VBLibrary.VB6Label
+	Public WithEvents Label8 As VBLibrary.VB6Label
+	Public WithEvents Label10 As VBLibrary.VB6Label
+	Public WithEvents cmdOpcArredon As VBLibrary.VB6CommandButton
+	Public WithEvents txPercent As VBLibrary.VB6TextBox
+	Public WithEvents cmdReajusta As VBLibrary.VB6CommandButton
+	Public WithEvents cmdEfetiva As VBLibrary.VB6CommandButton
+	Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
+	Public WithEvents Label4 As VBLibrary.VB6Label
+	'NOTE: The following procedure is required by the Windows Form Designer
+	'It can be modified using the Windows Form Designer.
+	'Do not modify it using the code editor.
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+		Me.components = New System.ComponentModel.Container
+		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(f76TabGratificacaoReajuste))
+		Me.Picture1 = New VBLibrary.VB6PictureBox
+		Me.Label5 = New VBLibrary.VB6Label
+		Me.Label6 = New VBLibrary.VB6Label
+		Me.PL1 = New CRPLst80.PL
+		Me.frTDest = New VBLibrary.VB6Frame
+		Me.cmdPList_001 = New VBLibrary.VB6CommandButton
+		Me.txNTabDest = New VBLibrary.VB6TextBox
+		Me.txCTabDest = New VBLibrary.VB6TextBox
+		Me.txDtVigTbDest = New VBLibrary.VB6MaskEdBox
+		Me.Label3 = New VBLibrary.VB6Label
+		Me.Label2 = New VBLibrary.VB6Label
+		Me.Label1 = New VBLibrary.VB6Label
+		Me.frTOrig = New VBLibrary.VB6Frame
+		Me.cmdPList_000 = New VBLibrary.VB6CommandButton
+		Me.txTabela = New VBLibrary.VB6TextBox
+		Me.txVigTab = New VBLibrary.VB6TextBox
+		Me.txTabNome = New VBLibrary.VB6TextBox
+		Me.Label7 = New VBLibrary.VB6Label
+		Me.Label8 = New VBLibrary.VB6Label
+		Me.Label10 = New VBLibrary.VB6Label
+		Me.cmdOpcArredon = New VBLibrary.VB6CommandButton
+		Me.txPercent = New VBLibrary.VB6TextBox
+		Me.cmdReajusta = New VBLibrary.VB6CommandButton
+		Me.cmdEfetiva = New VBLibrary.VB6CommandButton
+		Me.CRTBAR1 = New CRToolBar80.CRTBAR
+		Me.Label4 = New VBLibrary.VB6Label
+		CType(Me.Picture1, System.ComponentModel.ISupportInitialize).BeginInit()
+		Me.Picture1.SuspendLayout()
+		CType(Me.PL1, System.ComponentModel.ISupportInitialize).BeginInit()
+		Me.frTDest.SuspendLayout()
+		Me.frTOrig.SuspendLayout()
+		CType(Me.CRTBAR1, System.ComponentModel.ISupportInitialize).BeginInit()
+		Me.SuspendLayout()
+		'
+		'Picture1
+		'
+		Me.Picture1.AutoSize = True
+		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.Picture1.Controls.Add(Me.Label5)
+		Me.Picture1.Controls.Add(Me.Label6)
+		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
+		Me.Picture1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Picture1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Picture1.Location = New System.Drawing.Point(0, 0)
+		Me.Picture1.Name = "Picture1"
+		Me.Picture1.Size = New System.Drawing.Size(495, 49)
+		Me.Picture1.TabIndex = 21
+		'
+		'Label5
+		'
+		Me.Label5.BackColor = System.Drawing.SystemColors.Control
+		Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label5.Location = New System.Drawing.Point(12, 4)
+		Me.Label5.Name = "Label5"
+		Me.Label5.Size = New System.Drawing.Size(173, 13)
+		Me.Label5.TabIndex = 22
+		Me.Label5.Text = "Reajuste de Gratificações"
+		'
+		'Label6
+		'
+		Me.Label6.AutoSize = True
+		Me.Label6.BackColor = System.Drawing.SystemColors.Control
+		Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label6.Location = New System.Drawing.Point(36, 24)
+		Me.Label6.Name = "Label6"
+		Me.Label6.Size = New System.Drawing.Size(342, 13)
+		Me.Label6.TabIndex = 23
+		Me.Label6.Text = "Efetua o reajuste de uma Tabela de Gratificações de Função e efetiva."
+		'
+		'PL1
+		'
+		Me.PL1.BackColor = System.Drawing.SystemColors.Control
+		Me.PL1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.PL1.InvisibleAtRuntime = True
+		Me.PL1.KeyPreview = True
+		Me.PL1.Location = New System.Drawing.Point(16, 304)
+		Me.PL1.Name = "PL1"
+		Me.PL1.Size = New System.Drawing.Size(22, 22)
+		Me.PL1.TabIndex = 22
+		'
+		'frTDest
+		'
+		Me.frTDest.BackColor = System.Drawing.SystemColors.Control
+		Me.frTDest.Controls.Add(Me.cmdPList_001)
+		Me.frTDest.Controls.Add(Me.txNTabDest)
+		Me.frTDest.Controls.Add(Me.txCTabDest)
+		Me.frTDest.Controls.Add(Me.txDtVigTbDest)
+		Me.frTDest.Controls.Add(Me.Label3)
+		Me.frTDest.Controls.Add(Me.Label2)
+		Me.frTDest.Controls.Add(Me.Label1)
+		Me.frTDest.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.frTDest.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.frTDest.Location = New System.Drawing.Point(8, 184)
+		Me.frTDest.Name = "frTDest"
+		Me.frTDest.Size = New System.Drawing.Size(481, 85)
+		Me.frTDest.TabIndex = 12
+		Me.frTDest.TabStop = False
+		Me.frTDest.Text = "Tabela Destino (reajustada - usada para efetivação)"
+		'
+		'cmdPList_001
+		'
+		Me.cmdPList_001.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdPList_001.DisabledPicture = CType(resources.GetObject("cmdPList_001.DisabledPicture"), System.Drawing.Image)
+		Me.cmdPList_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdPList_001.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdPList_001.Location = New System.Drawing.Point(84, 31)
+		Me.cmdPList_001.Name = "cmdPList_001"
+		Me.cmdPList_001.Picture = CType(resources.GetObject("cmdPList_001.Picture"), System.Drawing.Image)
+		Me.cmdPList_001.Size = New System.Drawing.Size(24, 22)
+		Me.cmdPList_001.TabIndex = 20
+		Me.cmdPList_001.Text = "..."
+		Me.cmdPList_001.UseVisualStyleBackColor = False
+		'
+		'txNTabDest
+		'
+		Me.txNTabDest.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.txNTabDest.Location = New System.Drawing.Point(84, 57)
+		Me.txNTabDest.Name = "txNTabDest"
+		Me.txNTabDest.Size = New System.Drawing.Size(389, 20)
+		Me.txNTabDest.TabIndex = 14
+		'
+		'txCTabDest
+		'
+		Me.txCTabDest.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.txCTabDest.Location = New System.Drawing.Point(8, 32)
+		Me.txCTabDest.Name = "txCTabDest"
+		Me.txCTabDest.Size = New System.Drawing.Size(73, 20)
+		Me.txCTabDest.TabIndex = 13
+		'
+		'txDtVigTbDest
+		'
+		Me.txDtVigTbDest.AllowPromptAsInput = False
+		Me.txDtVigTbDest.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskExcludeLiterals
+		Me.txDtVigTbDest.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
+		Me.txDtVigTbDest.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.txDtVigTbDest.HidePromptOnLeave = True
+		Me.txDtVigTbDest.Location = New System.Drawing.Point(116, 32)
+		Me.txDtVigTbDest.Name = "txDtVigTbDest"
+		Me.txDtVigTbDest.ResetOnPrompt = False
+		Me.txDtVigTbDest.ResetOnSpace = False
+		Me.txDtVigTbDest.Size = New System.Drawing.Size(81, 20)
+		Me.txDtVigTbDest.TabIndex = 18
+		Me.txDtVigTbDest.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
+		'
+		'Label3
+		'
+		Me.Label3.AutoSize = True
+		Me.Label3.BackColor = System.Drawing.SystemColors.Control
+		Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label3.Location = New System.Drawing.Point(114, 16)
+		Me.Label3.Name = "Label3"
+		Me.Label3.Size = New System.Drawing.Size(48, 13)
+		Me.Label3.TabIndex = 17
+		Me.Label3.Text = "Vigência"
+		'
+		'Label2
+		'
+		Me.Label2.AutoSize = True
+		Me.Label2.BackColor = System.Drawing.SystemColors.Control
+		Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label2.Location = New System.Drawing.Point(8, 60)
+		Me.Label2.Name = "Label2"
+		Me.Label2.Size = New System.Drawing.Size(73, 13)
+		Me.Label2.TabIndex = 16
+		Me.Label2.Text = "Denominação"
+		'
+		'Label1
+		'
+		Me.Label1.AutoSize = True
+		Me.Label1.BackColor = System.Drawing.SystemColors.Control
+		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label1.Location = New System.Drawing.Point(6, 16)
+		Me.Label1.Name = "Label1"
+		Me.Label1.Size = New System.Drawing.Size(40, 13)
+		Me.Label1.TabIndex = 15
+		Me.Label1.Text = "Código"
+		'
+		'frTOrig
+		'
+		Me.frTOrig.BackColor = System.Drawing.SystemColors.Control
+		Me.frTOrig.Controls.Add(Me.cmdPList_000)
+		Me.frTOrig.Controls.Add(Me.txTabela)
+		Me.frTOrig.Controls.Add(Me.txVigTab)
+		Me.frTOrig.Controls.Add(Me.txTabNome)
+		Me.frTOrig.Controls.Add(Me.Label7)
+		Me.frTOrig.Controls.Add(Me.Label8)
+		Me.frTOrig.Controls.Add(Me.Label10)
+		Me.frTOrig.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.frTOrig.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.frTOrig.Location = New System.Drawing.Point(8, 88)
+		Me.frTOrig.Name = "frTOrig"
+		Me.frTOrig.Size = New System.Drawing.Size(481, 89)
+		Me.frTOrig.TabIndex = 5
+		Me.frTOrig.TabStop = False
+		Me.frTOrig.Text = "Tabela Origem (base do reajuste)"
+		'
+		'cmdPList_000
+		'
+		Me.cmdPList_000.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdPList_000.DisabledPicture = CType(resources.GetObject("cmdPList_000.DisabledPicture"), System.Drawing.Image)
+		Me.cmdPList_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdPList_000.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdPList_000.Location = New System.Drawing.Point(84, 35)
+		Me.cmdPList_000.Name = "cmdPList_000"
+		Me.cmdPList_000.Picture = CType(resources.GetObject("cmdPList_000.Picture"), System.Drawing.Image)
+		Me.cmdPList_000.Size = New System.Drawing.Size(24, 22)
+		Me.cmdPList_000.TabIndex = 19
+		Me.cmdPList_000.Text = "..."
+		Me.cmdPList_000.UseVisualStyleBackColor = False
+		'
+		'txTabela
+		'
+		Me.txTabela.BackColor = System.Drawing.Color.White
+		Me.txTabela.Enabled = False
+		Me.txTabela.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.txTabela.ForeColor = System.Drawing.Color.Black
+		Me.txTabela.Location = New System.Drawing.Point(8, 36)
+		Me.txTabela.Name = "txTabela"
+		Me.txTabela.Size = New System.Drawing.Size(73, 20)
+		Me.txTabela.TabIndex = 8
+		'
+		'txVigTab
+		'
+		Me.txVigTab.BackColor = System.Drawing.Color.White
+		Me.txVigTab.Enabled = False
+		Me.txVigTab.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.txVigTab.Location = New System.Drawing.Point(116, 36)
+		Me.txVigTab.Name = "txVigTab"
+		Me.txVigTab.Size = New System.Drawing.Size(81, 20)
+		Me.txVigTab.TabIndex = 7
+		'
+		'txTabNome
+		'
+		Me.txTabNome.Enabled = False
+		Me.txTabNome.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.txTabNome.Location = New System.Drawing.Point(84, 62)
+		Me.txTabNome.Name = "txTabNome"
+		Me.txTabNome.Size = New System.Drawing.Size(389, 20)
+		Me.txTabNome.TabIndex = 6
+		'
+		'Label7
+		'
+		Me.Label7.AutoSize = True
+		Me.Label7.BackColor = System.Drawing.SystemColors.Control
+		Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label7.Location = New System.Drawing.Point(6, 20)
+		Me.Label7.Name = "Label7"
+		Me.Label7.Size = New System.Drawing.Size(40, 13)
+		Me.Label7.TabIndex = 11
+		Me.Label7.Text = "Código"
+		'
+		'Label8
+		'
+		Me.Label8.AutoSize = True
+		Me.Label8.BackColor = System.Drawing.SystemColors.Control
+		Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label8.Location = New System.Drawing.Point(113, 20)
+		Me.Label8.Name = "Label8"
+		Me.Label8.Size = New System.Drawing.Size(48, 13)
+		Me.Label8.TabIndex = 10
+		Me.Label8.Text = "Vigência"
+		'
+		'Label10
+		'
+		Me.Label10.AutoSize = True
+		Me.Label10.BackColor = System.Drawing.SystemColors.Control
+		Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label10.Location = New System.Drawing.Point(8, 65)
+		Me.Label10.Name = "Label10"
+		Me.Label10.Size = New System.Drawing.Size(73, 13)
+		Me.Label10.TabIndex = 9
+		Me.Label10.Text = "Denominação"
+		'
+		'cmdOpcArredon
+		'
+		Me.cmdOpcArredon.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdOpcArredon.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdOpcArredon.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdOpcArredon.Location = New System.Drawing.Point(196, 276)
+		Me.cmdOpcArredon.Name = "cmdOpcArredon"
+		Me.cmdOpcArredon.Size = New System.Drawing.Size(173, 22)
+		Me.cmdOpcArredon.TabIndex = 4
+		Me.cmdOpcArredon.Text = "Opções de Arredondamento"
+		Me.cmdOpcArredon.UseVisualStyleBackColor = False
+		'
+		'txPercent
+		'
+		Me.txPercent.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.txPercent.Location = New System.Drawing.Point(96, 276)
+		Me.txPercent.MaxLength = 8
+		Me.txPercent.Multiline = True
+		Me.txPercent.Name = "txPercent"
+		Me.txPercent.Size = New System.Drawing.Size(85, 19)
+		Me.txPercent.TabIndex = 0
+		Me.txPercent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+		'
+		'cmdReajusta
+		'
+		Me.cmdReajusta.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdReajusta.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdReajusta.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdReajusta.Location = New System.Drawing.Point(328, 308)
+		Me.cmdReajusta.Name = "cmdReajusta"
+		Me.cmdReajusta.Size = New System.Drawing.Size(77, 22)
+		Me.cmdReajusta.TabIndex = 1
+		Me.cmdReajusta.Text = "&Reajusta"
+		Me.cmdReajusta.UseVisualStyleBackColor = False
+		'
+		'cmdEfetiva
+		'
+		Me.cmdEfetiva.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdEfetiva.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdEfetiva.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdEfetiva.Location = New System.Drawing.Point(412, 308)
+		Me.cmdEfetiva.Name = "cmdEfetiva"
+		Me.cmdEfetiva.Size = New System.Drawing.Size(77, 22)
+		Me.cmdEfetiva.TabIndex = 2
+		Me.cmdEfetiva.TabStop = False
+		Me.cmdEfetiva.Text = "&Efetiva"
+		Me.cmdEfetiva.UseVisualStyleBackColor = False
+		'
+		'CRTBAR1
+		'
+		Me.CRTBAR1.Align = VBLibrary.VBRUN.AlignConstants.vbAlignTop
+		Me.CRTBAR1.BackColor = System.Drawing.SystemColors.Control
+		Me.CRTBAR1.Dock = System.Windows.Forms.DockStyle.Top
+		Me.CRTBAR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.CRTBAR1.Location = New System.Drawing.Point(0, 49)
+		Me.CRTBAR1.Name = "CRTBAR1"
+		Me.CRTBAR1.Size = New System.Drawing.Size(495, 39)
+		Me.CRTBAR1.TabIndex = 24
+		'
+		'Label4
+		'
+		Me.Label4.AutoSize = True
+		Me.Label4.BackColor = System.Drawing.SystemColors.Control
+		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label4.Location = New System.Drawing.Point(35, 278)
+		Me.Label4.Name = "Label4"
+		Me.Label4.Size = New System.Drawing.Size(58, 13)
+		Me.Label4.TabIndex = 3
+		Me.Label4.Text = "Percentual"
+		'
+		'f76TabGratificacaoReajuste
+		'
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+		Me.AutoSize = True
+		Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+		Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
+		Me.ClientSize = New System.Drawing.Size(495, 342)
+		Me.Controls.Add(Me.CRTBAR1)
+		Me.Controls.Add(Me.Picture1)
+		Me.Controls.Add(Me.PL1)
+		Me.Controls.Add(Me.frTDest)
+		Me.Controls.Add(Me.frTOrig)
+		Me.Controls.Add(Me.cmdOpcArredon)
+		Me.Controls.Add(Me.txPercent)
+		Me.Controls.Add(Me.cmdReajusta)
+		Me.Controls.Add(Me.cmdEfetiva)
+		Me.Controls.Add(Me.Label4)
+		Me.HelpContextID = 30203400
+		Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+		Me.Location = New System.Drawing.Point(98, 89)
+		Me.MaxButton = False
+		Me.MDIChild = True
+		Me.Name = "f76TabGratificacaoReajuste"
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+		Me.Text = "Reajustes"
+		CType(Me.Picture1, System.ComponentModel.ISupportInitialize).EndInit()
+		Me.Picture1.ResumeLayout(False)
+		Me.Picture1.PerformLayout()
+		CType(Me.PL1, System.ComponentModel.ISupportInitialize).EndInit()
+		Me.frTDest.ResumeLayout(False)
+		Me.frTDest.PerformLayout()
+		Me.frTOrig.ResumeLayout(False)
+		Me.frTOrig.PerformLayout()
+		CType(Me.CRTBAR1, System.ComponentModel.ISupportInitialize).EndInit()
+		Me.ResumeLayout(False)
+		Me.PerformLayout()
+
+	End Sub
+#End Region 
+End Class

@@ -1,0 +1,66 @@
+Partial Class f77HistoricoSalarialNew
+	Inherits VBLibrary.VB6Form
+#Region "Windows Form Designer generated code "
+	Public WithEvents Label3 As VBLibrary.VB6Label
+	Public WithEvents frEdicaoHG As VBLibrary.VB6Frame
+	Public WithEvents SSTab2 As VBLibrary.VB6SSTab
+	Public WithEvents SSTab2_TabPage0 As System.Windows.Forms.TabPage
+	Public WithEvents cmdPLst_011 As VBLibrary.VB6CommandButton
+	Public WithEvents cmdPLst_010 As VBLibrary.VB6CommandButton
+	Public WithEvents cmdPLst_009 As VBLibrary.VB6CommandButton
+	Public WithEvents cmdPLst_008 As VBLibrary.VB6CommandButton
+	Public WithEvents cmdPLst_007 As VBLibrary.VB6CommandButton
+    Public WithEvents txHGCodTab As VBLibrary.VB6TextBox
+    Public WithEvents txHGDataVigencia As VBLibrary.VB6TextBox
+    Public WithEvents txHGCodGratif As VBLibrary.VB6TextBox
+    Public WithEvents txHGValor As VBLibrary.VB6TextBox
+    Public WithEvents txHGDenomGratif As VBLibrary.VB6TextBox
+    Public WithEvents txHGCodMotivo As VBLibrary.VB6TextBox
+    Public WithEvents txHGNroRegistro As VBLibrary.VB6TextBox
+    Public WithEvents txHGNroMatricula As VBLibrary.VB6TextBox
+    Public WithEvents txHGNroFilial As VBLibrary.VB6TextBox
+    Public WithEvents txHGCodEmpresa As VBLibrary.VB6TextBox
+    Public WithEvents txHGVarPercentual As VBLibrary.VB6TextBox
+    Public WithEvents txeHGData As VBLibrary.VB6MaskEdBox
+	Public WithEvents lblHGMotivo As VBLibrary.VB6Label
+	Public WithEvents Label19 As VBLibrary.VB6Label
+	Public WithEvents Label20 As VBLibrary.VB6Label
+	Public WithEvents Label21 As VBLibrary.VB6Label
+	Public WithEvents Label22 As VBLibrary.VB6Label
+	Public WithEvents Label23 As VBLibrary.VB6Label
+	Public WithEvents Label24 As VBLibrary.VB6Label
+	Public WithEvents Label25 As VBLibrary.VB6Label
+	Public WithEvents Label26 As VBLibrary.VB6Label
+	Public WithEvents Label27 As VBLibrary.VB6Label
+	Public WithEvents Label28 As VBLibrary.VB6Label
+	Public WithEvents Label29 As VBLibrary.VB6Label
+	Public WithEvents Label30 As VBLibrary.VB6Label
+	Public WithEvents SSTab2_TabPage1 As System.Windows.Forms.TabPage
+	Public WithEvents txAtoDispensa As VBLibrary.VB6TextBox
+	Public WithEvents txAtoDesignacao As VBLibrary.VB6TextBox
+	Public WithEvents mskDtInicioConf As VBLibrary.VB6MaskEdBox
+	Public WithEvents mskDtFimConf As VBLibrary.VB6MaskEdBox
+	Public WithEvents Label33 As VBLibrary.VB6Label
+	Public WithEvents Label32 As VBLibrary.VB6Label
+	Public WithEvents Label31 As VBLibrary.VB6Label
+	Public WithEvents Label12 As VBLibrary.VB6Label
+	Public WithEvents SSTab2_TabPage2 As System.Windows.Forms.TabPage
+	Public WithEvents Frame2 As VBLibrary.VB6Frame
+	Public WithEvents txAtoIncorporacao As VBLibrary.VB6TextBox
+    Public WithEvents txValorIncFuncConf As VBLibrary.VB6TextBox
+    Public WithEvents opConfIncorporada_001 As VBLibrary.VB6OptionButton
+    Public WithEvents opConfIncorporada_000 As VBLibrary.VB6OptionButton
+    Public WithEvents mskDtIncConf As VBLibrary.VB6MaskEdBox
+	Public WithEvents Label36 As VBLibrary.VB6Label
+	Public WithEvents Label35 As VBLibrary.VB6Label
+	Public WithEvents Label34 As VBLibrary.VB6Label
+    Public WithEvents SSTab1 As VBLibrary.VB6SSTab
+    Public WithEvents SSTab1_TabPage0 As System.Windows.Forms.TabPage
+	Public WithEvents grCot As VBLibrary.VB6MSFlexGrid
+	Public WithEvents SSTab1_TabPage1 As System.Windows.Forms.TabPage
+	Public WithEvents grGrat As VBLibrary.VB6MSFlexGrid
+	Public WithEvents SSTab1_TabPage2 As System.Windows.Forms.TabPage
+	Public WithEvents grRem As VBLibrary.VB6MSFlexGrid
+	Public WithEvents SSTab1_TabPage3 As System.Windows.Forms.TabPage
+#End Region 
+End Class

@@ -1,0 +1,66 @@
+Partial Class f77VTApuracaoCusto
+    Inherits VBLibrary.VB6Form
+#Region "Código gerado pelo Windows Form Designer"
+    Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+    Public WithEvents Label17 As VBLibrary.VB6Label
+    Public WithEvents Label16 As VBLibrary.VB6Label
+    Public WithEvents picOk As VBLibrary.VB6PictureBox
+    Public WithEvents SSTab1 As VBLibrary.VB6SSTab
+    Public WithEvents SSTab1_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents frFolhaBenef As VBLibrary.VB6Frame
+    Public WithEvents grCotF As VBLibrary.VB6MSFlexGrid
+    Public WithEvents cmdAprop As VBLibrary.VB6CommandButton
+    Public WithEvents cmdAtualiz As VBLibrary.VB6CommandButton
+    Public WithEvents Frame7 As VBLibrary.VB6Frame
+    Public WithEvents chkTpPessoa As VBLibrary.VB6CheckBox
+    Public WithEvents ckAtualizEstq As VBLibrary.VB6CheckBox
+    Public WithEvents cbFilial As VBLibrary.VB6ComboBox
+    Public WithEvents cbTpPess As VBLibrary.VB6ComboBox
+    Public WithEvents frIntervalo As VBLibrary.VB6Frame
+    Public WithEvents txeDataFinal As VBLibrary.VB6MaskEdBox
+    Public WithEvents txeDataInicio As VBLibrary.VB6MaskEdBox
+    Public WithEvents Label5 As VBLibrary.VB6Label
+    Public WithEvents Label1 As VBLibrary.VB6Label
+    Public WithEvents Label3 As VBLibrary.VB6Label
+    Public WithEvents Frame1 As VBLibrary.VB6Frame
+    Public WithEvents cmdFolhas As VBLibrary.VB6CommandButton
+    Public WithEvents opCrtApur_003 As VBLibrary.VB6OptionButton
+    Public WithEvents opCrtApur_000 As VBLibrary.VB6OptionButton
+    Public WithEvents opCrtApur_001 As VBLibrary.VB6OptionButton
+    Public WithEvents txNroDias As VBLibrary.VB6TextBox
+    Public WithEvents chkFerias As VBLibrary.VB6CheckBox
+    Public WithEvents opCrtApur_002 As VBLibrary.VB6OptionButton
+    Public WithEvents Label4 As VBLibrary.VB6Label
+    Public WithEvents Frame2 As VBLibrary.VB6Frame
+    Public WithEvents cmdPlst_001 As VBLibrary.VB6CommandButton
+    Public WithEvents txLinhaCompl As VBLibrary.VB6TextBox
+    Public WithEvents opTpVale_000 As VBLibrary.VB6OptionButton
+    Public WithEvents opTpVale_001 As VBLibrary.VB6OptionButton
+    Public WithEvents Label2 As VBLibrary.VB6Label
+    Public WithEvents Frame3 As VBLibrary.VB6Frame
+    Public WithEvents opOpcAtual_000 As VBLibrary.VB6OptionButton
+    Public WithEvents opOpcAtual_001 As VBLibrary.VB6OptionButton
+    Public WithEvents PL1 As CRPLst80.PL
+    Public WithEvents Label10 As VBLibrary.VB6Label
+    Public WithEvents Label8 As VBLibrary.VB6Label
+    Public WithEvents SSTab1_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents Frame10 As VBLibrary.VB6Frame
+    Public WithEvents chkConfAprop As VBLibrary.VB6CheckBox
+    Public WithEvents cmdConfParam As VBLibrary.VB6CommandButton
+    Public WithEvents Frame9 As VBLibrary.VB6Frame
+    Public WithEvents chkSomaMov As VBLibrary.VB6CheckBox
+    Public WithEvents Frame8 As VBLibrary.VB6Frame
+    Public WithEvents txDenomLote As VBLibrary.VB6TextBox
+    Public WithEvents txCodLote As VBLibrary.VB6TextBox
+    Public WithEvents Label7 As VBLibrary.VB6Label
+    Public WithEvents Label6 As VBLibrary.VB6Label
+    Public WithEvents cmdPlst_000 As VBLibrary.VB6CommandButton
+    Public WithEvents txCodRub As VBLibrary.VB6TextBox
+    Public WithEvents grCot As VBLibrary.VB6MSFlexGrid
+    Public WithEvents Label15 As VBLibrary.VB6Label
+    Public WithEvents lblNomeRub As VBLibrary.VB6Label
+    Public WithEvents Label14 As VBLibrary.VB6Label
+    Public WithEvents Label13 As VBLibrary.VB6Label
+    Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
+#End Region
+End Class
