@@ -66,14 +66,14 @@ Friend Class f76EvolucaoSalarial
         End If
 
         '... Verificar se é um Ano válido(aaaa)
-        If Val(Left(lsDtCompet, 4)) < 1900 Or Val(Left(lsDtCompet, 4)) > 9999 Then
+        If Val(Strings.Left(lsDtCompet, 4)) < 1900 Or Val(Strings.Left(lsDtCompet, 4)) > 9999 Then
             Call CR77Lib.oErr.CR_Msg(130, 16, "Crítica")
             txeCompet.SetFocus()
             Exit Sub
         End If
 
         '... Verificar se é um mês válido(01-12)=(mm)
-        If Right(lsDtCompet, 2) < "01" Or Right(lsDtCompet, 2) > "12" Then
+        If Strings.Right(lsDtCompet, 2) < "01" Or Strings.Right(lsDtCompet, 2) > "12" Then
             Call CR77Lib.oErr.CR_Msg(21, 16, "Crítica")
             txeCompet.SetFocus()
             Exit Sub
@@ -87,7 +87,7 @@ Friend Class f76EvolucaoSalarial
             If lstTpPes.Selected(iI) Then
                 lsTpPess = lstTpPes.List(iI)
                 iJ = InStr(lsTpPess, "-")
-                lsTpPess = Left(lsTpPess, iJ - 1)
+                lsTpPess = Strings.Left(lsTpPess, iJ - 1)
                 iQt = iQt + 1
                 vtTpPess(iQt) = lsTpPess
             End If

@@ -71,7 +71,7 @@ Partial Class f76TabGratificacaoImp
             ' The date is passed as Date(year, month, day) so the formula does not depend on the
             ' date text format. If the competence date is not a valid date, CDate raises an error,
             ' which is handled at L1.
-            varSelFormula = varSelFormula & " and {GRATIFICACAO.gtfDataVigencia}=" & "Date(" & Year(CDate(C_CES.P_gtfDtCompetencia)) & "," & Month(CDate(C_CES.P_gtfDtCompetencia)) & "," & Day(CDate(C_CES.P_gtfDtCompetencia)) & ")"
+            varSelFormula = varSelFormula & " and {GRATIFICACAO.gtfDataVigencia}=" & "Date(" & Year(CDate(C_CES.P_gtfDtCompetencia)) & "," & Month(CDate(C_CES.P_gtfDtCompetencia)) & "," & DateAndTime.Day(CDate(C_CES.P_gtfDtCompetencia)) & ")"
 		
 		End If
 		

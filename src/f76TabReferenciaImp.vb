@@ -40,7 +40,7 @@ Friend Class f76TabReferenciaImp
 			sSelFormula = sSelFormula & " and {CES_TABREF_HEADER.CodTabela} = '" & C_tsrCodTabela & "'"
 			' The effective date is rebuilt as Date(year,month,day) for the report formula, so it
 			' must be a string CDate can parse.
-			sSelFormula = sSelFormula & " and {CES_TABREF_VIGENCIA" & ".DataVigencia}=Date(" & Year(CDate(C_tsrDataVigencia)) & "," & Month(CDate(C_tsrDataVigencia)) & "," & Day(CDate(C_tsrDataVigencia)) & ")"
+			sSelFormula = sSelFormula & " and {CES_TABREF_VIGENCIA" & ".DataVigencia}=Date(" & Year(CDate(C_tsrDataVigencia)) & "," & Month(CDate(C_tsrDataVigencia)) & "," & DateAndTime.Day(CDate(C_tsrDataVigencia)) & ")"
 		End If
 
 		Report1.SelectionFormula = sSelFormula

@@ -49,7 +49,7 @@ Friend Class f76TabelaSalarialImp
 
 			' The effective date is passed to the report as Date(year, month, day), so the filter
 			' does not depend on how the date text is formatted.
-			slSelFormula = slSelFormula & " AND {CES_TABSAL_VIGENCIA.DataVigencia}=Date(" & Year(CDate(C_CES.P_tbsDtCompetencia)) & "," & Month(CDate(C_CES.P_tbsDtCompetencia)) & "," & Day(CDate(C_CES.P_tbsDtCompetencia)) & ")"
+			slSelFormula = slSelFormula & " AND {CES_TABSAL_VIGENCIA.DataVigencia}=Date(" & Year(CDate(C_CES.P_tbsDtCompetencia)) & "," & Month(CDate(C_CES.P_tbsDtCompetencia)) & "," & DateAndTime.Day(CDate(C_CES.P_tbsDtCompetencia)) & ")"
 		End If
 
 		Report1.SelectionFormula = slSelFormula

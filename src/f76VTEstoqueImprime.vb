@@ -42,7 +42,7 @@ Inherits VB6Form
         Else
             ' Single quotes in the line code are doubled so they cannot end the formula string
             ' early.
-            Report1.SelectionFormula = "{LINHA.linCodLinha} = '" & Replace(f76VTEstoque.Text1.Text, "'", "''") & _
+            Report1.SelectionFormula = "{LINHA.linCodLinha} = '" & Strings.Replace(f76VTEstoque.Text1.Text, "'", "''") & _
                                                            "'and {ESTQ_VALE_TRANSP.evlCodEmpresa} = '" & HSIS.CodEmpresa & "'"
         End If
 

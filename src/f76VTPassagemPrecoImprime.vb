@@ -30,7 +30,7 @@ Partial Friend Class f76VTPassagemPrecoImprime
                     ' Quotes in the line code are doubled so it stays inside the string literal.
                     ' The date range is inclusive at both ends. Empty or invalid date text raises
                     ' an error here, which the handler below shows.
-                    Report1.SelectionFormula = "{LINHA_PRECO.lprCodLinha} = " & "'" & Replace(f76VTPassagem.Text1.Text, "'", "''") & "'" & "and" & " {LINHA_PRECO.lprDataPreco} in" & " Date(" & Year(vPrm1) & "," & Month(vPrm1) & "," & Day(vPrm1) & ")" & " " & "to " & " Date(" & Year(vPrm2) & "," & Month(vPrm2) & "," & Day(vPrm2) & ")"
+                    Report1.SelectionFormula = "{LINHA_PRECO.lprCodLinha} = " & "'" & Replace(f76VTPassagem.Text1.Text, "'", "''") & "'" & "and" & " {LINHA_PRECO.lprDataPreco} in" & " Date(" & Year(vPrm1) & "," & Month(vPrm1) & "," & DateAndTime.Day(vPrm1) & ")" & " " & "to " & " Date(" & Year(vPrm2) & "," & Month(vPrm2) & "," & DateAndTime.Day(vPrm2) & ")"
                 End If
                 Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rblnpr", False, 0)

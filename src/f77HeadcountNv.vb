@@ -1078,7 +1078,7 @@ Grava77:
     ''' pLotac and pFilial. Returns False when there is none, and the caller then keeps the current
     ''' values.
     ''' </summary>
-    Public Function fBuscaHistLotac(ByVal pCodEmpresa As String, ByVal pCodPessoa As Integer, ByVal pDataFim, ByRef pLotac, ByRef pFilial) As Boolean
+    Public Function fBuscaHistLotac(ByVal pCodEmpresa As String, ByVal pCodPessoa As Integer, ByVal pDataFim As Object, ByRef pLotac As Object, ByRef pFilial As Object) As Boolean
         Dim SqlBuscaHist As String = ""
         Dim rrsBuscaHist As ADODB.Recordset
 

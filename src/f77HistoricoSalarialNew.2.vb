@@ -206,7 +206,7 @@ Partial Friend Class f77HistoricoSalarialNew
             CRTBAR1.CR_SetBarra("2222202")
 
             ' Reopens the selection with all candidate types allowed.
-            MATRIC.Candidato = crCandidato.CA_TODOS
+            MATRIC.Candidato = 0
             Valid = CR_fStartMATRIC(CRMATR1) '  Exibe a seleção de matrícula;
             Me.MousePointer = 0
 

@@ -410,12 +410,12 @@ Resume1:
         ' begins on the contract day instead of the period start.
         If Year(dset.Fields("pfuDtInicioContrato").Value) = Year(pDataI) And Month(dset.Fields("pfuDtInicioContrato").Value) = Month(pDataI) Then
             If VB6Methods.Format6(dset.Fields("pfuDtInicioContrato").Value, "yyyy/mm/dd", 0, 0) >= VB6Methods.Format6(pDataI, "yyyy/mm/dd", 0, 0) Then
-                sDiaI = Day(dset.Fields("pfuDtInicioContrato").Value)
+                sDiaI = DateAndTime.Day(dset.Fields("pfuDtInicioContrato").Value)
             Else
-                sDiaI = Day(pDataI)
+                sDiaI = DateAndTime.Day(pDataI)
             End If
         Else
-            sDiaI = Day(pDataI)
+            sDiaI = DateAndTime.Day(pDataI)
         End If
 
         ' With two months the first row runs to the last day of the start month. With one month it
@@ -424,7 +424,7 @@ Resume1:
         sDiaF = oLib.CR_fUltimoDiaMes(sMesI, Year(pDataI))
 
         If sMkMes = 0 Then
-            sDiaF = Day(pDataF)
+            sDiaF = DateAndTime.Day(pDataF)
         End If
 
         sDataF = VB6Methods.Format6(CStr(sDiaF) & "/" & CStr(sMesI) & "/" & CStr(Year(pDataI)), "dd/mm/yyyy", 0, 0)
@@ -439,15 +439,15 @@ Resume1:
 
         If sMkMes = 1 Then
             If Year(dset.Fields("pfuDtInicioContrato").Value) = Year(pDataF) And Month(dset.Fields("pfuDtInicioContrato").Value) = Month(pDataF) Then
-                If Day(dset.Fields("pfuDtInicioContrato").Value) >= 1 Then
-                    sDiaI = Day(dset.Fields("pfuDtInicioContrato").Value)
+                If DateAndTime.Day(dset.Fields("pfuDtInicioContrato").Value) >= 1 Then
+                    sDiaI = DateAndTime.Day(dset.Fields("pfuDtInicioContrato").Value)
                 Else
                     sDiaI = 1
                 End If
             Else
                 sDiaI = 1
             End If
-            sDiaF = Day(pDataF)
+            sDiaF = DateAndTime.Day(pDataF)
             sDataF = pDataF
 
             If VB6Methods.Format6(dset.Fields("pfuDtInicioContrato").Value, "yyyy/mm/dd", 0, 0) <= VB6Methods.Format6(sDataF, "yyyy/mm/dd", 0, 0) Then
@@ -473,12 +473,12 @@ Resume1:
             ' -1. Any day not in the start month goes to row 1.
             If (Rst.Fields("TipoOcorrencia").Value = 1) Or (Rst.Fields("TipoOcorrencia").Value = 2) Or (Rst.Fields("TipoOcorrencia").Value = 3) Then 'permite inclusão programada em horário NT
                 If Month(Rst.Fields("Dia").Value) = sMesI Then
-                    If iVetor(0, Day(Rst.Fields("Dia").Value)) = 0 Then
-                        iVetor(0, Day(Rst.Fields("Dia").Value)) = 1
+                    If iVetor(0, DateAndTime.Day(Rst.Fields("Dia").Value)) = 0 Then
+                        iVetor(0, DateAndTime.Day(Rst.Fields("Dia").Value)) = 1
                     End If
                 Else
-                    If iVetor(1, Day(Rst.Fields("Dia").Value)) = 0 Then
-                        iVetor(1, Day(Rst.Fields("Dia").Value)) = 1
+                    If iVetor(1, DateAndTime.Day(Rst.Fields("Dia").Value)) = 0 Then
+                        iVetor(1, DateAndTime.Day(Rst.Fields("Dia").Value)) = 1
                     End If
                 End If
             End If
@@ -593,26 +593,26 @@ Situacao:
 
         Select Case sPer1
             Case 11
-                sDiaI = Day(pDataI)
-                sDiaF = Day(pDataF)
+                sDiaI = DateAndTime.Day(pDataI)
+                sDiaF = DateAndTime.Day(pDataF)
                 sMesI = Month(pDataI)
                 sMesF = Month(pDataF)
                 sAnoI = Year(pDataI)
             Case 12
-                sDiaI = Day(pDataI)
-                sDiaF = Day(Rst.Fields("sitDataFim").Value)
+                sDiaI = DateAndTime.Day(pDataI)
+                sDiaF = DateAndTime.Day(Rst.Fields("sitDataFim").Value)
                 sMesI = Month(pDataI)
                 sMesF = Month(Rst.Fields("sitDataFim").Value)
                 sAnoI = Year(pDataI)
             Case 21
-                sDiaI = Day(Rst.Fields("sitDatainicio").Value)
-                sDiaF = Day(pDataF)
+                sDiaI = DateAndTime.Day(Rst.Fields("sitDatainicio").Value)
+                sDiaF = DateAndTime.Day(pDataF)
                 sMesI = Month(Rst.Fields("sitDatainicio").Value)
                 sMesF = Month(pDataF)
                 sAnoI = Year(Rst.Fields("sitDatainicio").Value)
             Case 22
-                sDiaI = Day(Rst.Fields("sitDatainicio").Value)
-                sDiaF = Day(Rst.Fields("sitDataFim").Value)
+                sDiaI = DateAndTime.Day(Rst.Fields("sitDatainicio").Value)
+                sDiaF = DateAndTime.Day(Rst.Fields("sitDataFim").Value)
                 sMesI = Month(Rst.Fields("sitDatainicio").Value)
                 sMesF = Month(Rst.Fields("sitDataFim").Value)
                 sAnoI = Year(Rst.Fields("sitDatainicio").Value)

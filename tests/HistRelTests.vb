@@ -1,0 +1,168 @@
+Imports CR77LibLogin
+
+' Salary history (CRHstSal80, J19/J22) and reports (CRRelMgr80 and its engine stand-in, J11 print).
+Public Class HistRelTests
+
+    Private Const PESSOA As Integer = 990041
+    Private Shared ReadOnly Avisos As New List(Of String)
+
+    Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
+        CR77LibLogin.fConsulta(sSql, v)
+    End Sub
+
+    Private Shared Function Valor(ByVal sSql As String, ByVal ParamArray v() As Object) As Object
+        Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta(sSql, v)
+        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        rs.Close()
+    End Function
+
+    Private Shared Sub Sessao(ByVal sEmpresa As String)
+        Assert.True(CR_f77BuscaConfiguracao())
+        Assert.True(CR_f77AbreConexao(0))
+        HSIS.UsrNivel = 0
+        HSIS.CodEmpresa = sEmpresa
+        CR77Lib.P_EmpCargo = sEmpresa
+        CR77LibView.CR_s76SetMDI(New Form)
+    End Sub
+
+    ' A person in position C1 earning 2000, and the position C2 of company T41.
+    Private Shared Function Pessoa() As CRHstSal80.CRHistoricoSalarial
+        Sessao("T41")
+        Executa("DELETE FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = ?", PESSOA)
+        Executa("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", PESSOA)
+        Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario, pffNroRegistro) VALUES (?, ?, ?, ?, ?)", PESSOA, "C1", 1, 2000.0, 7)
+        Executa("DELETE FROM CES_CARGO WHERE CodEmpresa = ? AND CodCargo = ?", "T41", "C2")
+        Executa("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao) VALUES (?, ?, ?)", "T41", "C2", "Analista")
+        Dim h As New CRHstSal80.CRHistoricoSalarial
+        h.CR_iBDClasse = HSIS.BDClasse
+        h.CR_iBDConexao = HSIS.BDConexao
+        Assert.True(h.CR_Inicializa())
+        h.CR_aCodPessoa = PESSOA
+        h.CR_aCodEmpresaCargo = "T41"
+        h.CR_aHSCodCargo = "C2"
+        h.CR_aHSDenominacao = "Analista"
+        h.CR_aHSNroNivel = 3
+        h.CR_aHSValorSalario = 2600
+        h.CR_aVariacaoPercentual = 30
+        h.CR_aCodEmpresa = "T41"
+        h.CR_aNroRegistro = 7
+        Return h
+    End Function
+
+    Private Shared Function SalarioAtual() As o76SalarioPessoa
+        Dim sp As New o76SalarioPessoa
+        sp.BD = HSIS.BDConexao
+        sp.CodPessoa = PESSOA
+        sp.MontaSet("T41")
+        Assert.Equal(0, CInt(sp.Retorno))
+        Return sp
+    End Function
+
+    ' Answers the history dialog: the date and reason typed, or "no history" ticked.
+    Private Shared Function PedeDados(ByVal h As CRHstSal80.CRHistoricoSalarial, ByVal sData As String, ByVal bDispensa As Boolean) As CRHstSal80.crEnumHSTipoRetorno
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If TypeOf f Is CRHstSal80.fDadosHistorico Then
+                                       t.Stop()
+                                       Dim tx As List(Of TextBox) = f.Controls.OfType(Of TextBox)().ToList()
+                                       tx(0).Text = sData
+                                       tx(1).Text = "02"
+                                       f.Controls.OfType(Of CheckBox)().First().Checked = bDispensa
+                                       CType(f.AcceptButton, Button).PerformClick()
+                                       ' a refusal leaves the dialog open: cancel it
+                                       If f.Visible Then CType(f.CancelButton, Button).PerformClick()
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        Dim anterior = CR77Lib.oErr.CRL_Caixa
+        CR77Lib.oErr.CRL_Caixa = Function(sTexto As String, e As MsgBoxStyle, sTitulo As String)
+                                     Avisos.Add(sTexto)
+                                     Return MsgBoxResult.Ok
+                                 End Function
+        t.Start()
+        Try
+            Return h.CR_PedeDadosHistorico()
+        Finally
+            t.Dispose()
+            CR77Lib.oErr.CRL_Caixa = anterior
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub AtualizaCargoSalario_grava_historico_e_salario_da_pessoa()
+        Dim h As CRHstSal80.CRHistoricoSalarial = Pessoa()
+        h.CR_aDataAlteracao = "01/12/2026"
+        h.CR_aCodMotivo = "02"
+        h.CR_AtualizaCargoSalario()
+        Assert.Equal(CRHstSal80.CR_OK, h.CR_oRetorno)
+
+        Dim sp As o76SalarioPessoa = SalarioAtual()
+        Assert.Equal("C2", sp.CodCargo)
+        Assert.Equal(2600.0, CDbl(sp.ValorSalario))
+        Assert.Equal(3, CInt(sp.NivelSalarial))
+
+        Dim l As New CRHstSal80.CRHistoricoSalarial With {.CR_iBDConexao = HSIS.BDConexao, .CR_aCodPessoa = PESSOA}
+        l.CR_MontaSet(CRHstSal80.crEnumHSSelectSet.crHSSTodas, CRHstSal80.crEnumHSModoSet.crHSNovoRegistro)
+        Assert.Equal(0, l.CR_oRetorno)
+        Assert.Equal("01/12/2026", l.CR_aDataAlteracao)
+        Assert.Equal("02", l.CR_aCodMotivo)
+        Assert.Equal("C2", l.CR_aHSCodCargo)
+        Assert.Equal(2600.0, l.CR_aHSValorSalario)
+        l.CR_LeProximo(CRHstSal80.crEnumHSSelectSet.crHSSTodas)
+        Assert.Equal(1, l.CR_oRetorno)
+    End Sub
+
+    <Fact>
+    Public Sub Historico_dispensado_muda_o_salario_sem_gravar_historico()
+        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES (?, ?, ?)", "HSTSALAR", "02", "Promoção")
+        Dim h As CRHstSal80.CRHistoricoSalarial = Pessoa()
+        h.CR_iPodeDispensar = True
+        Assert.Equal(CRHstSal80.crEnumHSTipoRetorno.crHSDispensaHistorico, PedeDados(h, "01/12/2026", True))
+        h.CR_AtualizaCargoSalario()
+        Assert.Equal(0, h.CR_oRetorno)
+        Assert.Equal(2600.0, CDbl(SalarioAtual().ValorSalario))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = ?", PESSOA)))
+    End Sub
+
+    <Fact>
+    Public Sub Data_anterior_ao_limite_e_recusada()
+        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES (?, ?, ?)", "HSTSALAR", "02", "Promoção")
+        Dim h As CRHstSal80.CRHistoricoSalarial = Pessoa()
+        h.CR_iDataLimite = "01/11/2026"
+        Avisos.Clear()
+        Assert.Equal(CRHstSal80.crHSCancela, PedeDados(h, "15/10/2026", False))
+        Assert.Equal("A data da alteração não pode ser anterior a 01/11/2026.", Avisos.Single())
+        Assert.Equal(CRHstSal80.crEnumHSTipoRetorno.crHSGeraHistorico, PedeDados(h, "15/11/2026", False))
+        Assert.Equal("15/11/2026", h.CR_aDataAlteracao)
+        Assert.Equal("02", h.CR_aCodMotivo)
+    End Sub
+
+    <Fact>
+    Public Sub Grupos_Imprime_mostra_a_pagina_do_relatorio_com_a_empresa()
+        Sessao("T41")
+        Dim f As New PelmeRa.f76Grupos
+        Try
+            f.Show()
+            Application.DoEvents()
+            CType(f.CRTBAR1.Controls(0), ToolStrip).Items("IMPRIME").PerformClick()
+            Dim imp As PelmeRa.f76GruposImprime = Application.OpenForms.OfType(Of PelmeRa.f76GruposImprime)().Single()
+            Assert.True(imp.Visible)
+            imp.optOpc(0).Value = True
+            CType(imp.CRTBAR1.Controls(0), ToolStrip).Items("IMPRIME").PerformClick()
+            Application.DoEvents()
+            Dim p As RelatoriosStandIn.FPreviaRelatorio = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().Single()
+            Try
+                Assert.Equal("Grupos de Atividades", p.Text)
+                Assert.Contains("rcgrat.rpt", p.txPagina.Text)
+                Assert.Contains("{CES_GRUPO_ATIVIDADE.CODEMPRESA} = 'T41'", p.txPagina.Text)
+            Finally
+                p.Close()
+                imp.Close()
+            End Try
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+End Class
