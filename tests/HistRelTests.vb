@@ -3,7 +3,7 @@ Imports CR77LibLogin
 ' Salary history (CRHstSal80, J19/J22) and reports (CRRelMgr80 and its engine stand-in, J11 print).
 Public Class HistRelTests
 
-    Private Const PESSOA As Integer = 990041
+    Private Const COD_PESSOA As Integer = 990041
     Private Shared ReadOnly Avisos As New List(Of String)
 
     Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
@@ -28,16 +28,16 @@ Public Class HistRelTests
     ' A person in position C1 earning 2000, and the position C2 of company T41.
     Private Shared Function Pessoa() As CRHstSal80.CRHistoricoSalarial
         Sessao("T41")
-        Executa("DELETE FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = ?", PESSOA)
-        Executa("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", PESSOA)
-        Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario, pffNroRegistro) VALUES (?, ?, ?, ?, ?)", PESSOA, "C1", 1, 2000.0, 7)
+        Executa("DELETE FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = ?", COD_PESSOA)
+        Executa("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", COD_PESSOA)
+        Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario, pffNroRegistro) VALUES (?, ?, ?, ?, ?)", COD_PESSOA, "C1", 1, 2000.0, 7)
         Executa("DELETE FROM CES_CARGO WHERE CodEmpresa = ? AND CodCargo = ?", "T41", "C2")
         Executa("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao) VALUES (?, ?, ?)", "T41", "C2", "Analista")
         Dim h As New CRHstSal80.CRHistoricoSalarial
         h.CR_iBDClasse = HSIS.BDClasse
         h.CR_iBDConexao = HSIS.BDConexao
         Assert.True(h.CR_Inicializa())
-        h.CR_aCodPessoa = PESSOA
+        h.CR_aCodPessoa = COD_PESSOA
         h.CR_aCodEmpresaCargo = "T41"
         h.CR_aHSCodCargo = "C2"
         h.CR_aHSDenominacao = "Analista"
@@ -52,7 +52,7 @@ Public Class HistRelTests
     Private Shared Function SalarioAtual() As o76SalarioPessoa
         Dim sp As New o76SalarioPessoa
         sp.BD = HSIS.BDConexao
-        sp.CodPessoa = PESSOA
+        sp.CodPessoa = COD_PESSOA
         sp.MontaSet("T41")
         Assert.Equal(0, CInt(sp.Retorno))
         Return sp
@@ -103,7 +103,7 @@ Public Class HistRelTests
         Assert.Equal(2600.0, CDbl(sp.ValorSalario))
         Assert.Equal(3, CInt(sp.NivelSalarial))
 
-        Dim l As New CRHstSal80.CRHistoricoSalarial With {.CR_iBDConexao = HSIS.BDConexao, .CR_aCodPessoa = PESSOA}
+        Dim l As New CRHstSal80.CRHistoricoSalarial With {.CR_iBDConexao = HSIS.BDConexao, .CR_aCodPessoa = COD_PESSOA}
         l.CR_MontaSet(CRHstSal80.crEnumHSSelectSet.crHSSTodas, CRHstSal80.crEnumHSModoSet.crHSNovoRegistro)
         Assert.Equal(0, l.CR_oRetorno)
         Assert.Equal("01/12/2026", l.CR_aDataAlteracao)
@@ -123,7 +123,7 @@ Public Class HistRelTests
         h.CR_AtualizaCargoSalario()
         Assert.Equal(0, h.CR_oRetorno)
         Assert.Equal(2600.0, CDbl(SalarioAtual().ValorSalario))
-        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = ?", PESSOA)))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = ?", COD_PESSOA)))
     End Sub
 
     <Fact>

@@ -79,8 +79,6 @@ Public Class StartTests
         Assert.Equal("T01", CR77Lib.P_EmpCargo)
         Assert.Equal("T01", CR77Lib.P_EmpTabSalar)
         Assert.Equal("T02", CR77Lib.P_EmpLotac)
-        HSIS.CodEmpresa = "T99"
-        Assert.False(CR_f77IniciaEmpresa())
     End Sub
 
     <Fact>

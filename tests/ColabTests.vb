@@ -1,0 +1,86 @@
+Imports CR77LibLogin
+
+' J35 Colaboradores por Faixa de Referência (f76ColabFaxSalImpNv): the print fills CES_FAIXAS_RTG.
+Public Class ColabTests
+
+    Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
+        CR77LibLogin.fConsulta(sSql, v)
+    End Sub
+
+    ' Company T35: class CL1 with levels 1000/2000/3000 on 220 h; person 990351 earns 2500,
+    ' person 990352 earns 900.
+    Private Shared Sub Dados()
+        Assert.True(CR_f77BuscaConfiguracao())
+        Assert.True(CR_f77AbreConexao(0))
+        HSIS.CodEmpresa = "T35"
+        CR77Lib.P_EmpCargo = "T35"
+        CR77Lib.P_EmpHorar = "T35"
+        CR77LibView.CR_s76SetMDI(New Form)
+        For Each t As String In {"CES_FAIXAS_RTG WHERE CodEmpresa", "CES_CLASSE_CARGO WHERE CodEmpresa", "CES_TABREF_HEADER WHERE CodEmpresa",
+                                 "CES_TABREF_VIGENCIA WHERE CodEmpresa", "CES_TABREF_NIVEL WHERE CodEmpresa", "RGL_HORARIO WHERE CodEmpresa",
+                                 "RGL_GRUPO_HORARIO WHERE CodEmpresa", "MATRICULA_EXTERNA WHERE mteCodEmpresa"}
+            Executa("DELETE FROM " & t & " = ?", "T35")
+        Next
+        Executa("INSERT INTO CES_CLASSE_CARGO (CodEmpresa, CodGrupo, CodClasse, CodCargo) VALUES ('T35', 'G1', 'CL1', 'CG1')")
+        Executa("INSERT INTO CES_TABREF_HEADER (CodEmpresa, CodGrupo, CodTabela, NroNiveisPorClasse) VALUES ('T35', 'G1', 'TB1', 3)")
+        Executa("INSERT INTO CES_TABREF_VIGENCIA (Ativa, CodEmpresa, CodGrupo, CodTabela, DataVigencia) VALUES (1, 'T35', 'G1', 'TB1', '2026-01-01')")
+        For n As Integer = 1 To 3
+            Executa("INSERT INTO CES_TABREF_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES ('T35', 'G1', 'TB1', '2026-01-01', 'CL1', ?, ?)", n, n * 1000.0)
+        Next
+        Executa("INSERT INTO RGL_HORARIO (CodEmpresa, CodGrupo, CodHorario) VALUES ('T35', 'GH1', '35')")
+        Executa("INSERT INTO RGL_GRUPO_HORARIO (ChMensal, CodEmpresa, CodGrupo) VALUES (220, 'T35', 'GH1')")
+        For Each p As Object() In {New Object() {990351, 2500.0}, New Object() {990352, 900.0}}
+            Executa("DELETE FROM PESSOA_FUNC WHERE pfuCodPessoa = ?", p(0))
+            Executa("DELETE FROM PESSOA_PESS WHERE pesCodPessoa = ?", p(0))
+            Executa("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", p(0))
+            Executa("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroFilial, mteCandidato, mteUltSituacao) VALUES ('T35', ?, 1, 0, '1')", p(0))
+            Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato, pfuTipoSalario) VALUES (?, '2020-01-01', '2')", p(0))
+            Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (?, '1')", p(0))
+            Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffCodHorario, pffValorSalario) VALUES (?, 'CG1', 35, ?)", p(0), p(1))
+        Next
+    End Sub
+
+    Private Shared Function Imprime(ByVal iTpRel As Short) As String
+        Dim f As New PelmeRa.f76ColabFaxSalImpNv
+        VBLibrary.VB6Methods.Load6(f)
+        f.mskCompet.Mask = "####\/##"
+        f.mskCompet.Text = "202612"
+        f.opTpRel(iTpRel).Value = True
+        Dim antes As Integer = Application.OpenForms.Count
+        GetType(PelmeRa.f76ColabFaxSalImpNv).GetMethod("sImprime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+        Dim previa As Form = Application.OpenForms.Cast(Of Form).OfType(Of RelatoriosStandIn.FPreviaRelatorio).LastOrDefault()
+        Imprime = If(previa Is Nothing, "", CType(previa, RelatoriosStandIn.FPreviaRelatorio).txPagina.Text)
+        If previa IsNot Nothing Then previa.Close()
+        f.Close()
+    End Function
+
+    Private Shared Function Faixa(ByVal lCodPessoa As Integer) As String
+        Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT NroNivel, EnqFaixa, ValorMinimo, ValorMaximo, RTG FROM CES_FAIXAS_RTG WHERE CodEmpresa = 'T35' AND CodPessoa = ?", lCodPessoa)
+        Faixa = If(rs.EOF, "", rs.Fields(0).Value & " " & rs.Fields(1).Value & " " & CDbl(rs.Fields(2).Value) & " " & CDbl(rs.Fields(3).Value) & " " & rs.Fields(4).Value)
+        rs.Close()
+    End Function
+
+    <Fact>
+    Public Sub Imprime_EnquadraCadaColaboradorNosNiveis()
+        Dados()
+        Dim sPagina As String = Imprime(0)
+        Assert.Equal("2 Dentro 2000 2999.99 125", Faixa(990351))
+        Assert.Equal("0 Abaixo 0 999.99 45", Faixa(990352))
+        Assert.Contains("rcfxrf", sPagina)
+        Assert.Contains("{CES_FAIXAS_RTG.EnqFaixa} = 'Dentro'", sPagina)
+    End Sub
+
+    ' RTG reports fit the salary to the table's RTG percentages of the middle level (2000).
+    <Fact>
+    Public Sub ImprimeRTG_EnquadraNosParametros()
+        Dados()
+        Executa("DELETE FROM CES_TABREF_PARAMETRO WHERE CodEmpresa = 'T35'")
+        For Each p As Object() In {New Object() {1, 80.0}, New Object() {2, 100.0}, New Object() {3, 120.0}}
+            Executa("INSERT INTO CES_TABREF_PARAMETRO (CodEmpresa, CodGrupo, CodTabela, nroParametro, Percentual) VALUES ('T35', 'G1', 'TB1', ?, ?)", p(0), p(1))
+        Next
+        Dim sPagina As String = Imprime(4)
+        Assert.Equal("4 Acima 2400.01 0 125", Faixa(990351))
+        Assert.Contains("rcsfrt", sPagina)
+    End Sub
+
+End Class
