@@ -110,13 +110,10 @@ CREATE TABLE IF NOT EXISTS CES_QL_VAGA (
   TipoPessoa VARCHAR(20)
 );
 
-CREATE TABLE IF NOT EXISTS CES_SALARIO_ALTPROG (
-  CodEmpresa VARCHAR(20),
-  CodPessoa INT,
-  CodServico VARCHAR(20),
-  Competencia INT,
-  Executado VARCHAR(20)
-);
+CREATE TABLE IF NOT EXISTS CES_SALARIO_ALTPROG (CodEmpresa VARCHAR(10), CodPessoa INT NOT NULL, Competencia INT NOT NULL, CodServico SMALLINT NOT NULL,
+  CodCargoAtual VARCHAR(15), CodGrupoAtual VARCHAR(10), CodClasseAtual VARCHAR(10), CodTabelaAtual VARCHAR(10), VigTabelaAtual DATE, NroNivelAtual SMALLINT, SalarioAtual DOUBLE,
+  CodCargoProposto VARCHAR(15), CodGrupoProposto VARCHAR(10), CodClasseProposta VARCHAR(10), CodTabelaProposta VARCHAR(10), VigTabelaProposta DATE, NroNivelProposto SMALLINT, SalarioProposto DOUBLE,
+  CodMotivo VARCHAR(10), FormaDoReajuste SMALLINT, PercOuValorReajuste DOUBLE, Executado SMALLINT DEFAULT 0, PRIMARY KEY (CodPessoa, Competencia, CodServico));
 
 CREATE TABLE IF NOT EXISTS CES_TABREF_HEADER (
   CodEmpresa VARCHAR(20) NOT NULL,
@@ -156,16 +153,7 @@ CREATE TABLE IF NOT EXISTS CES_TABREF_VIGENCIA (
   DataVigencia DATETIME
 );
 
-CREATE TABLE IF NOT EXISTS CES_TABSAL_HEADER (
-  Ativa SMALLINT,
-  BaseValor VARCHAR(20),
-  CodEmpresa VARCHAR(20) NOT NULL,
-  CodGrupo VARCHAR(20) NOT NULL,
-  CodSindicato VARCHAR(100),
-  CodTabela VARCHAR(20) NOT NULL,
-  Denominacao VARCHAR(100),
-  PRIMARY KEY (CodEmpresa, CodGrupo, CodTabela)
-);
+CREATE TABLE IF NOT EXISTS CES_TABSAL_HEADER (CodEmpresa VARCHAR(10) NOT NULL, CodGrupo VARCHAR(10) NOT NULL, CodTabela VARCHAR(10) NOT NULL, Denominacao VARCHAR(60), CodSindicato VARCHAR(10), BaseValor SMALLINT DEFAULT 0, NroNiveisPorClasse SMALLINT, PRIMARY KEY (CodEmpresa, CodGrupo, CodTabela));
 
 CREATE TABLE IF NOT EXISTS CES_TABSAL_NIVEL (
   Admissional SMALLINT,
@@ -179,13 +167,7 @@ CREATE TABLE IF NOT EXISTS CES_TABSAL_NIVEL (
   PRIMARY KEY (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel)
 );
 
-CREATE TABLE IF NOT EXISTS CES_TABSAL_VIGENCIA (
-  Ativa SMALLINT,
-  CodEmpresa VARCHAR(20),
-  CodGrupo VARCHAR(20),
-  CodTabela VARCHAR(20),
-  DataVigencia DATETIME
-);
+CREATE TABLE IF NOT EXISTS CES_TABSAL_VIGENCIA (CodEmpresa VARCHAR(10) NOT NULL, CodGrupo VARCHAR(10) NOT NULL, CodTabela VARCHAR(10) NOT NULL, DataVigencia DATE NOT NULL, Ativa SMALLINT DEFAULT 0, PRIMARY KEY (CodEmpresa, CodGrupo, CodTabela, DataVigencia));
 
 CREATE TABLE IF NOT EXISTS CES_TIPO_APROVADOR (
   CodEmpresa VARCHAR(20) NOT NULL,
@@ -198,28 +180,11 @@ CREATE TABLE IF NOT EXISTS CES_TIPO_APROVADOR (
   PRIMARY KEY (CodEmpresa, NroFilial, CodLotacao)
 );
 
-CREATE TABLE IF NOT EXISTS COMPOSICAO_CEDULA (
-  ccdCodIndicEconomico VARCHAR(20),
-  ccdTpClassif VARCHAR(20),
-  ccdValorFacial DECIMAL(15,2)
-);
+CREATE TABLE IF NOT EXISTS COMPOSICAO_CEDULA (ccdCodIndicEconomico VARCHAR(10) NOT NULL, ccdValorFacial DOUBLE NOT NULL, ccdTpClassif SMALLINT NOT NULL, PRIMARY KEY (ccdTpClassif, ccdCodIndicEconomico, ccdValorFacial));
 
-CREATE TABLE IF NOT EXISTS COMPOSICAO_CEDULA_INDIV (
-  cciCedula VARCHAR(20),
-  cciCodEmpresa VARCHAR(20),
-  cciCodLinha VARCHAR(20),
-  cciCodPessoa INT,
-  cciNroCedulas INT
-);
+CREATE TABLE IF NOT EXISTS COMPOSICAO_CEDULA_INDIV (cciCodEmpresa VARCHAR(10) NOT NULL, cciCodPessoa INT NOT NULL, cciCodLinha VARCHAR(10) NOT NULL, cciCedula DOUBLE NOT NULL, cciNroCedulas DOUBLE, PRIMARY KEY (cciCodEmpresa, cciCodPessoa, cciCodLinha, cciCedula));
 
-CREATE TABLE IF NOT EXISTS EML_CONTROLE_AVISO (
-  ecaCodPessoa INT,
-  ecaCodUsuario VARCHAR(20),
-  ecaDataHora DATETIME,
-  ecaSituacao SMALLINT,
-  ecaTextoMens VARCHAR(100),
-  ecaTipoAviso SMALLINT
-);
+CREATE TABLE IF NOT EXISTS EML_CONTROLE_AVISO (ecaId INT AUTO_INCREMENT PRIMARY KEY, ecaCodPessoa INT, ecaCodUsuario VARCHAR(30), ecaTipoAviso SMALLINT, ecaTextoMens TEXT, ecaSituacao SMALLINT DEFAULT 0, ecaDataHora DATETIME);
 
 CREATE TABLE IF NOT EXISTS ESTQ_VALE_TRANSP (
   evlCodEmpresa VARCHAR(20),
@@ -359,19 +324,7 @@ CREATE TABLE IF NOT EXISTS HIST_AQS_VL_TRANSP (
   havNroFilial SMALLINT
 );
 
-CREATE TABLE IF NOT EXISTS HIST_LOTACAO (
-  hltCodEmpresa VARCHAR(20),
-  hltCodlotacao VARCHAR(20),
-  hltCodPessoa INT,
-  hltDataDocumento DATETIME,
-  hltDataEntrada DATETIME,
-  hltNroDocumento INT,
-  hltNroFilial INT,
-  hltNroMatrExterno INT,
-  hltNroRegistro INT,
-  hltObservacaoDocumento VARCHAR(100),
-  hltTipoDocumento SMALLINT
-);
+CREATE TABLE IF NOT EXISTS HIST_LOTACAO (hltCodEmpresa VARCHAR(10), hltCodPessoa INT NOT NULL, hltCodLotacao VARCHAR(20), hltNroFilial SMALLINT, hltNroRegistro INT, hltNroMatrExterno INT, hltDataEntrada DATE NOT NULL, hltTipoDocumento VARCHAR(10), hltNroDocumento VARCHAR(30), hltDataDocumento DATE, hltObservacaoDocumento VARCHAR(250), PRIMARY KEY (hltCodPessoa, hltDataEntrada));
 
 CREATE TABLE IF NOT EXISTS HIST_SALARIO_COMPL (
   hscCodPessoa INT NOT NULL,
@@ -461,29 +414,9 @@ CREATE TABLE IF NOT EXISTS MOVIMENTO (
   movValor DECIMAL(15,2)
 );
 
-CREATE TABLE IF NOT EXISTS MOVIMENTO_LOTE (
-  mltCodEmpresa VARCHAR(20),
-  mltCodLote VARCHAR(20),
-  mltDataCompetencia DATETIME,
-  mltDenomLote VARCHAR(20),
-  mltDtFimVigencia DATETIME,
-  mltDtInicVigencia DATETIME,
-  mltQtdeLancamento INT,
-  mltTipoFolha SMALLINT,
-  mltTipoFolhaSecund SMALLINT,
-  mltTotalLote VARCHAR(20)
-);
+CREATE TABLE IF NOT EXISTS MOVIMENTO_LOTE (mltCodEmpresa VARCHAR(10) NOT NULL, mltCodLote VARCHAR(10) NOT NULL, mltDenomLote VARCHAR(60), mltDataCompetencia INT, mltDtInicVigencia DATE, mltDtFimVigencia DATE, mltTipoFolha SMALLINT, mltTipoFolhaSecund SMALLINT, mltQtdeLancamento INT, mltTotalLote DOUBLE, PRIMARY KEY (mltCodEmpresa, mltCodLote));
 
-CREATE TABLE IF NOT EXISTS PARAMETRO_CALCULO (
-  pclCaracFolha VARCHAR(20),
-  pclCodEmpresa VARCHAR(20),
-  pclCodFolha VARCHAR(20),
-  pclDataCompetencia DATETIME,
-  pclDtFimVigencia DATETIME,
-  pclDtInicVigencia DATETIME,
-  pclReserva VARCHAR(20),
-  pclValidFolha VARCHAR(20)
-);
+CREATE TABLE IF NOT EXISTS PARAMETRO_CALCULO (pclCodEmpresa VARCHAR(10) NOT NULL, pclCodFolha SMALLINT NOT NULL, pclCaracFolha SMALLINT, pclDataCompetencia INT NOT NULL, pclDtInicVigencia DATE, pclDtFimVigencia DATE, pclValidFolha SMALLINT DEFAULT 0, pclReserva VARCHAR(20), PRIMARY KEY (pclCodEmpresa, pclDataCompetencia, pclCodFolha));
 
 CREATE TABLE IF NOT EXISTS PARAMETRO_INSTALACAO (
   parInsConteudoParam VARCHAR(100),
@@ -552,11 +485,7 @@ CREATE TABLE IF NOT EXISTS PROJETO_TIME (
   Habilitado SMALLINT
 );
 
-CREATE TABLE IF NOT EXISTS RELATORIO_ESPECIAL (
-  rlsArquivo VARCHAR(255),
-  rlsNroModulo INT,
-  rlsTitulo VARCHAR(100)
-);
+CREATE TABLE IF NOT EXISTS RELATORIO_ESPECIAL (rlsNroModulo SMALLINT NOT NULL, rlsCodRelatorio VARCHAR(10) NOT NULL, rlsTitulo VARCHAR(80), rlsArquivo VARCHAR(60), PRIMARY KEY (rlsNroModulo, rlsCodRelatorio));
 
 CREATE TABLE IF NOT EXISTS RESUMO_SALARIAL (
   crsCodEmpresa VARCHAR(20) NOT NULL,

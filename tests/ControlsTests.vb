@@ -29,8 +29,11 @@ Public Class ControlsTests
     Private Shared Sub ComDialogo(ByVal fAge As Func(Of Form, Boolean), ByVal acao As Action)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Modal AndAlso fAge(f) Then t.Stop() : Exit For
+                               ' A message box is not listed in OpenForms; it is the active window.
+                               Dim aFormas As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
+                               If Form.ActiveForm IsNot Nothing Then aFormas.Insert(0, Form.ActiveForm)
+                               For Each f As Form In aFormas
+                                   If fAge(f) Then t.Stop() : Exit For
                                Next
                            End Sub
         t.Start()
@@ -44,7 +47,8 @@ Public Class ControlsTests
 
     Private Shared Function Responde(ByVal f As Form, ByVal sTexto As String) As Boolean
         For Each b As Button In f.Controls.OfType(Of Button)()
-            If b.Text.Replace("&", "") = sTexto OrElse (sTexto = "Sim" AndAlso b.DialogResult = DialogResult.Yes) Then
+            Dim sBotao As String = b.Text.Replace("&", "")
+            If sBotao = sTexto OrElse (sTexto = "Sim" AndAlso (sBotao = "Yes" OrElse b.DialogResult = DialogResult.Yes)) Then
                 b.PerformClick()
                 Return True
             End If
@@ -105,12 +109,16 @@ Public Class ControlsTests
         Try
             f.Show()
             Application.DoEvents()
+            ' The position is picked while including a class-position link.
+            Botao(f.CRTBAR1, "INCLUI").PerformClick()
+            Assert.True(f.cmdPlist.Enabled)
             ComDialogo(Function(d)
                            Dim pl = TryCast(d, CRPLst80.fPickList)
                            If pl Is Nothing Then Return False
                            For Each it As ListViewItem In pl.lvLista.Items
                                aListados.Add(it.Text)
                            Next
+                           pl.opAlfa.Checked = True
                            pl.txLocaliza.Text = "Ger"
                            pl.cmdOK.PerformClick()
                            Return True
