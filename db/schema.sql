@@ -102,6 +102,7 @@ CREATE TABLE IF NOT EXISTS CES_QL_VAGA (
   CodEmpresa VARCHAR(20),
   CodLotacao VARCHAR(20),
   CodPessoaOcupante INT,
+  DataCriacao DATETIME,
   DataOcupacao DATETIME,
   Desabilitada SMALLINT,
   NroFilial SMALLINT,
@@ -860,3 +861,16 @@ CREATE TABLE IF NOT EXISTS CR_MENSAGEM (
 
 -- added by colab: o76FaixasRTGNv.Salva writes CES_FAIXAS_RTG.RTG
 ALTER TABLE CES_FAIXAS_RTG ADD COLUMN IF NOT EXISTS RTG DOUBLE;
+
+-- added by cadastros
+-- Job Id description: the screen takes up to 1490 characters, kept in six columns of 250.
+ALTER TABLE CES_JOBID MODIFY Descricao1 VARCHAR(250), MODIFY Descricao2 VARCHAR(250), MODIFY Descricao3 VARCHAR(250),
+  MODIFY Descricao4 VARCHAR(250), MODIFY Descricao5 VARCHAR(250), MODIFY Descricao6 VARCHAR(250);
+-- Positions: the columns the position screen reads and writes through o76CadCargos.
+ALTER TABLE CES_CARGO ADD COLUMN IF NOT EXISTS DenomEstrangeira VARCHAR(100), ADD COLUMN IF NOT EXISTS CodCBO VARCHAR(20),
+  ADD COLUMN IF NOT EXISTS CodCBO2002 VARCHAR(20), ADD COLUMN IF NOT EXISTS MenorAprendiz SMALLINT,
+  ADD COLUMN IF NOT EXISTS ElegivelFuncConf SMALLINT;
+
+-- added by rel
+-- Competences are yyyymm numbers: the reports and the salary summary compare fihDataCompet = 202612.
+ALTER TABLE FICHAFINANC_HEADER MODIFY fihDataCompet INT;

@@ -129,10 +129,11 @@ Namespace Global.CR77Lib
         ' A month "MM/AAAA" (or the typed digits "MMAAAA"): crValCompetenciaOk or CpCompetenciaErrada.
         Public Function CR_fValidaCompetencia(ByVal pCompetencia As Object) As CRLib80.crEnumValCompetencia
             Dim s As String = Trim(pCompetencia & "")
-            Dim m As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(s, "^(\d{1,2})/(\d{4})$|^(\d{2})(\d{4})$")
+            ' year first, as the callers' masks "####/##" (or their digits) give it
+            Dim m As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(s, "^(\d{4})/?(\d{2})$")
             If m.Success Then
-                Dim mes As Integer = CInt(m.Groups(1).Value & m.Groups(3).Value)
-                Dim ano As Integer = CInt(m.Groups(2).Value & m.Groups(4).Value)
+                Dim mes As Integer = CInt(m.Groups(2).Value)
+                Dim ano As Integer = CInt(m.Groups(1).Value)
                 If mes >= 1 AndAlso mes <= 12 AndAlso ano >= 1900 Then Return CRLib80.crEnumValCompetencia.crValCompetenciaOk
             End If
             Return CRLib80.crEnumValCompetencia.CpCompetenciaErrada
@@ -158,7 +159,7 @@ Namespace Global.CR77Lib
         ' pValor cut (not rounded) to pDecimais places.
         Public Function CR_fTrunca(ByVal pValor As Object, ByVal pDecimais As Integer) As Double
             Dim f As Decimal = CDec(Math.Pow(10, pDecimais))
-            Return CDbl(Decimal.Truncate(CDec(Val(pValor & "")) * f) / f)
+            Return CDbl(Decimal.Truncate(CDec(Val(CR_DesformatVlr(pValor))) * f) / f)
         End Function
 
     End Module

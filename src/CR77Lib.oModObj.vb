@@ -334,13 +334,13 @@ Namespace Global.CR77Lib
             End While
         End Sub
 
-        ' Person-type codes into a combo; pModo 5 starts with "TODOS".
+        ' Person types ("code-name") into a combo; pModo 5 starts with "TODOS".
         Public Sub CR_sCarregaTpPess(ByVal pCombo As Object, ByVal pModo As Integer)
             pCombo.Clear()
             If pModo = 5 Then pCombo.AddItem("TODOS")
-            Dim rs As ADODB.Recordset = CRL_Consulta("SELECT tppCodTipoPessoa FROM TIPO_PESSOA ORDER BY tppCodTipoPessoa")
+            Dim rs As ADODB.Recordset = CRL_Consulta("SELECT tppCodTipoPessoa, tppDenominacao FROM TIPO_PESSOA ORDER BY tppCodTipoPessoa")
             While Not rs.EOF
-                pCombo.AddItem(Texto(rs.Fields("tppCodTipoPessoa").Value))
+                pCombo.AddItem(Texto(rs.Fields("tppCodTipoPessoa").Value) & "-" & Texto(rs.Fields("tppDenominacao").Value))
                 rs.MoveNext()
             End While
         End Sub
@@ -364,7 +364,8 @@ Namespace Global.CR77Lib
             pLista.Clear()
             Dim rs As ADODB.Recordset = CRL_Consulta("SELECT tpfCodFolha, tpfDenominacao FROM TIPO_FOLHA WHERE tpfCodEmpresa = ? ORDER BY tpfCodFolha", P_EmpTpFolha & "")
             While Not rs.EOF
-                pLista.AddItem(Texto(rs.Fields("tpfCodFolha").Value) & " - " & Texto(rs.Fields("tpfDenominacao").Value))
+                ' type and secondary type as "tt-ss": the caller reads them back from columns 1-2 and 4-5
+                pLista.AddItem(Left(Texto(rs.Fields("tpfCodFolha").Value), 2) & "-" & Mid(Texto(rs.Fields("tpfCodFolha").Value), 3) & " - " & Texto(rs.Fields("tpfDenominacao").Value))
                 rs.MoveNext()
             End While
         End Sub

@@ -65,6 +65,11 @@ Namespace Global.CR77LibLogin
                         Throw New Exception("Chave """ & sChave & """ não informada.")
                     End If
                 Next
+                ' Dates and numbers turn to text as on the pt-BR machines the program was written for.
+                If fConfig("Cultura") <> "" Then
+                    Globalization.CultureInfo.DefaultThreadCurrentCulture = Globalization.CultureInfo.GetCultureInfo(fConfig("Cultura"))
+                    Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
+                End If
                 Return True
             Catch ex As Exception
                 VBLibrary.VB6Methods.MsgBox6("Configuração não encontrada ou inválida (" & sArq & "): " & ex.Message, MsgBoxStyle.Critical, "Configuração")

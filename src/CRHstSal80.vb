@@ -230,12 +230,12 @@ Erro:
         End Sub
 
         ' Applies a change of position/salary: the history row (unless the dialog dispensed it) and
-        ' the person's current position, class, level, table (and its date) and salary.
+        ' the person's current position, class, level, activity group, table date and salary.
         Public Sub CR_AtualizaCargoSalario()
             On Error GoTo Erro
             If Not mDispensado Then sGravaHistSal()
             fExecuta("UPDATE PESSOA_FIS_FUNC SET pffCodCargo = ?, pffCodClasse = ?, pffNivelSalarial = ?, pffCodTabSalarial = ?, pffDtVigTabSal = ?, pffValorSalario = ? WHERE pffCodPessoa = ?",
-                     CR_aHSCodCargo, CR_aHSCodClasse, CInt(CR_aHSNroNivel), CR_aHSCodTabela, fData(CR_aHSDataVigencia), CR_aHSValorSalario, CR_aCodPessoa)
+                     CR_aHSCodCargo, CR_aHSCodClasse, CInt(CR_aHSNroNivel), CR_aHSCodGrupo, fData(CR_aHSDataVigencia), CR_aHSValorSalario, CR_aCodPessoa)
             CR_oRetorno = 0
             Exit Sub
 Erro:

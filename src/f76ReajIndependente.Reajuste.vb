@@ -29,6 +29,8 @@ Partial Friend Class f76ReajIndependente
         Dim dRj As Object
 
         sTitulo = IIf(pDissidio, "Dissídio", "Reajuste Normal")
+        C_CodIdentReaj = txCdIdent.Text
+        C_Descricao = txDescr.Text
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 
         With oRI

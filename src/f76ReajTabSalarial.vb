@@ -492,7 +492,7 @@ Trata_Erro:
         Dim fPercent As Single
         Dim iNivelSal As Short
 
-        Dim iCodCargo As Short
+        Dim iCodCargo As String
 
         Dim lValAtu As Double
 
@@ -741,7 +741,7 @@ Trata_Erro:
         Dim fPercent As Single
         Dim iNivelSal As Short
 
-        Dim iCodCargo As Short
+        Dim iCodCargo As String
 
         Dim lValAtu As Double
 

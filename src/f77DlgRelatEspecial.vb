@@ -29,6 +29,7 @@ Friend Class f77DlgRelatEspecial
 		Try
 			Dim Report1 As New CRRelMgr80.CRGerenciadorRelatorios
 			CR77LibRelats.CR_s77SetRPreviewDim(Report1, lstRelat.Text)
+			Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
 			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
 			Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno(sArquivos(lstRelat.ListIndex), False, 0)
 			If Report1.Action(1) = False Then

@@ -36,7 +36,7 @@ Public Class ColabTests
             Executa("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroFilial, mteCandidato, mteUltSituacao) VALUES ('T35', ?, 1, 0, '1')", p(0))
             Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato, pfuTipoSalario) VALUES (?, '2020-01-01', '2')", p(0))
             Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (?, '1')", p(0))
-            Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffCodHorario, pffValorSalario) VALUES (?, 'CG1', 35, ?)", p(0), p(1))
+            Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffCodHorario, pffValorSalario, pffCodTabSalarial) VALUES (?, 'CG1', 35, ?, 'G1')", p(0), p(1))
         Next
     End Sub
 
@@ -56,7 +56,7 @@ Public Class ColabTests
 
     Private Shared Function Faixa(ByVal lCodPessoa As Integer) As String
         Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT NroNivel, EnqFaixa, ValorMinimo, ValorMaximo, RTG FROM CES_FAIXAS_RTG WHERE CodEmpresa = 'T35' AND CodPessoa = ?", lCodPessoa)
-        Faixa = If(rs.EOF, "", rs.Fields(0).Value & " " & rs.Fields(1).Value & " " & CDbl(rs.Fields(2).Value) & " " & CDbl(rs.Fields(3).Value) & " " & rs.Fields(4).Value)
+        Faixa = If(rs.EOF, "", rs.Fields(0).Value & " " & rs.Fields(1).Value & " " & CDbl(rs.Fields(2).Value).ToString(Globalization.CultureInfo.InvariantCulture) & " " & CDbl(rs.Fields(3).Value).ToString(Globalization.CultureInfo.InvariantCulture) & " " & rs.Fields(4).Value)
         rs.Close()
     End Function
 

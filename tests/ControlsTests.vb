@@ -90,7 +90,13 @@ Public Class ControlsTests
             Assert.Equal("GT9", f.grGrade.Text)
             GetType(PelmeRa.f76Grupos).GetMethod("grGrade_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
             Assert.True(f.CRTBAR1.CR_BotaoAtivo(CRToolBar80.crEnumTBBotoes.EXCLUI))
-            ComDialogo(Function(d) Responde(d, "Sim"), Sub() Botao(f.CRTBAR1, "EXCLUI").PerformClick())
+            Dim anterior = CR77Lib.oErr.CRL_Caixa
+            CR77Lib.oErr.CRL_Caixa = Function(t As String, e As MsgBoxStyle, c As String) MsgBoxResult.Yes
+            Try
+                Botao(f.CRTBAR1, "EXCLUI").PerformClick()
+            Finally
+                CR77Lib.oErr.CRL_Caixa = anterior
+            End Try
             Assert.Null(Valor("SELECT Denominacao FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa = ? AND CodGrupo = ?", "T01", "GT9"))
         Finally
             f.Dispose()

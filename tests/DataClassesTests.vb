@@ -43,6 +43,7 @@ Public Class DataClassesTests
         Assert.Equal({"2026-07-01"}, ativas.ToArray())
         cn.Execute("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES ('TD','G1','T1','2026-07-01','A',1,1500.5),('TD','G1','T1','2026-07-01','A',2,1800)")
         Dim cb As New VBLibrary.VB6ComboBox
+        o.DataVigencia = "01/07/2026"
         o.CarregaNiveis(cb, "A")
         Assert.Equal(0S, o.Retorno)
         Assert.Equal(3, cb.ListCount)

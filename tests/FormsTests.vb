@@ -59,7 +59,6 @@ Public Class FormsTests
                 Try
                     f = CType(Activator.CreateInstance(tipo), Form)
                     f.Show()
-                    Application.DoEvents()
                 Catch ex As Exception
                     falhas.Add(tipo.Name & ": " & If(ex.InnerException, ex).Message)
                 Finally

@@ -20,7 +20,7 @@ Namespace Global.VBLibrary
     Friend Module VB6Lists
         Public Function AddItem(ByVal items As IList, ByVal item As Object, ByVal index As Object) As Integer
             Dim e As New VB6ListItem(CStr(item), 0)
-            If index Is Nothing OrElse TypeOf index Is System.Reflection.Missing Then Return items.Add(e)
+            If index Is Nothing OrElse TypeOf index Is System.Reflection.Missing OrElse CInt(index) < 0 Then Return items.Add(e)
             items.Insert(CInt(index), e)
             Return CInt(index)
         End Function

@@ -161,11 +161,19 @@ Namespace Global.VBLibrary
             If Modal = 1 Then
                 If Me.Visible Then Me.Visible = False
                 Me.MdiParent = Nothing
+                ' Mono disables a dialog whose Load ran before it is shown; it is the one window the user may use
+                Dim reativa As EventHandler = Nothing
+                reativa = Sub()
+                              RemoveHandler Me.EnabledChanged, reativa
+                              Me.Enabled = True
+                          End Sub
+                AddHandler Me.EnabledChanged, reativa
                 If OwnerForm IsNot Nothing AndAlso TypeOf OwnerForm Is IWin32Window Then
                     Me.ShowDialog(CType(OwnerForm, IWin32Window))
                 Else
                     Me.ShowDialog()
                 End If
+                RemoveHandler Me.EnabledChanged, reativa
                 If m_Unloaded AndAlso Not Me.IsDisposed Then Me.Dispose()
             Else
                 If m_MDIChild AndAlso Me.MdiParent Is Nothing AndAlso VB6MdiForm.Current IsNot Nothing AndAlso Not VB6MdiForm.Current.IsDisposed Then

@@ -34,7 +34,11 @@ Namespace Global.VBLibrary
             End If
         End Sub
 
+        ' Where set, answers the message boxes instead of the user (an unattended run).
+        Public MsgBoxHandler As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult)
+
         Public Function MsgBox6(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional ByVal Title As Object = Nothing) As MsgBoxResult
+            If MsgBoxHandler IsNot Nothing Then Return MsgBoxHandler(Prompt, Buttons, Title)
             Return Interaction.MsgBox(Prompt, Buttons, Title)
         End Function
 
@@ -75,6 +79,8 @@ Namespace Global.VBLibrary
 
         Public Function Len6(ByVal value As Object) As Integer
             If value Is Nothing OrElse TypeOf value Is DBNull Then Return 0
+            ' a user-defined type (VB6 Len of a record): its size in bytes
+            If value.GetType().IsValueType AndAlso Not value.GetType().IsPrimitive AndAlso Not value.GetType().Namespace = "System" Then Return Runtime.InteropServices.Marshal.SizeOf(value)
             Return CStr(value).Length
         End Function
 

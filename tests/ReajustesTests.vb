@@ -1,0 +1,394 @@
+Imports CR77LibLogin
+
+' Reajustes (J24-J27): the screens of Salários > Reajustes opened from the main window's menu.
+Public Class ReajustesTests
+
+    Private Shared ReadOnly Avisos As New List(Of String)
+    Private Shared Escolha As String = ""
+    Private Shared CaixaAnterior As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult)
+    ' What the user does in a screen's own modal dialog (rounding, band table).
+    Private Shared NoDialogo As Action(Of Form)
+
+    Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
+        CR77LibLogin.fConsulta(sSql, v)
+    End Sub
+
+    Private Shared Function Valor(ByVal sSql As String, ByVal ParamArray v() As Object) As Object
+        Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta(sSql, v)
+        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        rs.Close()
+    End Function
+
+    ' Behind the licence check: settings, connection, company C01 and a user, login, boot-up, the
+    ' main window with C01 picked.
+    Private Shared Function AbreMDI() As PelmeRa.MDICSB
+        Assert.True(CR_f77BuscaConfiguracao())
+        Assert.True(CR_f77AbreConexao(0))
+        Executa("REPLACE INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES (?, ?)", "C01", "Empresa Reajuste")
+        Executa("REPLACE INTO CR_USUARIO (usrCodigo, usrNome, usrNivel, usrNomeNivel, usrPrivilegioNivel) VALUES (?, ?, ?, ?, ?)",
+                "REAJ", "REAJ", 0, "Nivel 0", "")
+        Executa("REPLACE INTO CR_USUARIO_EMPRESA (usrCodigo, empCodigo) VALUES (?, ?)", "REAJ", "C01")
+        HConexLoginAtivo.UserID = "REAJ"
+        HConexLoginAtivo.UsrNivel = 0
+        HSIS.NroModulo = 3
+        Assert.True(CR_f77Login(False, False, ""))
+        Assert.True(CR_f77BootUp())
+        Dim f As New PelmeRa.MDICSB
+        VBLibrary.VB6Methods.Load6(f)
+        For i As Integer = 0 To f.cbEmpresa.Items.Count - 1
+            If CStr(f.cbEmpresa.Items(i)) = "C01 - Empresa Reajuste" Then f.cbEmpresa.SelectedIndex = i
+        Next
+        If HSIS.CodEmpresa <> "C01" Then
+            GetType(PelmeRa.MDICSB).GetMethod("cbEmpresa_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+        End If
+        Assert.Equal("C01", HSIS.CodEmpresa)
+        Return f
+    End Function
+
+    ' Opens Reajustes > item pIndex as the menu click does and returns the screen shown.
+    Private Shared Function AbreTela(Of T As Form)(ByVal mdi As PelmeRa.MDICSB, ByVal pIndex As Short) As T
+        GetType(PelmeRa.MDICSB).GetMethod("mnuReajOpc_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mdi, New Object() {pIndex})
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T)().Single()
+    End Function
+
+    ' Answers every message (catalogued ones and message boxes) with pResposta, noting the texts;
+    ' fills the history prompt (its date, reason 02) and picks the row starting with Escolha in a
+    ' pick list.
+    Private Shared Function Responde(ByVal pResposta As MsgBoxResult) As Timer
+        Avisos.Clear()
+        CR77Lib.oErr.CRL_Caixa = Function(sTexto As String, e As MsgBoxStyle, sTitulo As String)
+                                     Avisos.Add(sTexto)
+                                     Return pResposta
+                                 End Function
+        CaixaAnterior = VBLibrary.VB6Methods.MsgBoxHandler
+        VBLibrary.VB6Methods.MsgBoxHandler = Function(p As Object, b As MsgBoxStyle, c As Object)
+                                                 Avisos.Add(CStr(p))
+                                                 Return If((b And MsgBoxStyle.YesNo) = MsgBoxStyle.YesNo, pResposta, MsgBoxResult.Ok)
+                                             End Function
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If TypeOf f Is CRHstSal80.fDadosHistorico Then
+                                       f.Controls.OfType(Of TextBox)().ToList()(1).Text = "02"
+                                       CType(f.AcceptButton, Button).PerformClick()
+                                   ElseIf (TypeOf f Is PelmeRa.f76Arredondamento OrElse TypeOf f Is PelmeRa.f76SelecaoTabFaixa) AndAlso f.Visible AndAlso NoDialogo IsNot Nothing Then
+                                       Dim a As Action(Of Form) = NoDialogo
+                                       NoDialogo = Nothing
+                                       Try
+                                           a(f)
+                                       Catch ex As Exception
+                                           Avisos.Add(ex.ToString())
+                                           f.Close()
+                                       End Try
+                                   ElseIf TypeOf f Is CRPLst80.fPickList Then
+                                       Dim pl As CRPLst80.fPickList = CType(f, CRPLst80.fPickList)
+                                       pl.txLocaliza.Text = Escolha
+                                       pl.cmdOK.PerformClick()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    Private Shared Sub Fecha(ByVal t As Timer, ByVal ParamArray forms() As Form)
+        t.Dispose()
+        CR77Lib.oErr.CRL_Caixa = Function(x As String, e As MsgBoxStyle, c As String) CType(VBLibrary.VB6Methods.MsgBox6(x, e, c), MsgBoxResult)
+        VBLibrary.VB6Methods.MsgBoxHandler = CaixaAnterior
+        For Each f As Form In forms
+            If f IsNot Nothing Then f.Dispose()
+        Next
+    End Sub
+
+    ' J27: bonus table GA of 01/01/2026 raised by 1,10 into GB of 01/12/2026; raising again asks
+    ' before overwriting and a "No" leaves the table as it was.
+    <Fact>
+    Public Sub J27_Gratificacoes_reajusta_tabela_em_nova_tabela()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Executa("DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = ?", "C01")
+        Executa("DELETE FROM GRATIF_VALOR WHERE gvlCodEmpresa = ?", "C01")
+        Executa("INSERT INTO GRATIFICACAO (gtfCodEmpresa, gtfCodTabela, gtfDataVigencia, gtfDenominacao) VALUES (?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "Funções")
+        Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES (?, ?, ?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "G1", "Chefia", 200.0)
+        Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES (?, ?, ?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "G2", "Supervisão", 333.33)
+        Dim t As Timer = Responde(MsgBoxResult.No)
+        Dim f As PelmeRa.f76TabGratificacaoReajuste = Nothing
+        Try
+            f = AbreTela(Of PelmeRa.f76TabGratificacaoReajuste)(mdi, 3)
+            f.txTabela.Text = "GA"
+            f.txVigTab.Text = "01/01/2026"
+            f.txCTabDest.Text = "GB"
+            f.txNTabDest.Text = "Funções 2026"
+            f.txDtVigTbDest.Text = "01/12/2026"
+            f.txPercent.Text = (1.1).ToString()
+            f.cmdReajusta.PerformClick()
+            Assert.Equal("Funções 2026", Valor("SELECT gtfDenominacao FROM GRATIFICACAO WHERE gtfCodEmpresa = ? AND gtfCodTabela = ? AND gtfDataVigencia = ?", "C01", "GB", #12/1/2026#))
+            Assert.Equal(220.0, CDbl(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa = ? AND gvlCodTabela = ? AND gvlCodGratificacao = ?", "C01", "GB", "G1")))
+            Assert.Equal(366.66, CDbl(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa = ? AND gvlCodTabela = ? AND gvlCodGratificacao = ?", "C01", "GB", "G2")))
+
+            f.txPercent.Text = "2"
+            Avisos.Clear()
+            f.cmdReajusta.PerformClick()
+            Assert.Single(Avisos)
+            Assert.Equal(220.0, CDbl(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa = ? AND gvlCodTabela = ? AND gvlCodGratificacao = ?", "C01", "GB", "G1")))
+        Finally
+            Fecha(t, f, mdi)
+        End Try
+    End Sub
+
+    ' J26: reference table R1 (group GR) picked in the list, raised by 1,10 into R2 of 01/12/2026;
+    ' Efetiva makes R2's date the group's active one.
+    <Fact>
+    Public Sub J26_TabelaReferencia_reajusta_e_efetiva()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        For Each sTab As String In {"CES_TABREF_HEADER", "CES_TABREF_VIGENCIA", "CES_TABREF_NIVEL"}
+            Executa("DELETE FROM " & sTab & " WHERE CodEmpresa = ?", "C01")
+        Next
+        Executa("INSERT INTO CES_TABREF_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao, NroNiveisPorClasse) VALUES (?, ?, ?, ?, ?)", "C01", "GR", "R1", "Referência", 2)
+        Executa("INSERT INTO CES_TABREF_VIGENCIA (CodEmpresa, CodGrupo, CodTabela, DataVigencia, Ativa) VALUES (?, ?, ?, ?, ?)", "C01", "GR", "R1", #1/1/2026#, 1)
+        Executa("INSERT INTO CES_TABREF_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GR", "R1", #1/1/2026#, "A", 1, 1000.0)
+        Executa("INSERT INTO CES_TABREF_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GR", "R1", #1/1/2026#, "A", 2, 1500.0)
+        Dim t As Timer = Responde(MsgBoxResult.Yes)
+        Dim f As PelmeRa.f76ReajTabReferencia = Nothing
+        Try
+            f = AbreTela(Of PelmeRa.f76ReajTabReferencia)(mdi, 2)
+            Escolha = "GR"
+            f.cmdPList(0).PerformClick()
+            Assert.Equal("R1", f.txTabela.Text)
+            Assert.Equal("01/01/2026", f.txVigTab.Text)
+            f.txCTabDest.Text = "R2"
+            f.txNTabDest.Text = "Referência 2026"
+            f.txDtVigTbDest.Text = "01/12/2026"
+            f.txPercent.Text = (1.1).ToString()
+            f.cmdReajusta.PerformClick()
+            Assert.True(f.cmdEfetiva.Enabled, String.Join("|", Avisos))
+            Assert.Equal(1100.0, CDbl(Valor("SELECT ValorNivel FROM CES_TABREF_NIVEL WHERE CodEmpresa = ? AND CodTabela = ? AND NroNivel = ?", "C01", "R2", 1)))
+            Assert.Equal(1650.0, CDbl(Valor("SELECT ValorNivel FROM CES_TABREF_NIVEL WHERE CodEmpresa = ? AND CodTabela = ? AND NroNivel = ?", "C01", "R2", 2)))
+
+            f.cmdEfetiva.PerformClick()
+            Assert.True(1 = CInt(Valor("SELECT Ativa FROM CES_TABREF_VIGENCIA WHERE CodEmpresa = ? AND CodTabela = ? AND DataVigencia = ?", "C01", "R2", #12/1/2026#)), String.Join("|", Avisos))
+            Assert.Equal(0, CInt(Valor("SELECT Ativa FROM CES_TABREF_VIGENCIA WHERE CodEmpresa = ? AND CodTabela = ?", "C01", "R1")))
+        Finally
+            Fecha(t, f, mdi)
+        End Try
+    End Sub
+
+    ' People of company C01 with independent salaries (level 0): codes 770301.. earning the given values.
+    Private Shared Sub Pessoas(ByVal ParamArray aSalarios() As Double)
+        Executa("DELETE FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ?", "C01")
+        Executa("DELETE FROM CES_LOG_REAJUSTE_HEADER WHERE CodEmpresa = ?", "C01")
+        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES (?, ?, ?)", "HSTSALAR", "02", "Reajuste")
+        For i As Integer = 0 To 4
+            Dim iCod As Integer = 770301 + i
+            Executa("DELETE FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = ?", iCod)
+            For Each sTab As String In {"MATRICULA_EXTERNA WHERE mteCodPessoa", "PESSOA_FIS_FUNC WHERE pffCodPessoa", "PESSOA_FUNC WHERE pfuCodPessoa", "PESSOA_PESS WHERE pesCodPessoa"}
+                Executa("DELETE FROM " & sTab & " = ?", iCod)
+            Next
+            If i > aSalarios.Length - 1 Then Continue For
+            Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteCandidato, mteUltSituacao) VALUES (?, ?, ?, ?, ?, ?)", iCod, "C01", 1, CStr(301 + i), 0, "1")
+            Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario, pffNroRegistro) VALUES (?, ?, ?, ?, ?)", iCod, "CG", 0, aSalarios(i), 301 + i)
+            Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato, pfuTipoSalario) VALUES (?, ?, ?)", iCod, #1/1/2020#, "M")
+            Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesMatrExterna, pesNroFilial, pesNomeExtenso, pesTipoPessoa) VALUES (?, ?, ?, ?, ?)", iCod, CStr(301 + i), 1, "Pessoa " & (301 + i), "1")
+        Next
+    End Sub
+
+    Private Shared Function Salario(ByVal iCod As Integer) As Double
+        Return CDbl(Valor("SELECT pffValorSalario FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", iCod))
+    End Function
+
+    ' J24: a 10% raise for everyone, calculated into the log, then applied: new salaries, history
+    ' entries of 01/12/2026 and the log cleared.
+    <Fact>
+    Public Sub J24_SalariosIndependentes_calcula_e_efetiva()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Pessoas(2000, 3000)
+        Dim t As Timer = Responde(MsgBoxResult.Yes)
+        Dim f As PelmeRa.f76ReajIndependente = Nothing
+        Try
+            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            f.txCdIdent.Text = "RJ1"
+            f.txDescr.Text = "Reajuste 2026"
+            f.txeDataReajuste.Text = "01/12/2026"
+            f.optFormaReaj(0).Value = True
+            f.txPercent.Text = (1.1).ToString()
+            f.cmdReajusta.PerformClick()
+            Assert.Equal(2200.0, CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "RJ1", 770301)))
+            Assert.Equal(3300.0, CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "RJ1", 770302)))
+            Assert.Equal(10.0, CDbl(Valor("SELECT Variacao FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "RJ1", 770301)))
+            Assert.Equal("Reajuste 2026", Valor("SELECT Descricao FROM CES_LOG_REAJUSTE_HEADER WHERE CodEmpresa = ? AND CodIdentReaj = ?", "C01", "RJ1"))
+
+            f.cmdEfetiva.PerformClick()
+            Assert.True(2200.0 = Salario(770301), String.Join("|", Avisos))
+            Assert.Equal(3300.0, Salario(770302))
+            Assert.Equal(2200.0, CDbl(Valor("SELECT ValorSalario FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = ? AND DataAlteracao = ?", 770301, #12/1/2026#)))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ?", "C01")))
+        Finally
+            Fecha(t, f, mdi)
+        End Try
+    End Sub
+
+    ' J25: salary table T1 (group GS, class A: 1000 and 2000) picked in the list and raised by 1,10
+    ' into T2 of 01/12/2026; the person on level 1 gets 1100 in the log, and Efetiva moves her to
+    ' T2 level 1 with 1100 and makes T2 the group's active table.
+    <Fact>
+    Public Sub J25_TabelaSalarial_calcula_e_efetiva()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Pessoas(1000)
+        Executa("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = 1, pffCodClasse = 'A', pffCodTabSalarial = 'GS' WHERE pffCodPessoa = ?", 770301)
+        For Each sTab As String In {"CES_TABSAL_HEADER", "CES_TABSAL_VIGENCIA", "CES_TABSAL_NIVEL", "CES_CLASSE_CARGO"}
+            Executa("DELETE FROM " & sTab & " WHERE CodEmpresa = ?", "C01")
+        Next
+        Executa("INSERT INTO CES_CLASSE_CARGO (CodEmpresa, CodGrupo, CodClasse, CodCargo) VALUES (?, ?, ?, ?)", "C01", "GS", "A", "CG")
+        Executa("INSERT INTO CES_TABSAL_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao, NroNiveisPorClasse) VALUES (?, ?, ?, ?, ?)", "C01", "GS", "T1", "Tabela 2025", 2)
+        Executa("INSERT INTO CES_TABSAL_VIGENCIA (CodEmpresa, CodGrupo, CodTabela, DataVigencia, Ativa) VALUES (?, ?, ?, ?, ?)", "C01", "GS", "T1", #1/1/2026#, 1)
+        Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GS", "T1", #1/1/2026#, "A", 1, 1000.0)
+        Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GS", "T1", #1/1/2026#, "A", 2, 2000.0)
+        Dim t As Timer = Responde(MsgBoxResult.Yes)
+        Dim f As PelmeRa.f76ReajTabSalarial = Nothing
+        Try
+            f = AbreTela(Of PelmeRa.f76ReajTabSalarial)(mdi, 1)
+            f.txCdIdent.Text = "TS1"
+            f.txDescr.Text = "Tabela 2026"
+            Escolha = "GS"
+            f.cmdPlist(1).PerformClick()
+            Assert.Equal("T1", f.txCodTabOrig.Text)
+            f.txCodTabDest.Text = "T2"
+            f.txNomeTabDest.Text = "Tabela 2026"
+            f.txeVigTabDest.Text = "01/12/2026"
+            f.optFormaReaj(0).Value = True
+            f.txPercent.Text = (1.1).ToString()
+            f.cmdReajusta.PerformClick()
+            Assert.True(2200.0 = CDbl(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa = ? AND CodTabela = ? AND NroNivel = ?", "C01", "T2", 2)), String.Join("|", Avisos))
+            Assert.True(1100.0 = CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "TS1", 770301)), String.Join("|", Avisos))
+            Assert.Equal(1, CInt(Valor("SELECT NivelAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "TS1", 770301)))
+
+            f.cmdEfetiva.PerformClick()
+            Assert.True(1100.0 = Salario(770301), String.Join("|", Avisos))
+            ' pffCodTabSalarial holds the person's activity group (the people are selected by it)
+            Assert.Equal("GS", Valor("SELECT pffCodTabSalarial FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", 770301))
+            Assert.Equal(#12/1/2026#, CDate(Valor("SELECT pffDtVigTabSal FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", 770301)))
+            Assert.Equal(1, CInt(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa = ? AND CodTabela = ?", "C01", "T2")))
+            Assert.Equal(0, CInt(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa = ? AND CodTabela = ?", "C01", "T1")))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ?", "C01")))
+        Finally
+            Fecha(t, f, mdi)
+        End Try
+    End Sub
+
+    Private Shared Sub Botao(ByVal tb As CRToolBar80.CRTBAR, ByVal sChave As String)
+        Dim b As ToolStripItem = CType(tb.Controls(0), ToolStrip).Items(sChave)
+        Assert.True(b.Enabled, sChave & " desabilitado")
+        b.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Celula(ByVal g As VBLibrary.VB6MSFlexGrid, ByVal iLin As Integer, ByVal iCol As Integer) As String
+        g.Row = iLin
+        g.Col = iCol
+        Return g.Text
+    End Function
+
+    ' J24 review: the calculated raise listed in f76ReajIndepVisualiza; a person's new value edited
+    ' and saved (value and % in the log), another person excluded, and the print's page.
+    <Fact>
+    Public Sub J24_Visualiza_ajusta_exclui_e_imprime()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Pessoas(2000, 3000)
+        Dim t As Timer = Responde(MsgBoxResult.Yes)
+        Dim f As PelmeRa.f76ReajIndependente = Nothing
+        Dim v As PelmeRa.f76ReajIndepVisualiza = Nothing
+        Try
+            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            f.txCdIdent.Text = "RJ2"
+            f.txDescr.Text = "Revisão"
+            f.txeDataReajuste.Text = "01/12/2026"
+            f.txPercent.Text = (1.1).ToString()
+            f.cmdReajusta.PerformClick()
+            f.cmdVisualiza.PerformClick()
+            Application.DoEvents()
+            v = Application.OpenForms.OfType(Of PelmeRa.f76ReajIndepVisualiza)().Single()
+            Assert.Equal("301", Celula(v.grDiss, 1, 0))
+            Assert.Equal("Pessoa 301", Celula(v.grDiss, 1, 1))
+            Assert.Equal((2200.0).ToString("#,##0.00"), Celula(v.grDiss, 1, 4))
+            Assert.Equal("302", Celula(v.grDiss, 2, 0))
+
+            Dim clica As Reflection.MethodInfo = GetType(PelmeRa.f76ReajIndepVisualiza).GetMethod("grDiss_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            v.grDiss.Row = 1
+            clica.Invoke(v, Nothing)
+            Assert.Equal("301", v.txMatric.Text)
+            v.txValor.Text = (2500.0).ToString("#,##0.00")
+            v.txVariacao.Text = (25.0).ToString("#,##0.00")
+            Botao(v.CRTBAR1, "SALVA")
+            Assert.Equal(2500.0, CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "RJ2", 770301)))
+            Assert.Equal(25.0, CDbl(Valor("SELECT Variacao FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "RJ2", 770301)))
+            Assert.Equal((2500.0).ToString("#,##0.00"), Celula(v.grDiss, 1, 4))
+
+            v.grDiss.Row = 2
+            clica.Invoke(v, Nothing)
+            Botao(v.CRTBAR1, "EXCLUI")
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "RJ2", 770302)))
+            Assert.Equal("", Celula(v.grDiss, 2, 0))
+
+            Botao(v.CRTBAR1, "IMPRIME")
+            Dim p As RelatoriosStandIn.FPreviaRelatorio = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().Single()
+            Try
+                Assert.Contains("rcvsds", p.txPagina.Text)
+                Assert.Contains("{CES_LOG_REAJUSTE.CodIdentReaj} ='RJ2'", p.txPagina.Text)
+                Assert.Contains("RJ2-Revisão", p.txPagina.Text)
+            Finally
+                p.Close()
+            End Try
+        Finally
+            Fecha(t, v, f, mdi)
+        End Try
+    End Sub
+
+    ' Rounding chosen in f76Arredondamento (J27's cmdOpcArredon): an interval below 2 is refused
+    ' (message 486, the dialog stays); mode 5 with interval 50 lifts each raised value to the next
+    ' multiple of 50.
+    <Fact>
+    Public Sub Arredondamento_intervalo_sobe_ao_multiplo_seguinte()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Executa("DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = ?", "C01")
+        Executa("DELETE FROM GRATIF_VALOR WHERE gvlCodEmpresa = ?", "C01")
+        Executa("INSERT INTO GRATIFICACAO (gtfCodEmpresa, gtfCodTabela, gtfDataVigencia, gtfDenominacao) VALUES (?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "Funções")
+        Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES (?, ?, ?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "G1", "Chefia", 200.0)
+        Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES (?, ?, ?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "G2", "Supervisão", 333.33)
+        Dim t As Timer = Responde(MsgBoxResult.Yes)
+        Dim f As PelmeRa.f76TabGratificacaoReajuste = Nothing
+        Dim bAindaAberto As Boolean
+        Try
+            f = AbreTela(Of PelmeRa.f76TabGratificacaoReajuste)(mdi, 3)
+            NoDialogo = Sub(d As Form)
+                            Dim a As PelmeRa.f76Arredondamento = CType(d, PelmeRa.f76Arredondamento)
+                            a.optArredon(5).Value = True
+                            a.txVlrIntervalo.Text = "1"
+                            a.cmdOK.PerformClick()
+                            bAindaAberto = a.Visible
+                            a.txVlrIntervalo.Text = "50"
+                            a.cmdOK.PerformClick()
+                        End Sub
+            ' the dialog that cmdOpcArredon shows (here not modal: a modal one driven from a timer
+            ' brings the test host down under Mono)
+            Dim dlg As New PelmeRa.f76Arredondamento
+            dlg.Show()
+            NoDialogo(dlg)
+            Assert.True(bAindaAberto)
+            Assert.Equal(1, Avisos.Count)
+            Assert.Equal(CShort(5), CShort(CR77Lib.I_ModoArredonda))
+            f.txTabela.Text = "GA"
+            f.txVigTab.Text = "01/01/2026"
+            f.txCTabDest.Text = "GC"
+            f.txNTabDest.Text = "Funções arredondadas"
+            f.txDtVigTbDest.Text = "01/12/2026"
+            f.txPercent.Text = (1.1).ToString()
+            f.cmdReajusta.PerformClick()
+            Assert.Equal(250.0, CDbl(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa = ? AND gvlCodTabela = ? AND gvlCodGratificacao = ?", "C01", "GC", "G1")))
+            Assert.Equal(400.0, CDbl(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa = ? AND gvlCodTabela = ? AND gvlCodGratificacao = ?", "C01", "GC", "G2")))
+        Finally
+            CR77Lib.I_ModoArredonda = 0
+            Fecha(t, f, mdi)
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,325 @@
+Imports CR77LibLogin
+
+' Relatórios jobs (J34-J41): each screen opened from the main window's Relatórios menu.
+Public Class RelatoriosTests
+
+    Private Shared ReadOnly Avisos As New List(Of String)
+
+    Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
+        CR77LibLogin.fConsulta(sSql, v)
+    End Sub
+
+    ' Behind the licence check: company E01, user ADMREL, the main window with E01 picked; message
+    ' boxes are collected in Avisos and answered Yes.
+    Private Shared Function Inicia() As PelmeRa.MDICSB
+        Assert.True(CR_f77BuscaConfiguracao())
+        Assert.True(CR_f77AbreConexao(0))
+        Executa("REPLACE INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES (?, ?)", "E01", "Empresa Rel")
+        Executa("REPLACE INTO CR_USUARIO (usrCodigo, usrNome, usrNivel, usrNomeNivel, usrPrivilegioNivel) VALUES (?, ?, ?, ?, ?)",
+                "ADMREL", "ADMREL", 0, "Nivel 0", "")
+        Executa("REPLACE INTO CR_USUARIO_EMPRESA (usrCodigo, empCodigo) VALUES (?, ?)", "ADMREL", "E01")
+        HConexLoginAtivo.UserID = "ADMREL"
+        HConexLoginAtivo.UsrNivel = 0
+        HSIS.NroModulo = 3
+        Assert.True(CR_f77Login(False, False, ""))
+        Assert.True(CR_f77BootUp())
+        Avisos.Clear()
+        CR77Lib.oErr.CRL_Caixa = Function(t As String, e As MsgBoxStyle, c As String)
+                                     Avisos.Add(t)
+                                     Return MsgBoxResult.Yes
+                                 End Function
+        VBLibrary.VB6Methods.MsgBoxHandler = Function(t As Object, e As MsgBoxStyle, c As Object)
+                                                 Avisos.Add(CStr(t))
+                                                 Return MsgBoxResult.Yes
+                                             End Function
+        Dim f As New PelmeRa.MDICSB
+        VBLibrary.VB6Methods.Load6(f)
+        For i As Integer = 0 To f.cbEmpresa.Items.Count - 1
+            If CStr(f.cbEmpresa.Items(i)) = "E01 - Empresa Rel" Then f.cbEmpresa.SelectedIndex = i
+        Next
+        If HSIS.CodEmpresa <> "E01" Then
+            GetType(PelmeRa.MDICSB).GetMethod("cbEmpresa_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+        End If
+        Assert.Equal("E01", HSIS.CodEmpresa)
+        Return f
+    End Function
+
+    ' Opens the screen as the Relatórios menu item does.
+    Private Shared Function Abre(Of T As Form)(ByVal mdi As PelmeRa.MDICSB, ByVal iIndex As Short) As T
+        GetType(PelmeRa.MDICSB).GetMethod("mnuRelOpc_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mdi, New Object() {iIndex})
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    ' The page the report stand-in shows, closed after reading ("" when nothing was printed).
+    Private Shared Function Pagina() As String
+        Application.DoEvents()
+        Dim p As RelatoriosStandIn.FPreviaRelatorio = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().LastOrDefault()
+        If p Is Nothing Then Return ""
+        Pagina = p.Text & vbCrLf & p.txPagina.Text
+        p.Close()
+    End Function
+
+    Private Shared Sub Fecha(ByVal mdi As PelmeRa.MDICSB)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f IsNot mdi Then f.Close()
+        Next
+        mdi.Dispose()
+    End Sub
+
+    ' Person types E1/E2 (group AE), positions EC1/EC2 and branch 1 of company E01.
+    Private Shared Sub Cadastros()
+        Executa("DELETE FROM TIPO_PESSOA WHERE tppCodTipoPessoa IN ('E1', 'E2')")
+        Executa("INSERT INTO TIPO_PESSOA (tppCodTipoPessoa, tppDenominacao, tppCodAgrupMatr, tppTipoFisJur, tppPesFisCadastro) VALUES ('E1', 'Efetivo E', 'AE', 1, '1'), ('E2', 'Estagiario E', 'AE', 1, '1')")
+        Executa("DELETE FROM CES_CARGO WHERE CodEmpresa = 'E01'")
+        Executa("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) VALUES ('E01', 'EC1', 'Analista', 0), ('E01', 'EC2', 'Gerente', 0)")
+        Executa("DELETE FROM FILIAL WHERE filCodEmpresa = 'E01'")
+        Executa("INSERT INTO FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) VALUES ('E01', 1, 'Matriz', 0)")
+    End Sub
+
+    ' Ticks the list items whose text starts with one of the codes.
+    Private Shared Sub Marca(ByVal l As Object, ByVal ParamArray sCodigos() As String)
+        For i As Integer = 0 To l.ListCount - 1
+            For Each c As String In sCodigos
+                If CStr(l.List(i)).StartsWith(c) Then l.Selected(i) = True
+            Next
+        Next
+    End Sub
+
+    Private Shared Sub Competencia(ByVal t As Object, ByVal sValor As String)
+        t.Mask = "####\/##"
+        t.Text = sValor
+    End Sub
+
+    ' J34: the chosen person type and position become the report's selection.
+    <Fact>
+    Public Sub J34_RelacaoCargosSalarios_Imprime()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Try
+            Cadastros()
+            Dim f As PelmeRa.f76RelCargoSalarios = Abre(Of PelmeRa.f76RelCargoSalarios)(mdi, 0)
+            Marca(f.lstTpPes, "E1-")
+            Marca(f.LstCargo, "(E01)  EC2 ")
+            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Dim s As String = Pagina()
+            Assert.Contains("rcrsal", s)
+            Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} = 'E01' AND {MATRICULA_EXTERNA.mteUltSituacao} <> '3' AND {MATRICULA_EXTERNA.mteCandidato} = 0 AND {PESSOA_PESS.pesTipoPessoa} in ['E1'] AND (({PESSOA_FIS_FUNC.pffCodCargo} ='EC2' AND {CES_CARGO.CodEmpresa} = 'E01'))", s)
+            Assert.Contains("QbrLot= 1", s)
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+
+    ' J36: twelve months back from the competence.
+    <Fact>
+    Public Sub J36_EvolucaoSalarial_Imprime()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Try
+            Cadastros()
+            Dim f As PelmeRa.f76EvolucaoSalarial = Abre(Of PelmeRa.f76EvolucaoSalarial)(mdi, 2)
+            Competencia(f.txeCompet, "202603")
+            Marca(f.lstTpPes, "E1-", "E2-")
+            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Dim s As String = Pagina()
+            Assert.Contains("rcevsl", s)
+            Assert.Contains("{PESSOA_PESS.pesTipoPessoa} in ['E1', 'E2']", s)
+            Assert.Contains("{FICHAFINANC_HEADER.fihDataCompet}>= 202504", s)
+            Assert.Contains("DtAntes11= 202504", s)
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+
+    ' J39: the competence and the month before it; one person type limits to its group.
+    <Fact>
+    Public Sub J39_ControleAumentoSalarial_Imprime()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Try
+            Cadastros()
+            Dim f As PelmeRa.f76CtrlSalarial = Abre(Of PelmeRa.f76CtrlSalarial)(mdi, 5)
+            Competencia(f.mskCompet, "202601")
+            For i As Integer = 0 To f.cbTpPess.ListCount - 1
+                If CStr(f.cbTpPess.List(i)).StartsWith("E1-") Then f.cbTpPess.ListIndex = i
+            Next
+            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Dim s As String = Pagina()
+            Assert.Contains("rcctas", s)
+            Assert.Contains("{FICHAFINANC_HEADER.fihCodEmpresa} = 'E01' AND ({FICHAFINANC_HEADER.fihDataCompet} = 202601 OR {FICHAFINANC_HEADER.fihDataCompet} = 202512) AND {MATRICULA_EXTERNA.mteCodAgrupMatr} = 'AE'", s)
+            Assert.Contains("CompetAnt=202512", s)
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+
+    ' J40: each group's person types and encargos go into the report's formulas.
+    <Fact>
+    Public Sub J40_ResumoCargosSalarios_Imprime()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Try
+            Cadastros()
+            Dim f As PelmeRa.f76ResumoCargoSalario = Abre(Of PelmeRa.f76ResumoCargoSalario)(mdi, 6)
+            Marca(f.LstTpPessEfet, "E1 ")
+            Marca(f.LstTpPessTemp, "E1 ")
+            Marca(f.LstTpPessEstag, "E2 ")
+            f.txPercEfetivos.Text = "80,5"
+            f.txPercTemp.Text = "10"
+            f.txPercEstag.Text = "0"
+            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Dim s As String = Pagina()
+            Assert.Contains("rcrcs", s)
+            Assert.Contains("PercEfetivos= 80.5/100", s)
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+
+    ' J37: person 990371 was paid in November; 990372 was admitted and paid in December (payroll 0101).
+    <Fact>
+    Public Sub J37_ResumoSalarial_CalculaEImprime()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Try
+            Executa("DELETE FROM TIPO_FOLHA WHERE tpfCodEmpresa = 'E01'")
+            Executa("INSERT INTO TIPO_FOLHA (tpfCodEmpresa, tpfCodFolha, tpfDenominacao) VALUES ('E01', '0101', 'Mensal')")
+            Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
+            Executa("DELETE FROM FICHAFINANC_HEADER WHERE fihCodEmpresa = 'E01'")
+            For Each p As Object() In {New Object() {990371, "2020-01-01", 202611, 3000.0}, New Object() {990372, "2026-12-10", 202612, 1800.0}}
+                Executa("DELETE FROM PESSOA_FUNC WHERE pfuCodPessoa = ?", p(0))
+                Executa("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", p(0))
+                Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato) VALUES (?, ?)", p(0), p(1))
+                Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa) VALUES (?)", p(0))
+                Executa("INSERT INTO FICHAFINANC_HEADER (fihCodEmpresa, fihNroFilial, fihCodLotacao, fihCodPessoa, fihDataCompet, fihDataPagto, fihSalario, fihHorasFisicas, fihTipoSalario, fihTipoFolhaSecund) VALUES ('E01', 1, 'L1', ?, ?, '2026-12-05', ?, 220, 2, 101)", p(0), p(2), p(3))
+            Next
+            Dim f As PelmeRa.f76ResumoSalarial = Abre(Of PelmeRa.f76ResumoSalarial)(mdi, 3)
+            Competencia(f.mskCompet, "202612")
+            Marca(f.LstFolhas, "01-01 ")
+            Marca(f.lstPromocoes, "02 ")
+            Marca(f.lstAltSalarial, "02 ")
+            f.opEstrLot(1).Value = True
+            f.opTpRel(0).Value = True
+            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Dim s As String = Pagina()
+            Assert.Contains("rcrssa", s)
+            Assert.Contains("{RESUMO_SALARIAL.crsCodEmpresa} = 'E01'", s)
+            Assert.Contains("Quebra = 1", s)
+            Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT crsCodPessoa, crsNroFilial, crsQtdMesAnt, crsVlrMesAnt, crsQtdAdmissao, crsVlrAdmissao FROM RESUMO_SALARIAL WHERE crsCodEmpresa = 'E01' ORDER BY crsCodPessoa")
+            Dim l As New List(Of String)
+            Do While Not rs.EOF
+                l.Add(rs(0).Value & " " & rs(1).Value & " " & rs(2).Value & " " & CDbl(rs(3).Value) & " " & rs(4).Value & " " & CDbl(rs(5).Value))
+                rs.MoveNext()
+            Loop
+            Assert.Equal({"990371 1 1 3000 0 0", "990372 1 0 0 1 1800"}, l.ToArray())
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+
+    ' 990381 works since 2020, 990382 was admitted in December 2026, 990383 left in November.
+    Private Shared Sub Pessoas()
+        Cadastros()
+        Executa("DELETE FROM MATRICULA_EXTERNA WHERE mteCodEmpresa = 'E01'")
+        For Each p As Object() In {New Object() {990381, "2020-01-01", Nothing}, New Object() {990382, "2026-12-10", Nothing}, New Object() {990383, "2019-01-01", "2026-11-20"}}
+            Executa("DELETE FROM PESSOA_FUNC WHERE pfuCodPessoa = ?", p(0))
+            Executa("DELETE FROM PESSOA_PESS WHERE pesCodPessoa = ?", p(0))
+            Executa("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", p(0))
+            Executa("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroFilial, mteCandidato, mteUltSituacao) VALUES ('E01', ?, 1, 0, '1')", p(0))
+            Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato, pfuCodLotacao) VALUES (?, ?, 'L1')", p(0), p(1))
+            Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (?, 'E1')", p(0))
+            Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffDtRescisao) VALUES (?, ?)", p(0), If(p(2), DBNull.Value))
+        Next
+    End Sub
+
+    ' J38: 990381 works since 2020, 990382 was admitted in December 2026, 990383 left in November.
+    <Fact>
+    Public Sub J38_HeadCount_CalculaEImprime()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Try
+            Pessoas()
+            Dim f As PelmeRa.f77HeadcountNv = Abre(Of PelmeRa.f77HeadcountNv)(mdi, 4)
+            f.opSelPeriodo(0).Value = True
+            Competencia(f.mskCompet, "202612")
+            Marca(f.LstTpPess, "E1")
+            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Dim s As String = Pagina()
+            Assert.Contains("rchdct", s)
+            Assert.Contains("NomEmpr= 'Empresa Rel'", s)
+            Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT cghCodPessoa, cghQtdAtivos, cghQtdAdmitidos, cghQtdDemitidos FROM HEADCOUNT WHERE cghCodEmpresa = 'E01' ORDER BY cghCodPessoa")
+            Dim l As New List(Of String)
+            Do While Not rs.EOF
+                l.Add(rs(0).Value & " " & rs(1).Value & " " & rs(2).Value & " " & rs(3).Value)
+                rs.MoveNext()
+            Loop
+            Assert.Equal({"990381 1 0 0", "990382 1 1 0"}, l.ToArray())
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+
+    ' J38: a monthly range stores each competence in HEADCOUNTCOMP; "Gráficos e Históricos" prints them.
+    <Fact>
+    Public Sub J38_HeadCountPeriodo_GraficoDoHistorico()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Try
+            Pessoas()
+            Dim f As PelmeRa.f77HeadcountNv = Abre(Of PelmeRa.f77HeadcountNv)(mdi, 4)
+            f.opSelPeriodo(0).Value = True
+            Competencia(f.mskCompet, "202611")
+            Competencia(f.mskCompetFinal, "202612")
+            Marca(f.LstTpPess, "E1")
+            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Dim s As String = Pagina()
+            Assert.Contains("rchdcy", s)
+            Assert.Contains("{HEADCOUNTCOMP.Competencia} >= 202611 AND {HEADCOUNTCOMP.Competencia} <= 202612", s)
+            Assert.Equal(3, CInt(CR77LibLogin.fConsulta("SELECT SUM(QtdAtivos) FROM HEADCOUNTCOMP WHERE CodEmpresa = 'E01'").Fields(0).Value))
+
+            f.cmdGrafico.PerformClick()
+            Application.DoEvents()
+            Dim h As PelmeRa.f77HeadCountNvHist = Application.OpenForms.OfType(Of PelmeRa.f77HeadCountNvHist)().Last()
+            Competencia(h.txeCompet(0), "202611")
+            Competencia(h.txeCompet(1), "202612")
+            h.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            s = Pagina()
+            Assert.Contains("rchdc", s)
+            Assert.Contains("{HEADCOUNTCOMP.Competencia} >= 202611 AND {HEADCOUNTCOMP.Competencia} <= 202612 AND {HEADCOUNTCOMP.CodEmpresa} = 'E01'", s)
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+
+    ' J41: the special report picked in the list is printed with the company's name.
+    <Fact>
+    Public Sub J41_RelatoriosEspeciais_Imprime()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Try
+            Executa("REPLACE INTO RELATORIO_ESPECIAL (rlsNroModulo, rlsCodRelatorio, rlsTitulo, rlsArquivo) VALUES (3, 'E01', 'Especial E01', 'rcesp1')")
+            Dim f As PelmeRa.f77DlgRelatEspecial = Abre(Of PelmeRa.f77DlgRelatEspecial)(mdi, 8)
+            For i As Integer = 0 To f.lstRelat.ListCount - 1
+                If f.lstRelat.List(i) = "Especial E01" Then f.lstRelat.ListIndex = i
+            Next
+            f.cmdImprime.PerformClick()
+            Dim s As String = Pagina()
+            Assert.StartsWith("Especial E01", s)
+            Assert.Contains("rcesp1.rpt", s)
+            Assert.Contains("Fonte de dados: pelmera", s)
+            Assert.Contains("NomEmpr= 'Empresa Rel'", s)
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+
+    ' J35: from the menu, the print builds the salary-range table and its report.
+    <Fact>
+    Public Sub J35_ColabFaixaReferencia_AbrePeloMenuEImprime()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Try
+            Dim f As PelmeRa.f76ColabFaxSalImpNv = Abre(Of PelmeRa.f76ColabFaxSalImpNv)(mdi, 1)
+            Competencia(f.mskCompet, "202612")
+            f.opTpRel(0).Value = True
+            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Dim s As String = Pagina()
+            Assert.Contains("rcfxrf", s)
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+
+End Class

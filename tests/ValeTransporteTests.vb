@@ -1,0 +1,490 @@
+Imports CR77LibLogin
+
+' Vale Transporte (J28-J33): the screens opened from the main window's Vale Transporte menu, on
+' company D01.
+Public Class ValeTransporteTests
+
+    Private Const EMP As String = "D01"
+    Private Shared ReadOnly Avisos As New List(Of String)
+
+    Friend Shared Sub Log(ByVal s As String)
+        IO.File.AppendAllText("/tmp/vt/log.txt", s & vbLf)
+    End Sub
+
+    Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
+        CR77LibLogin.fConsulta(sSql, v)
+    End Sub
+
+    Private Shared Function Valor(ByVal sSql As String, ByVal ParamArray v() As Object) As Object
+        Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta(sSql, v)
+        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        rs.Close()
+    End Function
+
+    ' Behind the licence check: settings, connection, company D01 and its user, boot-up, the main
+    ' window with D01 picked; message boxes are noted and answered pResposta.
+    Private Shared Function Inicia(ByVal pResposta As MsgBoxResult) As PelmeRa.MDICSB
+        Assert.True(CR_f77BuscaConfiguracao())
+        Assert.True(CR_f77AbreConexao(0))
+        Executa("REPLACE INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES (?, ?)", EMP, "Empresa VT")
+        Executa("REPLACE INTO CR_USUARIO (usrCodigo, usrNome, usrNivel, usrNomeNivel, usrPrivilegioNivel) VALUES (?, ?, ?, ?, ?)",
+                "ADMVT", "ADMVT", 0, "Nivel 0", "")
+        Executa("REPLACE INTO CR_USUARIO_EMPRESA (usrCodigo, empCodigo) VALUES (?, ?)", "ADMVT", EMP)
+        HConexLoginAtivo.UserID = "ADMVT"
+        HConexLoginAtivo.UsrNivel = 0
+        HSIS.NroModulo = 3
+        Assert.True(CR_f77Login(False, False, ""))
+        Assert.True(CR_f77BootUp())
+        Avisos.Clear()
+        CR77Lib.oErr.CRL_Caixa = Function(t As String, e As MsgBoxStyle, c As String)
+                                     Avisos.Add(t & " [" & c & "]")
+                                     Return pResposta
+                                 End Function
+        VBLibrary.VB6Methods.MsgBoxHandler = Function(t As Object, e As MsgBoxStyle, c As Object)
+                                                 Avisos.Add(CStr(t))
+                                                 Return pResposta
+                                             End Function
+        Dim f As New PelmeRa.MDICSB
+        VBLibrary.VB6Methods.Load6(f)
+        Dim idx As Integer = -1
+        For i As Integer = 0 To f.cbEmpresa.Items.Count - 1
+            If CStr(f.cbEmpresa.Items(i)) = EMP & " - Empresa VT" Then idx = i
+        Next
+        f.cbEmpresa.SelectedIndex = idx
+        If HSIS.CodEmpresa <> EMP Then
+            GetType(PelmeRa.MDICSB).GetMethod("cbEmpresa_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+        End If
+        Assert.Equal(EMP, HSIS.CodEmpresa)
+        Avisos.Clear()
+        Return f
+    End Function
+
+    ' Vale Transporte menu item pIndex, as its click does.
+    Private Shared Sub Menu(ByVal mdi As PelmeRa.MDICSB, ByVal pIndex As Short)
+        GetType(PelmeRa.MDICSB).GetMethod("mnuVTOpc_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mdi, New Object() {pIndex})
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Chama(ByVal f As Object, ByVal sMetodo As String, ByVal ParamArray a() As Object)
+        f.GetType().GetMethod(sMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(f, If(a.Length = 0, Nothing, a))
+    End Sub
+
+    ' While pAcao runs, the first modal window of type T that opens is handed to pResponde;
+    ' any other modal window (message box) is noted and closed.
+    ' While pAcao runs, the first modal window of type T that opens is handed to pResponde and then
+    ' closed; any other modal window is noted and closed.
+    Private Shared Sub ComModal(Of T As Form)(ByVal pResponde As Action(Of T), ByVal pAcao As Action)
+        Dim feito As Boolean = False
+        Dim tm As New Timer With {.Interval = 150}
+        AddHandler tm.Tick, Sub()
+                                For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                    If Not fm.Modal OrElse Not fm.Visible Then Continue For
+                                    If Not feito AndAlso TypeOf fm Is T Then
+                                        feito = True
+                                        pResponde(CType(fm, T))
+                                    Else
+                                        Avisos.Add(fm.Text)
+                                    End If
+                                    ' Mono leaves the dialog disabled while a timer runs in its loop,
+                                    ' so its own Unload6 may not close it: end the loop.
+                                    If fm.Visible Then fm.DialogResult = DialogResult.Cancel
+                                Next
+                            End Sub
+        tm.Start()
+        Try
+            pAcao()
+        Finally
+            tm.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Function Barra(ByVal tb As Object, ByVal sChave As String) As Action
+        Return Sub() CType(tb.Controls(0), ToolStrip).Items(sChave).PerformClick()
+    End Function
+
+    Private Shared Sub SemAvisos()
+        Assert.True(Avisos.Count = 0, String.Join(" | ", Avisos))
+    End Sub
+
+    Private Shared Function Pagina() As String
+        Application.DoEvents()
+        Dim p As RelatoriosStandIn.FPreviaRelatorio = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().Last()
+        Pagina = p.txPagina.Text
+        p.Close()
+    End Function
+
+    Private Shared Sub Fecha()
+        For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            fm.Close()
+        Next
+    End Sub
+
+    Private Shared Sub Prestador()
+        Executa("DELETE FROM LINHA_INDIV_DATA WHERE lidCodLinha LIKE 'D%'")
+        Executa("DELETE FROM LINHA_PRECO WHERE lprCodLinha LIKE 'D%'")
+        Executa("DELETE FROM ESTQ_VALE_TRANSP WHERE evlCodEmpresa = ?", EMP)
+        Executa("DELETE FROM HIST_AQS_VL_TRANSP WHERE havCodEmpresa = ?", EMP)
+        Executa("DELETE FROM LINHA WHERE linCodLinha LIKE 'D%'")
+        Executa("DELETE FROM PRESTADOR_BENEFICIO WHERE prsCodEmpresa = ?", EMP)
+        Executa("INSERT INTO PRESTADOR_BENEFICIO (prsCodEmpresa, prsCodPrestador, prsHabilitado, prsRazaoSocial) VALUES (?, ?, 0, ?)", EMP, "DP1", "Viação D")
+        Executa("DELETE FROM FILIAL WHERE filCodEmpresa = ?", EMP)
+        Executa("INSERT INTO FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) VALUES (?, 1, ?, 0)", EMP, "Filial Um")
+    End Sub
+
+    Private Shared Sub Linha(ByVal f As PelmeRa.f76VTLinhasTransp, ByVal sCodigo As String)
+        For i As Integer = 1 To f.grCot.Rows - 1
+            If f.grCot.TextMatrix(i, 0) = sCodigo Then
+                f.grCot.Row = i
+                f.grCot.Col = 0
+                Chama(f, "grCot_Click")
+                Exit Sub
+            End If
+        Next
+        Assert.True(False, "line " & sCodigo & " not listed")
+    End Sub
+
+    <Fact>
+    Public Sub J28_Linhas_Inclui_Edita_Exclui_e_Imprime()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Try
+            Prestador()
+            Menu(mdi, 0)
+            Dim f As PelmeRa.f76VTLinhasTransp = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhasTransp)().Single()
+            ComModal(Of PelmeRa.f76VTLinhaEdita)(Sub(d)
+                                                     d.txCodLinha.Text = "D10"
+                                                     d.txDenominacao.Text = "Centro"
+                                                     d.txCodPrestador.Text = "DP1"
+                                                     d.cbTipoPassagem.ListIndex = 0
+                                                     Chama(d, "cmdOk_Click")
+                                                 End Sub, Barra(f.CRTBAR1, "INCLUI"))
+            Assert.Equal("Centro", Valor("SELECT linDenominacao FROM LINHA WHERE linCodLinha = ?", "D10"))
+            Assert.Equal("Viação D", f.grCot.TextMatrix(1, 4))
+            Linha(f, "D10")
+            ComModal(Of PelmeRa.f76VTLinhaEdita)(Sub(d)
+                                                     Assert.Equal("Centro", d.txDenominacao.Text)
+                                                     d.txDenominacao.Text = "Centro-Bairro"
+                                                     d.cbTipoPassagem.ListIndex = 2
+                                                     Chama(d, "cmdOk_Click")
+                                                 End Sub, Barra(f.CRTBAR1, "EDITA"))
+            Assert.Equal("Centro-Bairro", Valor("SELECT linDenominacao FROM LINHA WHERE linCodLinha = ?", "D10"))
+            Assert.Equal("3", CStr(Valor("SELECT linTipoPassagem FROM LINHA WHERE linCodLinha = ?", "D10")))
+            Assert.Equal("Facial", f.grCot.TextMatrix(1, 5))
+
+            ' A line with a price is kept; without it, it goes.
+            Executa("INSERT INTO LINHA_PRECO (lprCodLinha, lprDataPreco, lprValorPassagem, lprReserva) VALUES (?, ?, ?, '1')", "D10", New Date(2026, 1, 1), 4.5)
+            Avisos.Clear()
+            Linha(f, "D10")
+            Barra(f.CRTBAR1, "EXCLUI")()
+            Assert.NotEmpty(Avisos)
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM LINHA WHERE linCodLinha = ?", "D10")))
+            Executa("DELETE FROM LINHA_PRECO WHERE lprCodLinha = ?", "D10")
+            Barra(f.CRTBAR1, "EXCLUI")()
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM LINHA WHERE linCodLinha = ?", "D10")))
+
+            Barra(f.CRTBAR1, "IMPRIME")()
+            Dim imp As PelmeRa.f76VTLinhasImp = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhasImp)().Single()
+            imp.txPrestI.Text = "DP1"
+            Barra(imp.CRTBAR1, "IMPRIME")()
+            Dim pag As String = Pagina()
+            Assert.Contains("rbLinh", pag)
+            Assert.Contains("{PRESTADOR_BENEFICIO.PRSCODEMPRESA} = 'D01' AND {LINHA.linCodPrestador} >='DP1' AND {LINHA.linCodPrestador} <='DP1'", pag)
+            Assert.Contains("NomEmpr= 'Empresa VT'", pag)
+        Finally
+            Fecha()
+        End Try
+    End Sub
+    ' Person 990401 of D01 rides line D30 (fare 4,50 from 01/11/2026) twice a day.
+    Private Shared Sub Pessoa()
+        Prestador()
+        Executa("INSERT INTO LINHA (linCodLinha, linDenominacao, linCodPrestador, linTipoPassagem, linHabilitado) VALUES (?, ?, ?, '1', 0)", "D30", "Circular", "DP1")
+        Executa("INSERT INTO LINHA_PRECO (lprCodLinha, lprDataPreco, lprValorPassagem, lprReserva) VALUES (?, ?, ?, '0')", "D30", New Date(2026, 1, 1), 4.0)
+        Executa("INSERT INTO LINHA_PRECO (lprCodLinha, lprDataPreco, lprValorPassagem, lprReserva) VALUES (?, ?, ?, '1')", "D30", New Date(2026, 11, 1), 4.5)
+        Executa("INSERT INTO LINHA_INDIV_DATA (lidCodPessoa, lidCodLinha, lidNroPassagDia) VALUES (?, ?, 2)", 990401, "D30")
+        For Each t As String In {"MATRICULA_EXTERNA WHERE mteCodPessoa", "PESSOA_FIS_FUNC WHERE pffCodPessoa", "PESSOA_FUNC WHERE pfuCodPessoa", "PESSOA_PESS WHERE pesCodPessoa", "VALE_TRANSP_INDIV WHERE vtiCodPessoa"}
+            Executa("DELETE FROM " & t & " = ?", 990401)
+        Next
+        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCandidato, mteUltSituacao, mteCodAgrupMatr) VALUES (?, ?, 1, 401, ?, 0, '1', 'DA')", EMP, 990401, "Dora Vale")
+        Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodHorario) VALUES (?, 1)", 990401)
+        Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato) VALUES (?, ?)", 990401, New Date(2020, 1, 1))
+        Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesTipoPessoa) VALUES (?, ?, 'DT')", 990401, "Dora Vale")
+        Executa("DELETE FROM TIPO_PESSOA WHERE tppCodTipoPessoa = 'DT'")
+        Executa("INSERT INTO TIPO_PESSOA (tppCodTipoPessoa, tppDenominacao, tppCodAgrupMatr, tppPesFisCadastro) VALUES ('DT', 'Terceiro', 'DA', '0')")
+    End Sub
+
+    <Fact>
+    Public Sub J30_Mapa_calcula_vales_por_pessoa_e_linha_e_imprime()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Try
+            Pessoa()
+            Menu(mdi, 4)
+            Dim f As PelmeRa.f77VTUtilizacaoVale = Application.OpenForms.OfType(Of PelmeRa.f77VTUtilizacaoVale)().Single()
+            f.optOpc(0).Value = True
+            f.chkTpPessoa.Value = 1
+            f.txeDataInicio.Text = "01/12/2026"
+            f.txeDataFinal.Text = "31/12/2026"
+            f.opCrtApur(1).Value = True
+            f.txNroDias.Text = "22"
+            Chama(f, "cmdImprime_Click")
+            SemAvisos()
+            Assert.Equal(44.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ? AND vtiCodLinha = ?", EMP, 990401, "D30")))
+            Assert.Equal(198.0, CDbl(Valor("SELECT vtiValorVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ?", EMP, 990401)))
+            Dim pag As String = Pagina()
+            Assert.Contains("rbutv", pag)
+            Assert.Contains("{VALE_TRANSP_INDIV.VTICODEMPRESA} = 'D01'", pag)
+            Assert.Contains("Periodo2= '31/12/2026'", pag)
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J31_Aquisicao_soma_estoque_e_grava_historico()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Try
+            Pessoa()
+            Executa("INSERT INTO ESTQ_VALE_TRANSP (evlCodEmpresa, evlCodLinha, evlNroFilial, evlEstoque) VALUES (?, ?, 1, 100)", EMP, "D30")
+            Menu(mdi, 5)
+            Dim f As PelmeRa.f76VTAquisicaoVale = Application.OpenForms.OfType(Of PelmeRa.f76VTAquisicaoVale)().Single()
+            Dim i As Integer = 1
+            Do While f.grCot.TextMatrix(i, 0) <> "D30"
+                i += 1
+            Loop
+            f.grCot.Row = i
+            f.grCot.Col = 0
+            Chama(f, "grCot_Click")
+            Assert.Equal("Aquisição (Qtde)", f.Label7.Caption)
+            f.txNroFilial.Text = "1"
+            f.IndData.Text = "10/12/2026"
+            f.IndValor.Text = "40"
+            Chama(f, "cmdConfirma_Click")
+            SemAvisos()
+            Assert.Equal(140.0, CDbl(Valor("SELECT evlEstoque FROM ESTQ_VALE_TRANSP WHERE evlCodEmpresa = ? AND evlCodLinha = ? AND evlNroFilial = 1", EMP, "D30")))
+            Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT havEstqAnt, havAquisicao, havDtAquisicao FROM HIST_AQS_VL_TRANSP WHERE havCodEmpresa = ? AND havCodLinha = ?", EMP, "D30")
+            Assert.Equal(100.0, CDbl(rs.Fields(0).Value))
+            Assert.Equal(40.0, CDbl(rs.Fields(1).Value))
+            Assert.Equal(New Date(2026, 12, 10), CDate(rs.Fields(2).Value))
+            rs.Close()
+
+            ' The history of the line at branch 1: listed, one more entry, printed.
+            Chama(f, "grCot_Click")
+            Chama(f, "cmdHistAqs_Click")
+            Dim h As PelmeRa.f76VTAquisicaoHistorico = Application.OpenForms.OfType(Of PelmeRa.f76VTAquisicaoHistorico)().Single()
+            h.txNroFilial.Text = "1"
+            Chama(h, "sMostraGrid")
+            Assert.Equal("10/12/2026", h.grCot.TextMatrix(1, 0))
+            ComModal(Of PelmeRa.f76VTAquisicaoHistEdita)(Sub(d)
+                                                             d.IndData.Text = "11/12/2026"
+                                                             d.IndValor.Text = "140"
+                                                             d.IndAqs.Text = "10"
+                                                             Barra(d.CRTBAR1, "SALVA")()
+                                                         End Sub, Barra(h.CRTBAR1, "INCLUI"))
+            Assert.Equal(10.0, CDbl(Valor("SELECT havAquisicao FROM HIST_AQS_VL_TRANSP WHERE havCodEmpresa = ? AND havCodLinha = ? AND havDtAquisicao = ?", EMP, "D30", New Date(2026, 12, 11))))
+            Assert.Equal("11/12/2026", h.grCot.TextMatrix(1, 0))
+            Barra(h.CRTBAR1, "IMPRIME")()
+            Dim hi As PelmeRa.f76VTAquisicaoHistImp = Application.OpenForms.OfType(Of PelmeRa.f76VTAquisicaoHistImp)().Single()
+            hi.optOpc(1).Value = True
+            Barra(hi.CRTBAR1, "IMPRIME")()
+            Dim pag As String = Pagina()
+            Assert.Contains("rbhsav", pag)
+            Assert.Contains("{HIST_AQS_VL_TRANSP.havCodLinha} = 'D30'", pag)
+            SemAvisos()
+        Finally
+            Fecha()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub J32_Apuracao_grava_vales_e_baixa_estoque()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Try
+            Pessoa()
+            Executa("INSERT INTO ESTQ_VALE_TRANSP (evlCodEmpresa, evlCodLinha, evlNroFilial, evlEstoque) VALUES (?, ?, 1, 100)", EMP, "D30")
+            ' A face-value line D40 (fare 4,50): the value goes in notes of DI1, and leaves the stock.
+            Executa("INSERT INTO LINHA (linCodLinha, linDenominacao, linCodPrestador, linTipoPassagem, linHabilitado, linCodIndicEconomico) VALUES (?, ?, ?, '3', 0, 'DI1')", "D40", "Facial", "DP1")
+            Executa("INSERT INTO LINHA_PRECO (lprCodLinha, lprDataPreco, lprValorPassagem, lprReserva) VALUES (?, ?, ?, '1')", "D40", New Date(2026, 1, 1), 4.5)
+            Executa("INSERT INTO LINHA_INDIV_DATA (lidCodPessoa, lidCodLinha, lidNroPassagDia) VALUES (?, ?, 2)", 990401, "D40")
+            Executa("INSERT INTO ESTQ_VALE_TRANSP (evlCodEmpresa, evlCodLinha, evlNroFilial, evlEstoque) VALUES (?, ?, 1, 1000)", EMP, "D40")
+            Executa("DELETE FROM COMPOSICAO_CEDULA WHERE ccdCodIndicEconomico = 'DI1'")
+            For Each v As Double In {100, 50, 20, 5, 1}
+                Executa("INSERT INTO COMPOSICAO_CEDULA (ccdCodIndicEconomico, ccdValorFacial, ccdTpClassif) VALUES ('DI1', ?, 2)", v)
+            Next
+            Menu(mdi, 6)
+            Dim f As PelmeRa.f77VTApuracaoCusto = Application.OpenForms.OfType(Of PelmeRa.f77VTApuracaoCusto)().Single()
+            f.opOpcAtual(0).Value = True
+            f.chkTpPessoa.Value = 1
+            f.txeDataInicio.Text = "01/12/2026"
+            f.txeDataFinal.Text = "31/12/2026"
+            f.opCrtApur(1).Value = True
+            f.txNroDias.Text = "22"
+            f.ckAtualizEstq.Value = 1
+            Avisos.Clear()
+            Chama(f, "cmdAtualiz_Click")
+            Assert.Equal(44.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ? AND vtiCodLinha = ?", EMP, 990401, "D30")))
+            Assert.Equal(56.0, CDbl(Valor("SELECT evlEstoque FROM ESTQ_VALE_TRANSP WHERE evlCodEmpresa = ? AND evlCodLinha = ? AND evlNroFilial = 1", EMP, "D30")))
+            Assert.Equal(802.0, CDbl(Valor("SELECT evlEstoque FROM ESTQ_VALE_TRANSP WHERE evlCodEmpresa = ? AND evlCodLinha = ? AND evlNroFilial = 1", EMP, "D40")))
+            Dim notas As New List(Of String)
+            Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT cciCedula, cciNroCedulas FROM COMPOSICAO_CEDULA_INDIV WHERE cciCodEmpresa = ? AND cciCodPessoa = ? AND cciCodLinha = ? ORDER BY cciCedula DESC", EMP, 990401, "D40")
+            Do While Not rs.EOF
+                notas.Add(CDbl(rs.Fields(0).Value) & "x" & CDbl(rs.Fields(1).Value))
+                rs.MoveNext()
+            Loop
+            rs.Close()
+            Assert.Equal("100x1 50x1 20x2 5x1 1x3", String.Join(" ", notas))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J33_Distribuicao_imprime_entrega_e_apoio()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Try
+            Menu(mdi, 7)
+            Dim f As PelmeRa.f76VTEntregaVale = Application.OpenForms.OfType(Of PelmeRa.f76VTEntregaVale)().Single()
+            f.optOpc(0).Value = True
+            f.chkTpPessoa.Value = 1
+            f.txeDataInicio.Text = "01/12/2026"
+            f.txeDataFinal.Text = "31/12/2026"
+            f.opRelat(0).Value = True
+            Barra(f.CRTBAR1, "IMPRIME")()
+            Dim pag As String = Pagina()
+            Assert.Contains("rbenvl", pag)
+            Assert.Contains("{VALE_TRANSP_INDIV.vtiCodEmpresa} = 'D01' and {MATRICULA_EXTERNA.mteCandidato} = 0", pag)
+            Assert.Contains("QbrLot= 1", pag)
+            f.opRelat(1).Value = True
+            Barra(f.CRTBAR1, "IMPRIME")()
+            Assert.Contains("rbenap", Pagina())
+            SemAvisos()
+        Finally
+            Fecha()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub J29_Linhas_por_pessoa_inclui_dias_fixos_imprime_e_exclui()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Try
+            Pessoa()
+            Executa("INSERT INTO LINHA (linCodLinha, linDenominacao, linCodPrestador, linTipoPassagem, linHabilitado) VALUES (?, ?, ?, '1', 0)", "D31", "Expresso", "DP1")
+            Executa("INSERT INTO LINHA_PRECO (lprCodLinha, lprDataPreco, lprValorPassagem, lprReserva) VALUES (?, ?, ?, '1')", "D31", New Date(2026, 6, 1), 6.0)
+            Menu(mdi, 2)
+            Dim f As PelmeRa.f76VTLinhaIndividual = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhaIndividual)().Single()
+            f.CRMATR1.CR_SetPessoa(990401)
+            Assert.Equal("D30", f.grCot.TextMatrix(1, 0))
+            ComModal(Of PelmeRa.f76VTLinhaIndivEdita)(Sub(d)
+                                                          d.txCodLinha.Text = "D31"
+                                                          d.txNroPass.Text = "3"
+                                                          Barra(d.CRTBAR1, "SALVA")()
+                                                      End Sub, Barra(f.CRTBAR1, "INCLUI"))
+            Assert.Equal(3, CInt(Valor("SELECT lidNroPassagDia FROM LINHA_INDIV_DATA WHERE lidCodPessoa = ? AND lidCodLinha = ?", 990401, "D31")))
+            Assert.Equal("D31", f.grCot.TextMatrix(2, 0))
+
+            f.txDVlTransp.Text = "15"
+            Chama(f, "cmdSalva_Click")
+            Assert.Equal(15, CInt(Valor("SELECT pffDiasVlTransp FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", 990401)))
+
+            Barra(f.CRTBAR1, "IMPRIME")()
+            Dim imp As PelmeRa.f76VTLinhaIndivImp = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhaIndivImp)().Single()
+            imp.optOpc(3).Value = True
+            Barra(imp.CRTBAR1, "IMPRIME")()
+            Dim pag As String = Pagina()
+            Assert.Contains("rblnin", pag)
+            Assert.Contains("{MATRICULA_EXTERNA.mteNroFilial} = 1 and {MATRICULA_EXTERNA.mteNroMatrExterno} = 401", pag)
+            imp.Close()
+            SemAvisos()
+
+            f.grCot.Row = 2
+            Barra(f.CRTBAR1, "EXCLUI")()
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM LINHA_INDIV_DATA WHERE lidCodPessoa = ? AND lidCodLinha = ?", 990401, "D31")))
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM LINHA_INDIV_DATA WHERE lidCodPessoa = ?", 990401)))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub J28_Precos_e_estoque_da_linha()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Try
+            Pessoa()
+            Menu(mdi, 0)
+            Dim f As PelmeRa.f76VTLinhasTransp = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhasTransp)().Single()
+            Linha(f, "D30")
+            Assert.Equal("4.50", f.grCot.TextMatrix(f.grCot.Row, 2).Replace(",", "."))
+            ' The price screen: a new price, printed; leaving it ends the wait of the lines screen.
+            Dim pag As String = ""
+            Dim t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   t.Stop()
+                                   Dim p As PelmeRa.f76VTPassagem = Application.OpenForms.OfType(Of PelmeRa.f76VTPassagem)().Single()
+                                   Try
+                                       ComModal(Of PelmeRa.f76VTPassagemEdita)(Sub(d)
+                                                                                   d.IndData.Text = "01/12/2026"
+                                                                                   d.IndValor.Text = "5"
+                                                                                   Barra(d.CRTBAR1, "SALVA")()
+                                                                               End Sub, Barra(p.CRTBAR1, "INCLUI"))
+                                       Barra(p.CRTBAR1, "IMPRIME")()
+                                       Dim imp As PelmeRa.f76VTPassagemPrecoImprime = Application.OpenForms.OfType(Of PelmeRa.f76VTPassagemPrecoImprime)().Single()
+                                       imp.optOpc(1).Value = True
+                                       Barra(imp.CRTBAR1, "IMPRIME")()
+                                       pag = Pagina()
+                                       imp.Close()
+                                   Finally
+                                       Barra(p.CRTBAR1, "SAI")()
+                                   End Try
+                               End Sub
+            t.Start()
+            Chama(f, "cmdPrecos_Click")
+            t.Dispose()
+            Assert.Equal(5.0, CDbl(Valor("SELECT lprValorPassagem FROM LINHA_PRECO WHERE lprCodLinha = ? AND lprDataPreco = ?", "D30", New Date(2026, 12, 1))))
+            Assert.Equal("1", Valor("SELECT lprReserva FROM LINHA_PRECO WHERE lprCodLinha = ? AND lprDataPreco = ?", "D30", New Date(2026, 12, 1)))
+            Assert.Equal("0", Valor("SELECT lprReserva FROM LINHA_PRECO WHERE lprCodLinha = ? AND lprDataPreco = ?", "D30", New Date(2026, 11, 1)))
+            Assert.Contains("rblnpr", pag)
+            Assert.Contains("{LINHA_PRECO.lprCodLinha} = 'D30'", pag)
+            Linha(f, "D30")
+            Assert.Equal("5.00", f.grCot.TextMatrix(f.grCot.Row, 2).Replace(",", "."))
+
+            ' The stock screen: branch 1 gets 300 vouchers, printed for this line.
+            Chama(f, "cmdEstoque_Click")
+            Dim e As PelmeRa.f76VTEstoque = Application.OpenForms.OfType(Of PelmeRa.f76VTEstoque)().Single()
+            ComModal(Of PelmeRa.f76VTEstoqueEdita)(Sub(d)
+                                                       d.txNroFilial.Text = "1"
+                                                       d.txNomeFilial.Text = "Filial Um"
+                                                       d.IndValor.Text = "300"
+                                                       Barra(d.CRTBAR1, "SALVA")()
+                                                   End Sub, Barra(e.CRTBAR1, "INCLUI"))
+            Assert.Equal(300.0, CDbl(Valor("SELECT evlEstoque FROM ESTQ_VALE_TRANSP WHERE evlCodEmpresa = ? AND evlCodLinha = ? AND evlNroFilial = 1", EMP, "D30")))
+            Assert.Equal("Filial Um", e.grCot.TextMatrix(1, 1))
+            Barra(e.CRTBAR1, "IMPRIME")()
+            Dim ei As PelmeRa.f76VTEstoqueImprime = Application.OpenForms.OfType(Of PelmeRa.f76VTEstoqueImprime)().Single()
+            ei.optOpc(1).Value = True
+            Barra(ei.CRTBAR1, "IMPRIME")()
+            pag = Pagina()
+            Assert.Contains("rbestq", pag)
+            Assert.Contains("{LINHA.linCodLinha} = 'D30'and {ESTQ_VALE_TRANSP.evlCodEmpresa} = 'D01'", pag)
+            SemAvisos()
+        Finally
+            Fecha()
+        End Try
+    End Sub
+    ' A line whose newest price is not the active one stops the list until the definition runs.
+    <Fact>
+    Public Sub J28_Definir_precos_ativos_marca_o_preco_mais_novo()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Try
+            Pessoa()
+            Executa("UPDATE LINHA_PRECO SET lprReserva = '0' WHERE lprCodLinha = ?", "D30")
+            Executa("INSERT INTO LINHA_PRECO (lprCodLinha, lprDataPreco, lprValorPassagem, lprReserva) VALUES (?, ?, ?, '1')", "D30", New Date(2025, 6, 1), 3.0)
+            Menu(mdi, 0)
+            Dim f As PelmeRa.f76VTLinhasTransp = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhasTransp)().Single()
+            Assert.Contains(Avisos, Function(a) a.StartsWith("Execute a rotina de definição dos preços ativos!"))
+            Assert.Equal("", f.grCot.TextMatrix(1, 0))
+            Avisos.Clear()
+            Chama(f, "cmdDefPrecos_Click")
+            Assert.Equal("1", Valor("SELECT lprReserva FROM LINHA_PRECO WHERE lprCodLinha = ? AND lprDataPreco = ?", "D30", New Date(2026, 11, 1)))
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM LINHA_PRECO WHERE lprCodLinha = ? AND lprReserva = '1'", "D30")))
+            Linha(f, "D30")
+            Assert.Equal("4.50", f.grCot.TextMatrix(f.grCot.Row, 2).Replace(",", "."))
+            SemAvisos()
+        Finally
+            Fecha()
+        End Try
+    End Sub
+End Class
