@@ -874,3 +874,15 @@ ALTER TABLE CES_CARGO ADD COLUMN IF NOT EXISTS DenomEstrangeira VARCHAR(100), AD
 -- added by rel
 -- Competences are yyyymm numbers: the reports and the salary summary compare fihDataCompet = 202612.
 ALTER TABLE FICHAFINANC_HEADER MODIFY fihDataCompet INT;
+
+-- added by rea
+-- Band tables picked in f76SelecaoTabFaixa (company code or the shared "000"); a band: its upper
+-- limit and the raise percentage (CR_fEnquadraValor).
+CREATE TABLE IF NOT EXISTS TABELA_HEADER (tabCodEmpresa VARCHAR(10) NOT NULL, tabCodTabela VARCHAR(10) NOT NULL, tabDenominacao VARCHAR(60), PRIMARY KEY (tabCodEmpresa, tabCodTabela));
+CREATE TABLE IF NOT EXISTS TABELA_FAIXA (tbfCodEmpresa VARCHAR(10) NOT NULL, tbfCodTabela VARCHAR(10) NOT NULL, tbfDtInicVigencia DATE NOT NULL, tbfDtFimVigencia DATE, tbfValorFaixa DECIMAL(15,2) NOT NULL, tbfPercentual DOUBLE, PRIMARY KEY (tbfCodEmpresa, tbfCodTabela, tbfDtInicVigencia, tbfValorFaixa));
+
+-- added by vt
+-- Payroll movements of the VT posting (oMovimento): the competence is a yyyymm number.
+ALTER TABLE MOVIMENTO MODIFY movDataCompetencia INT;
+-- The Folha de Benefícios criterion sums FICHAFINANC_DETALHE by finDataCompet = yyyymm.
+ALTER TABLE FICHAFINANC_DETALHE MODIFY finDataCompet INT;

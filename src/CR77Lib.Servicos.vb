@@ -234,8 +234,10 @@ Namespace Global.CR77Lib
             Return True
         End Function
 
-        ' Fits a value into the salary bands table pCodTabela in force on pDataVig: pResultado gets the
-        ' value of the band level that holds it (the first level not below it). False + error props when none.
+        ' Fits a value into band table pCodTabela (TABELA_FAIXA, chosen in f76SelecaoTabFaixa: the company's
+        ' or the shared "000") of validity pDataVig: the first band whose limit is not below pValorIni gives
+        ' the percentage; pResultado = pValorFim raised by it (pModo > 0: avos, the percentage times pModo/12).
+        ' False + error props when none.
         Public Function CR_fEnquadraValor(ByVal pValorIni As Double, ByVal pValorFim As Double, ByVal pModo As Integer, ByVal pDataVig As Object, ByVal pCodTabela As String, ByRef pResultado As Object) As Boolean
             Try
                 Dim d As Date
@@ -243,12 +245,12 @@ Namespace Global.CR77Lib
                     CRL_Erro(168, "Data de vigência da tabela de faixas inválida.", "CR_fEnquadraValor", 0)
                     Return False
                 End If
-                Dim v As Object = CRL_Valor("SELECT MIN(N.ValorNivel) FROM CES_TABSAL_NIVEL N WHERE N.CodEmpresa = ? AND N.CodTabela = ? AND N.DataVigencia = (SELECT MAX(V.DataVigencia) FROM CES_TABSAL_VIGENCIA V WHERE V.CodEmpresa = N.CodEmpresa AND V.CodTabela = N.CodTabela AND V.DataVigencia <= ?) AND N.ValorNivel >= ?", P_EmpTabSalar & "", pCodTabela & "", d, pValorIni)
+                Dim v As Object = CRL_Valor("SELECT tbfPercentual FROM TABELA_FAIXA WHERE tbfCodEmpresa IN (?, '000') AND tbfCodTabela = ? AND tbfDtInicVigencia = ? AND tbfValorFaixa >= ? ORDER BY CASE WHEN tbfCodEmpresa = '000' THEN 1 ELSE 0 END, tbfValorFaixa", CR77LibLogin.HSIS.CodEmpresa & "", pCodTabela & "", d, pValorIni)
                 If v Is Nothing OrElse IsDBNull(v) Then
                     CRL_Erro(179, "Valor " & Format(pValorIni, "#,##0.00") & " fora da tabela de faixas " & pCodTabela & ".", "CR_fEnquadraValor", 0)
                     Return False
                 End If
-                pResultado = CDbl(v)
+                pResultado = pValorFim * (1 + CDbl(v) / 100 * If(pModo > 0, pModo / 12, 1))
                 Return True
             Catch ex As Exception
                 CRL_Erro(Err.Number, ex.Message, "CR_fEnquadraValor", 0)

@@ -138,22 +138,23 @@ Namespace Global.CR77Lib
         End Function
 
         ' ---- payroll ----
+        ' Sheet codes are the 4-digit text "0102"; callers pass it so or as the number 102.
         Public Function CR_fGetTipoFolha(ByVal pCodEmpresa As String, ByVal pCodFolha As Object) As Short
-            Return CShort(Val(Texto(CRL_Valor("SELECT tpfTipoFolha FROM TIPO_FOLHA WHERE tpfCodEmpresa = ? AND tpfCodFolha = ?", pCodEmpresa & "", Trim(pCodFolha & "")))))
+            Return CShort(Val(Texto(CRL_Valor("SELECT tpfTipoFolha FROM TIPO_FOLHA WHERE tpfCodEmpresa = ? AND tpfCodFolha = ?", pCodEmpresa & "", Format(Val(pCodFolha & ""), "0000")))))
         End Function
 
         Public Function CR_fGetNomeFolha(ByVal pCodEmpresa As String, ByVal pCodFolha As Object) As String
-            Return Texto(CRL_Valor("SELECT tpfDenominacao FROM TIPO_FOLHA WHERE tpfCodEmpresa = ? AND tpfCodFolha = ?", pCodEmpresa & "", Trim(pCodFolha & "")))
+            Return Texto(CRL_Valor("SELECT tpfDenominacao FROM TIPO_FOLHA WHERE tpfCodEmpresa = ? AND tpfCodFolha = ?", pCodEmpresa & "", Format(Val(pCodFolha & ""), "0000")))
         End Function
 
         ' Benefit payroll kind of sheet pCodFolha (0 = not a benefit sheet).
         Public Function CR_f77GetFolhaBeneficio(ByVal pCodEmpresa As String, ByVal pCodFolha As Object) As Short
-            Return CShort(Val(Texto(CRL_Valor("SELECT tpfFolhaBeneficio FROM TIPO_FOLHA WHERE tpfCodEmpresa = ? AND tpfCodFolha = ?", pCodEmpresa & "", Trim(pCodFolha & "")))))
+            Return CShort(Val(Texto(CRL_Valor("SELECT tpfFolhaBeneficio FROM TIPO_FOLHA WHERE tpfCodEmpresa = ? AND tpfCodFolha = ?", pCodEmpresa & "", Format(Val(pCodFolha & ""), "0000")))))
         End Function
 
         ' True when sheet pCodFolha is paid to this person type, salary type and receipt code (empty criterion = any).
         Public Function CR_fVerifFolha(ByVal pCodFolha As Object, ByVal pTipoPessoa As Object, ByVal pTipoSalario As Object, ByVal pCodRecebimento As Object) As Boolean
-            Dim rs As ADODB.Recordset = CRL_Consulta("SELECT tpfTipoPessoa, tpfTipoSalario, tpfCodRecebimento FROM TIPO_FOLHA WHERE tpfCodEmpresa = ? AND tpfCodFolha = ?", P_EmpTpFolha & "", Trim(pCodFolha & ""))
+            Dim rs As ADODB.Recordset = CRL_Consulta("SELECT tpfTipoPessoa, tpfTipoSalario, tpfCodRecebimento FROM TIPO_FOLHA WHERE tpfCodEmpresa = ? AND tpfCodFolha = ?", P_EmpTpFolha & "", Format(Val(pCodFolha & ""), "0000"))
             If rs.EOF Then Return False
             Return Aceita(rs.Fields("tpfTipoPessoa").Value, pTipoPessoa) AndAlso Aceita(rs.Fields("tpfTipoSalario").Value, pTipoSalario) AndAlso Aceita(rs.Fields("tpfCodRecebimento").Value, pCodRecebimento)
         End Function

@@ -81,7 +81,9 @@ Namespace Global.CRSql80
                         i += 1
                     End If
                 End While
-                mSQLGerado = sb.ToString()
+                ' "A.x=B.y NULL" in a join marks the outer side; the LEFT JOIN already says so here.
+                mSQLGerado = System.Text.RegularExpressions.Regex.Replace(sb.ToString(),
+                    "([\w.]+\s*=\s*[\w.]+)\s+NULL(?=\s*(\)|AND\b))", "$1", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 Return True
             Catch ex As Exception
                 mMsgErro = ex.Message

@@ -66,9 +66,8 @@ Friend Class f76GruposImprime
 
 		'IMPRIME SOMENTE O GRUPO DESTA TELA
 		If optOpc(1).Value = True Then
-			' This replaces the company filter instead of adding to it, so for the current
-			' selection only CODGRUPO restricts the report.
-			sFil = "{CES_GRUPO_ATIVIDADE.CODGRUPO} = '" & Replace(mCodGrupo, "'", "''") & "'"
+			' The group is added to the company filter, as group codes repeat across companies.
+			sFil = sFil & " and {CES_GRUPO_ATIVIDADE.CODGRUPO} = '" & Replace(mCodGrupo, "'", "''") & "'"
 		End If
 
 		'PASSA FORMULA DE SELECAO

@@ -214,7 +214,7 @@ TrataErro:
             chkQbrFil.Enabled = True
             Exit Sub
         Else
-            liFilial = cbFilial.List(cbFilial.ListIndex)
+            liFilial = Val(cbFilial.List(cbFilial.ListIndex))
             opLot(1).Enabled = True
             ' With a single branch, the branch break is forced on and locked.
             chkQbrFil.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked

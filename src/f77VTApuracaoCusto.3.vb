@@ -212,10 +212,10 @@ Cont002:
 			grCot.Text = ""
 			grCot.Col = 3
 			grCot.CellAlignment = AlignmentSettings.flexAlignCenterBottom
-			grCot.Text = Format(oParam.DtInicVigencia, "dd/mm/yyyy")
+			grCot.Text = Format(oParam.DtInicVigencia, "dd/MM/yyyy")
 			grCot.Col = 4
 			grCot.CellAlignment = AlignmentSettings.flexAlignCenterBottom
-			grCot.Text = Format(oParam.DtFimVigencia, "dd/mm/yyyy")
+			grCot.Text = Format(oParam.DtFimVigencia, "dd/MM/yyyy")
 			grCot.Col = 5
 			grCot.CellAlignment = AlignmentSettings.flexAlignCenterBottom
 			grCot.Text = C_fCaracFolhaLit(VB6SpecialMethods.ByVal6(oParam.CaracFolha), iRet)
@@ -224,7 +224,7 @@ Cont002:
 			grCot.Text = Format(oParam.DataCompetencia, "000#\/0#")
 			grCot.Col = 7
 			grCot.CellAlignment = AlignmentSettings.flexAlignCenterBottom
-			grCot.Text = Format(Mid(oParam.Reserva, 2, 4), "0#\.0#")
+			grCot.Text = VBLibrary.VB6Methods.Format6(Mid(oParam.Reserva, 2, 4), "0#\.0#", 0, 0)
 			iCont = iCont + 1
 			If iCont > grCot.Rows - 1 Then
 				grCot.Rows = iCont + 1

@@ -81,6 +81,17 @@ Public Class CadastrosTests
             f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
             Assert.Equal("Grupo Alterado", Valor("SELECT Denominacao FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa='A01' AND CodGrupo='G1'"))
 
+            ' print of the current group keeps the company filter
+            f.grGrade.Row = 1
+            Chama(f, "grGrade_Click")
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Dim imp = Application.OpenForms.OfType(Of PelmeRa.f76GruposImprime)().Single()
+            imp.optOpc(1).Value = True
+            imp.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Dim sPag As String = Pagina()
+            imp.Close()
+            Assert.Contains("{CES_GRUPO_ATIVIDADE.CODEMPRESA} = 'A01' and {CES_GRUPO_ATIVIDADE.CODGRUPO} = 'G1'", sPag)
+
             ' classes of the group
             f.grGrade.Row = 1
             Chama(f, "grGrade_Click")
@@ -176,6 +187,15 @@ Public Class CadastrosTests
             Dim sPag As String = Pagina()
             Assert.Contains("rccarg", sPag)
             Assert.Contains("{CES_CARGO.CodEmpresa} = 'A01'", sPag)
+            ' only enabled positions when the box is ticked
+            fConsulta("UPDATE CES_CARGO SET Habilitado = 1 WHERE CodEmpresa = 'A01' AND CodCargo = 'K0'")
+            f.chkCargosAtivos.Value = 1
+            Chama(f, "chkCargosAtivos_Click")
+            Assert.Equal("K2", f.grGrade.TextMatrix(1, 0))
+            f.chkCargosAtivos.Value = 0
+            Chama(f, "chkCargosAtivos_Click")
+            Assert.Equal("K0", f.grGrade.TextMatrix(1, 0))
+
             f.grGrade.Row = 2
             Chama(f, "grGrade_Click")
             f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
@@ -195,7 +215,7 @@ Public Class CadastrosTests
                                     pAcao(f)
                                     f.Close()
                                 Catch ex As Exception
-                                    IO.File.AppendAllText("/tmp/cad/trace.txt", ex.ToString())
+                                    Avisos.Add(ex.ToString())
                                     f.Dispose()
                                 End Try
                             End Sub
@@ -211,27 +231,17 @@ Public Class CadastrosTests
         fConsulta("DELETE FROM GRATIF_PESSOA WHERE gpsCodTabela = ?", "GA")
         Try
             Dim f = Menu(Of PelmeRa.f76TabGratificacao)(mdi, 6)
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "1 " & vbLf)
             f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "2 " & vbLf)
             f.txCodTabela.Text = "GA"
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "3 " & vbLf)
             f.txDenominacao.Text = "Chefias"
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "4 " & vbLf)
             f.txeDataVigencia.Text = "01/03/2026"
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "5 " & vbLf)
             f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "6 " & vbLf)
             Assert.True("Chefias" = CStr(Valor("SELECT gtfDenominacao FROM GRATIFICACAO WHERE gtfCodEmpresa='A01' AND gtfCodTabela='GA' AND gtfDataVigencia='2026-03-01'")), String.Join("|", Avisos))
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "7 " & vbLf)
             f.grCot.Row = 1
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "8 " & vbLf)
             Chama(f, "grCot_Click")
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "9 " & vbLf)
             Assert.True(f.cmdGratificacoes.Enabled)
 
             Dim sErro As String = ""
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "10 " & vbLf)
             Dim tm = NoModal(Of PelmeRa.f76TabGratificacaoValores)(
                 Sub(v)
                     Try
@@ -244,57 +254,302 @@ Public Class CadastrosTests
                         sErro = ex.ToString()
                     End Try
                 End Sub)
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "11 " & vbLf)
             Chama(f, "cmdGratificacoes_Click")
             tm.Dispose()
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "12 " & vbLf)
             Assert.Equal("", sErro)
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "13 " & vbLf)
             Assert.True(150 = CDec(If(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa='A01' AND gvlCodTabela='GA' AND gvlCodGratificacao='F1'"), -1)), String.Join("|", Avisos))
 
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "14 " & vbLf)
             f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
             Dim imp = Application.OpenForms.OfType(Of PelmeRa.f76TabGratificacaoImp)().Single()
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "15 " & vbLf)
             imp.optOpc(1).Value = True
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "16 " & vbLf)
             imp.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "17 " & vbLf)
             Dim sPag As String = Pagina()
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "18 " & vbLf)
             imp.Close()
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "19 " & vbLf)
             Assert.Contains("rctabg", sPag)
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "20 " & vbLf)
             Assert.Contains("{GRATIFICACAO.gtfCodEmpresa} = 'A01'", sPag)
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "21 " & vbLf)
             Assert.Contains("'GA'", sPag)
 
             ' refused while a person has a function of the table
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "22 " & vbLf)
             fConsulta("INSERT INTO GRATIF_PESSOA (gpsCodPessoa, gpsCodTabela, gpsDataVigencia, gpsCodGratificacao) VALUES (?, 'GA', '2026-03-01', 'F1')", 990101)
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "23 " & vbLf)
             f.grCot.Row = 1
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "24 " & vbLf)
             Chama(f, "grCot_Click")
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "25 " & vbLf)
             f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "26 " & vbLf)
             Assert.NotNull(Valor("SELECT gtfCodTabela FROM GRATIFICACAO WHERE gtfCodEmpresa='A01' AND gtfCodTabela='GA'"))
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "27 " & vbLf)
             fConsulta("DELETE FROM GRATIF_PESSOA WHERE gpsCodTabela = ?", "GA")
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "28 " & vbLf)
             f.grCot.Row = 1
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "29 " & vbLf)
             Chama(f, "grCot_Click")
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "30 " & vbLf)
             f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "31 " & vbLf)
             Assert.Null(Valor("SELECT gtfCodTabela FROM GRATIFICACAO WHERE gtfCodEmpresa='A01' AND gtfCodTabela='GA'"))
-            IO.File.AppendAllText("/tmp/cad/trace.txt", "32 " & vbLf)
             Assert.Null(Valor("SELECT gvlCodTabela FROM GRATIF_VALOR WHERE gvlCodEmpresa='A01' AND gvlCodTabela='GA'"))
         Finally
             Fecha(mdi)
+        End Try
+    End Sub
+    ' Group G1 of company A01 with class C1.
+    Private Shared Sub GrupoComClasse()
+        For Each t In {"CES_CLASSE_CARGO", "CES_CLASSE", "CES_GRUPO_ATIVIDADE"}
+            fConsulta("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
+        Next
+        fConsulta("INSERT INTO CES_GRUPO_ATIVIDADE (CodEmpresa, CodGrupo, Denominacao) VALUES ('A01', 'G1', 'Grupo Um')")
+        fConsulta("INSERT INTO CES_CLASSE (CodEmpresa, CodGrupo, CodClasse, PontosInferior, PontosSuperior) VALUES ('A01', 'G1', 'C1', 0, '10')")
+    End Sub
+
+    <Fact>
+    Public Sub J13_TabelaSalarial_Tabela_Vigencia_Ativa_Niveis_Exclui()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        GrupoComClasse()
+        For Each t In {"CES_TABSAL_NIVEL", "CES_TABSAL_VIGENCIA", "CES_TABSAL_HEADER"}
+            fConsulta("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
+        Next
+        Try
+            Dim f = Menu(Of PelmeRa.f76TabelaSalarial)(mdi, 3)
+            f.cbGrupos.ListIndex = 1
+            Chama(f, "cbGrupos_Click")
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            f.txCodTabela.Text = "TS1"
+            f.txDenominacao.Text = "Tabela Um"
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Assert.True("Tabela Um" = CStr(Valor("SELECT Denominacao FROM CES_TABSAL_HEADER WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodTabela='TS1'")), String.Join("|", Avisos))
+
+            ' a date for the table, then activate it
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1"))
+            f.txeDtVigencia.Enabled = True
+            f.txeDtVigencia.Text = "01/02/2026"
+            Chama(f, "cmdIncluiVigencia_Click")
+            Assert.True(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TS1' AND DataVigencia='2026-02-01'") IsNot Nothing, String.Join("|", Avisos))
+            Dim nData = f.tvTabSal.Nodes("TABTS1").Child
+            Chama(f, "tvTabSal_NodeClick", nData)
+            Chama(f, "cmdAtiva_Click")
+            Assert.Equal(1, CInt(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TS1' AND DataVigencia='2026-02-01'")))
+            Assert.Contains("ATIVA", f.tvTabSal.Nodes("TABTS1").Child.Text)
+
+            ' print of the current table and date
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1").Child)
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Dim imp = Application.OpenForms.OfType(Of PelmeRa.f76TabelaSalarialImp)().Single()
+            imp.optOpc(1).Value = True
+            imp.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Dim sPag As String = Pagina()
+            imp.Close()
+            Assert.Contains("rctabs", sPag)
+            Assert.Contains("'A01'", sPag)
+            Assert.Contains("'TS1'", sPag)
+            Assert.Contains("Date(2026,2,1)", sPag.Replace(" ", ""))
+
+            ' levels generated from 1000 with a fixed step of 100
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1").Child)
+            Chama(f, "cmdNiveis_Click")
+            Dim n = Application.OpenForms.OfType(Of PelmeRa.f76TabSalNiveis)().Single()
+            n.cbClasses.ListIndex = 0
+            Chama(n, "cbClasses_Click")
+            n.txNivel.Text = "1" : n.txValorInicial.Text = "1000" : n.txNroNiveis.Text = "3" : n.txDelta.Text = "100"
+            n.optDelta(0).Value = True
+            Chama(n, "cmdGera_Click")
+            Assert.True(1200 = CDbl(If(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TS1' AND CodClasse='C1' AND NroNivel=3"), 0)), String.Join("|", Avisos))
+
+            ' a level typed alone
+            n.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            n.cbClasses.ListIndex = 0
+            Chama(n, "cbClasses_Click")
+            n.txNivel.Text = "4" : n.txValor.Text = "1500"
+            n.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Assert.True(1500 = CDbl(If(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TS1' AND CodClasse='C1' AND NroNivel=4"), 0)), String.Join("|", Avisos))
+
+            ' a percentage step of 5,5% with rounding to whole units (rounding screen, option 1)
+            Dim tm0 = NoModal(Of PelmeRa.f76Arredondamento)(Sub(r)
+                                                               r.optArredon(1).Value = True
+                                                               Chama(r, "optArredon_Click", CShort(1))
+                                                               Chama(r, "cmdOK_Click")
+                                                           End Sub)
+            Chama(n, "cmdOpcArred_Click")
+            tm0.Dispose()
+            n.cbClasses.ListIndex = 0
+            Chama(n, "cbClasses_Click")
+            n.txNivel.Text = "1" : n.txValorInicial.Text = "1000" : n.txNroNiveis.Text = "3" : n.txDelta.Text = CStr(0.055)
+            n.optDelta(1).Value = True
+            Chama(n, "cmdGera_Click")
+            Assert.True(1113 = CDbl(If(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TS1' AND CodClasse='C1' AND NroNivel=3"), 0)), String.Join("|", Avisos))
+            Assert.Null(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TS1' AND CodClasse='C1' AND NroNivel=4"))
+            n.Close()
+
+            ' a second, inactive date is deleted alone
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1"))
+            f.txeDtVigencia.Enabled = True
+            f.txeDtVigencia.Text = "01/06/2026"
+            Chama(f, "cmdIncluiVigencia_Click")
+            Dim nova As VBLibrary.VB6Node = Nothing
+            For Each nd As VBLibrary.VB6Node In f.tvTabSal.Nodes("TABTS1").Nodes
+                If Not nd.Text.Contains("ATIVA") Then nova = nd
+            Next
+            Chama(f, "tvTabSal_NodeClick", nova)
+            Dim tm = NoModal(Of PelmeRa.f76TabSalExclui)(Sub(x)
+                                                            x.optExclusao(1).Value = True
+                                                            Chama(x, "cmdExclui_Click")
+                                                        End Sub)
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
+            tm.Dispose()
+            Assert.Null(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TS1' AND DataVigencia='2026-06-01'"))
+            Assert.NotNull(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TS1' AND DataVigencia='2026-02-01'"))
+        Finally
+            CR77Lib.I_ModoArredonda = 0
+            Fecha(mdi)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub J14_TabReferencia_Tabela_Vigencia_Ativa_Niveis_Exclui()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        GrupoComClasse()
+        For Each t In {"CES_TABREF_NIVEL", "CES_TABREF_VIGENCIA", "CES_TABREF_HEADER", "CES_TABREF_PARAMETRO"}
+            fConsulta("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
+        Next
+        Try
+            Dim f = Menu(Of PelmeRa.f76TabReferencia)(mdi, 4)
+            f.cbGrupos.ListIndex = 1
+            Chama(f, "cbGrupos_Click")
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            f.txCodTabela.Text = "TR1"
+            f.txDenominacao.Text = "Referencia Um"
+            ' the number of levels per class must be odd
+            f.txNroNiveis.Text = "4"
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Assert.Null(Valor("SELECT Denominacao FROM CES_TABREF_HEADER WHERE CodEmpresa='A01' AND CodTabela='TR1'"))
+            f.txNroNiveis.Text = "3"
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Assert.True(3 = CInt(If(Valor("SELECT NroNiveisPorClasse FROM CES_TABREF_HEADER WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodTabela='TR1'"), 0)), String.Join("|", Avisos))
+
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1"))
+            f.txeDtVigencia.Enabled = True
+            f.txeDtVigencia.Text = "01/02/2026"
+            Chama(f, "cmdIncluiVigencia_Click")
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1").Child)
+            Chama(f, "cmdAtiva_Click")
+            Assert.True(1 = CInt(If(Valor("SELECT Ativa FROM CES_TABREF_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TR1' AND DataVigencia='2026-02-01'"), 0)), String.Join("|", Avisos))
+
+            ' print of the current table and date
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1").Child)
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Dim imp = Application.OpenForms.OfType(Of PelmeRa.f76TabReferenciaImp)().Single()
+            imp.optOpc(1).Value = True
+            imp.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Dim sPag As String = Pagina()
+            imp.Close()
+            Assert.Contains("rctbrf", sPag)
+            Assert.Contains("'A01'", sPag)
+            Assert.Contains("'TR1'", sPag)
+            Assert.Contains("Date(2026,2,1)", sPag.Replace(" ", ""))
+
+            ' a level typed for class C1
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1").Child)
+            Dim sErro As String = ""
+            Dim tm = NoModal(Of PelmeRa.f76TabRefNiveisNv)(
+                Sub(n)
+                    Try
+                        n.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+                        n.cbClasses.ListIndex = 0
+                        Chama(n, "cbClasses_Click")
+                        n.txNivel.Text = "1" : n.txValor.Text = "2500" : n.txDelta.Text = "0"
+                        n.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+                        ' RTG parameters: defaults made for the 3 levels, the first one changed
+                        Dim tp = NoModal(Of PelmeRa.f76TabRefParametros)(
+                            Sub(pr)
+                                pr.grCot.Row = 1
+                                Chama(pr, "grCot_Click")
+                                pr.txValor.Text = "10"
+                                pr.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+                            End Sub)
+                        Chama(n, "cmdParametros_Click")
+                        tp.Dispose()
+                    Catch ex As Exception
+                        sErro = ex.ToString()
+                    End Try
+                End Sub)
+            Chama(f, "cmdNiveis_Click")
+            tm.Dispose()
+            Assert.Equal("", sErro)
+            Assert.True(2500 = CDbl(If(Valor("SELECT ValorNivel FROM CES_TABREF_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TR1' AND CodClasse='C1' AND NroNivel=1"), 0)), String.Join("|", Avisos))
+            Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM CES_TABREF_PARAMETRO WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodTabela='TR1'")))
+            Assert.True(10 = CDbl(If(Valor("SELECT Percentual FROM CES_TABREF_PARAMETRO WHERE CodEmpresa='A01' AND CodTabela='TR1' AND nroParametro=1"), 0)), String.Join("|", Avisos))
+
+            ' the whole table goes
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1"))
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
+            Assert.Null(Valor("SELECT CodTabela FROM CES_TABREF_HEADER WHERE CodEmpresa='A01' AND CodTabela='TR1'"))
+            Assert.Null(Valor("SELECT CodTabela FROM CES_TABREF_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TR1'"))
+            Assert.Null(Valor("SELECT CodTabela FROM CES_TABREF_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TR1'"))
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub J17_SolicAltSalarial_Inclui_Filtra_Edita_Exclui()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        fConsulta("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado IN (990171, 990172)")
+        fConsulta("DELETE FROM MATRICULA_EXTERNA WHERE mteCodPessoa IN (990171, 990172)")
+        fConsulta("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990172")
+        fConsulta("DELETE FROM CES_CARGO WHERE CodEmpresa = ?", "A01")
+        fConsulta("DELETE FROM CES_CLASSE_CARGO WHERE CodEmpresa = ?", "A01")
+        fConsulta("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) VALUES ('A01', 'K7', 'Analista', 0)")
+        fConsulta("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario) VALUES (990172, 'K7', 0, 3000)")
+        For Each c In {990171, 990172}
+            fConsulta("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteCandidato, mteNroMatrExterno, mteNroFilial, mteNomeExtenso) VALUES (?, 'A01', 0, ?, 1, ?)", c, c - 990000, "Pessoa " & c)
+        Next
+        Try
+            Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi, 9)
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            f.CRMATR1.CR_SetPessoa(990171)
+            f.CRMATR2.CR_SetPessoa(990172)
+            Assert.True("K7" = f.txCargo.Text, String.Join("|", Avisos))
+            Assert.True(f.txSalario.Visible)
+            f.txSalario.Text = "3500"
+            f.txObservacao.Text = "Promocao"
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Assert.True(3500 = CDbl(If(Valor("SELECT sasSalario FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitante = 990171 AND sasCodRequisitado = 990172 AND sasSituacao = 0"), 0)), String.Join("|", Avisos))
+
+            ' open requests listed; a start date after the end date is refused
+            f.cbSelSituacao.ListIndex = 0
+            Chama(f, "cmdBusca_Click")
+            Assert.Equal("990171", f.grGrid.TextMatrix(1, 5))
+            f.mskDataIni(0).Text = "01/02/2026" : f.mskDataFim(0).Text = "01/01/2026"
+            Avisos.Clear()
+            Chama(f, "cmdBusca_Click")
+            Assert.Single(Avisos)
+            f.mskDataIni(0).Text = "" : f.mskDataFim(0).Text = ""
+
+            f.grGrid.Row = 1 : f.grGrid.RowSel = 1
+            Chama(f, "grGrid_Click")
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EDITA)
+            f.txSalario.Text = "3600"
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Assert.True(3600 = CDbl(If(Valor("SELECT sasSalario FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitante = 990171 AND sasCodRequisitado = 990172"), 0)), String.Join("|", Avisos))
+
+            Chama(f, "cmdBusca_Click")
+            f.grGrid.Row = 1 : f.grGrid.RowSel = 1
+            Chama(f, "grGrid_Click")
+            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
+            Assert.Null(Valor("SELECT sasSalario FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitante = 990171 AND sasCodRequisitado = 990172"))
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub J17_EscolhaDaEmpresa_OferecePedidosAbertos()
+        Assert.True(CR_f77BuscaConfiguracao())
+        Assert.True(CR_f77AbreConexao(0))
+        fConsulta("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990173")
+        fConsulta("INSERT INTO SOLIC_ALTERACAO_SALARIO (sasCodRequisitante, sasCodRequisitado, sasDataRequisicao, sasSituacao, sasSalario) VALUES (990171, 990173, '2026-12-01', 0, 10)")
+        Dim mdi As PelmeRa.MDICSB = Nothing
+        Try
+            mdi = Inicia(MsgBoxResult.Yes)
+            Assert.Contains(Avisos, Function(a) a.StartsWith("Existem solicitações de alteração salarial!"))
+            Dim f = Application.OpenForms.OfType(Of PelmeRa.f77CadSolicAltSalarial)().Single()
+            Dim achou As Boolean = False
+            For i As Integer = 1 To f.grGrid.Rows - 1
+                If f.grGrid.TextMatrix(i, 6) = "990173" Then achou = True
+            Next
+            Assert.True(achou)
+        Finally
+            fConsulta("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990173")
+            If mdi IsNot Nothing Then Fecha(mdi)
         End Try
     End Sub
 End Class

@@ -53,12 +53,18 @@ Public Class FormsTests
         Dim falhas As New List(Of String)
         Dim tipos = GetType(PelmeRa.MDICSB).Assembly.GetTypes().Where(Function(x) GetType(Form).IsAssignableFrom(x) AndAlso Not x.IsAbstract AndAlso x IsNot GetType(PelmeRa.MDICSB) AndAlso x.GetConstructor(Type.EmptyTypes) IsNot Nothing).ToList()
         Assert.True(tipos.Count >= 60, "screens found: " & tipos.Count)
+        ' Mono hands an exception thrown in Load or in a window message to this event instead of to Show.
+        Dim atual As String = ""
+        Dim erroJanela As Threading.ThreadExceptionEventHandler = Sub(s, e) falhas.Add(atual & ": " & e.Exception.Message)
+        AddHandler Application.ThreadException, erroJanela
         Try
             For Each tipo In tipos
                 Dim f As Form = Nothing
+                atual = tipo.Name
                 Try
                     f = CType(Activator.CreateInstance(tipo), Form)
                     f.Show()
+                    Application.DoEvents()
                 Catch ex As Exception
                     falhas.Add(tipo.Name & ": " & If(ex.InnerException, ex).Message)
                 Finally
@@ -66,6 +72,7 @@ Public Class FormsTests
                 End Try
             Next
         Finally
+            RemoveHandler Application.ThreadException, erroJanela
             t.Stop()
             mdi.Close()
         End Try

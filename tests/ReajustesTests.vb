@@ -6,8 +6,6 @@ Public Class ReajustesTests
     Private Shared ReadOnly Avisos As New List(Of String)
     Private Shared Escolha As String = ""
     Private Shared CaixaAnterior As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult)
-    ' What the user does in a screen's own modal dialog (rounding, band table).
-    Private Shared NoDialogo As Action(Of Form)
 
     Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
         CR77LibLogin.fConsulta(sSql, v)
@@ -72,15 +70,6 @@ Public Class ReajustesTests
                                    If TypeOf f Is CRHstSal80.fDadosHistorico Then
                                        f.Controls.OfType(Of TextBox)().ToList()(1).Text = "02"
                                        CType(f.AcceptButton, Button).PerformClick()
-                                   ElseIf (TypeOf f Is PelmeRa.f76Arredondamento OrElse TypeOf f Is PelmeRa.f76SelecaoTabFaixa) AndAlso f.Visible AndAlso NoDialogo IsNot Nothing Then
-                                       Dim a As Action(Of Form) = NoDialogo
-                                       NoDialogo = Nothing
-                                       Try
-                                           a(f)
-                                       Catch ex As Exception
-                                           Avisos.Add(ex.ToString())
-                                           f.Close()
-                                       End Try
                                    ElseIf TypeOf f Is CRPLst80.fPickList Then
                                        Dim pl As CRPLst80.fPickList = CType(f, CRPLst80.fPickList)
                                        pl.txLocaliza.Text = Escolha
@@ -185,7 +174,7 @@ Public Class ReajustesTests
                 Executa("DELETE FROM " & sTab & " = ?", iCod)
             Next
             If i > aSalarios.Length - 1 Then Continue For
-            Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteCandidato, mteUltSituacao) VALUES (?, ?, ?, ?, ?, ?)", iCod, "C01", 1, CStr(301 + i), 0, "1")
+            Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCandidato, mteUltSituacao) VALUES (?, ?, ?, ?, ?, ?, ?)", iCod, "C01", 1, CStr(301 + i), "Pessoa " & (301 + i), 0, "1")
             Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario, pffNroRegistro) VALUES (?, ?, ?, ?, ?)", iCod, "CG", 0, aSalarios(i), 301 + i)
             Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato, pfuTipoSalario) VALUES (?, ?, ?)", iCod, #1/1/2020#, "M")
             Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesMatrExterna, pesNroFilial, pesNomeExtenso, pesTipoPessoa) VALUES (?, ?, ?, ?, ?)", iCod, CStr(301 + i), 1, "Pessoa " & (301 + i), "1")
@@ -228,8 +217,8 @@ Public Class ReajustesTests
     End Sub
 
     ' J25: salary table T1 (group GS, class A: 1000 and 2000) picked in the list and raised by 1,10
-    ' into T2 of 01/12/2026; the person on level 1 gets 1100 in the log, and Efetiva moves her to
-    ' T2 level 1 with 1100 and makes T2 the group's active table.
+    ' into T2 of 01/12/2026; the person on level 1 gets 1100 in the log (reviewed and printed), and
+    ' Efetiva moves her to T2 level 1 with 1100 and makes T2 the group's active table.
     <Fact>
     Public Sub J25_TabelaSalarial_calcula_e_efetiva()
         Dim mdi As PelmeRa.MDICSB = AbreMDI()
@@ -245,6 +234,7 @@ Public Class ReajustesTests
         Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GS", "T1", #1/1/2026#, "A", 2, 2000.0)
         Dim t As Timer = Responde(MsgBoxResult.Yes)
         Dim f As PelmeRa.f76ReajTabSalarial = Nothing
+        Dim v As PelmeRa.f76ReajTabSalVisualiza = Nothing
         Try
             f = AbreTela(Of PelmeRa.f76ReajTabSalarial)(mdi, 1)
             f.txCdIdent.Text = "TS1"
@@ -262,6 +252,18 @@ Public Class ReajustesTests
             Assert.True(1100.0 = CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "TS1", 770301)), String.Join("|", Avisos))
             Assert.Equal(1, CInt(Valor("SELECT NivelAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "TS1", 770301)))
 
+            f.cmdVisualiza.PerformClick()
+            Application.DoEvents()
+            v = Application.OpenForms.OfType(Of PelmeRa.f76ReajTabSalVisualiza)().Single()
+            Botao(v.CRTBAR1, "IMPRIME")
+            Dim p As RelatoriosStandIn.FPreviaRelatorio = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().Single()
+            Try
+                Assert.Contains("rcvsds", p.txPagina.Text)
+                Assert.Contains("{CES_LOG_REAJUSTE.CodIdentReaj} ='TS1'", p.txPagina.Text)
+            Finally
+                p.Close()
+            End Try
+
             f.cmdEfetiva.PerformClick()
             Assert.True(1100.0 = Salario(770301), String.Join("|", Avisos))
             ' pffCodTabSalarial holds the person's activity group (the people are selected by it)
@@ -271,7 +273,7 @@ Public Class ReajustesTests
             Assert.Equal(0, CInt(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa = ? AND CodTabela = ?", "C01", "T1")))
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ?", "C01")))
         Finally
-            Fecha(t, f, mdi)
+            Fecha(t, v, f, mdi)
         End Try
     End Sub
 
@@ -359,7 +361,7 @@ Public Class ReajustesTests
         Dim bAindaAberto As Boolean
         Try
             f = AbreTela(Of PelmeRa.f76TabGratificacaoReajuste)(mdi, 3)
-            NoDialogo = Sub(d As Form)
+            Dim escolhe As Action(Of Form) = Sub(d As Form)
                             Dim a As PelmeRa.f76Arredondamento = CType(d, PelmeRa.f76Arredondamento)
                             a.optArredon(5).Value = True
                             a.txVlrIntervalo.Text = "1"
@@ -372,7 +374,7 @@ Public Class ReajustesTests
             ' brings the test host down under Mono)
             Dim dlg As New PelmeRa.f76Arredondamento
             dlg.Show()
-            NoDialogo(dlg)
+            escolhe(dlg)
             Assert.True(bAindaAberto)
             Assert.Equal(1, Avisos.Count)
             Assert.Equal(CShort(5), CShort(CR77Lib.I_ModoArredonda))
@@ -387,6 +389,143 @@ Public Class ReajustesTests
             Assert.Equal(400.0, CDbl(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa = ? AND gvlCodTabela = ? AND gvlCodGratificacao = ?", "C01", "GC", "G2")))
         Finally
             CR77Lib.I_ModoArredonda = 0
+            Fecha(t, f, mdi)
+        End Try
+    End Sub
+
+    ' J24 discard: the calculation picked in the list is discarded alone; Command1 then discards
+    ' every Salários Independentes calculation (type 1) and leaves the table raises (type 2).
+    <Fact>
+    Public Sub J24_descarta_um_calculo_e_depois_todos()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Pessoas(2000)
+        Executa("INSERT INTO CES_LOG_REAJUSTE_HEADER (CodEmpresa, CodIdentReaj, Descricao, TipoReajuste) VALUES (?, ?, ?, ?)", "C01", "TS9", "Tabela", 2)
+        Dim t As Timer = Responde(MsgBoxResult.Yes)
+        Dim f As PelmeRa.f76ReajIndependente = Nothing
+        Try
+            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            f.txeDataReajuste.Text = "01/12/2026"
+            f.txPercent.Text = (1.1).ToString()
+            For Each sIdent As String In {"RJ3", "RJ4"}
+                f.txCdIdent.Text = sIdent
+                f.txDescr.Text = "Cálculo " & sIdent
+                f.cmdReajusta.PerformClick()
+            Next
+            Escolha = "RJ3"
+            f.cmdPlist(4).PerformClick()
+            Assert.True("Cálculo RJ3" = f.txDescr.Text, String.Join("|", Avisos))
+            Assert.True(f.cmdExcluiReajSelec.Enabled)
+            f.cmdExcluiReajSelec.PerformClick()
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ?", "C01", "RJ3")))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE_HEADER WHERE CodEmpresa = ? AND CodIdentReaj = ?", "C01", "RJ3")))
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ?", "C01", "RJ4")))
+
+            f.Command1.PerformClick()
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ?", "C01")))
+            Assert.Equal("TS9", Valor("SELECT CodIdentReaj FROM CES_LOG_REAJUSTE_HEADER WHERE CodEmpresa = ?", "C01"))
+        Finally
+            Fecha(t, f, mdi)
+        End Try
+    End Sub
+
+    ' J24 dissídio: the base is the salary of the previous dissídio (history, motive 05 on
+    ' 01/12/2025); a person without that entry is raised from the current salary.
+    <Fact>
+    Public Sub J24_Dissidio_parte_do_salario_do_dissidio_anterior()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Pessoas(2000, 3000)
+        Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, DataAlteracao, CodMotivo, ValorSalario) VALUES (?, ?, ?, ?)", 770301, #12/1/2025#, "05", 1800.0)
+        Dim t As Timer = Responde(MsgBoxResult.Yes)
+        Dim f As PelmeRa.f76ReajIndependente = Nothing
+        Try
+            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            f.txCdIdent.Text = "DS1"
+            f.txDescr.Text = "Dissídio 2026"
+            f.txeDataReajuste.Text = "01/12/2026"
+            f.txPercent.Text = (1.1).ToString()
+            f.chkDissidio.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
+            Assert.True(f.opHistR615(0).Value)
+            f.txHistDissidio.Text = "05"
+            f.txeDtDissidio.Text = "01/12/2025"
+            f.cmdReajusta.PerformClick()
+            Assert.True(1980.0 = CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "DS1", 770301)), String.Join("|", Avisos))
+            Assert.Equal(2000.0, CDbl(Valor("SELECT ValorAnterior FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "DS1", 770301)))
+            Assert.Equal(3300.0, CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "DS1", 770302)))
+        Finally
+            Fecha(t, f, mdi)
+        End Try
+    End Sub
+
+    ' J24 by bands: the company's band table FX picked in f76SelecaoTabFaixa (up to 2500: 10%,
+    ' above: 5%) raises 2000 to 2200 and 3000 to 3150.
+    <Fact>
+    Public Sub J24_Faixas_percentual_pela_faixa_do_salario()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Pessoas(2000, 3000)
+        Executa("DELETE FROM TABELA_HEADER WHERE tabCodEmpresa = ?", "C01")
+        Executa("DELETE FROM TABELA_FAIXA WHERE tbfCodEmpresa = ?", "C01")
+        Executa("INSERT INTO TABELA_HEADER (tabCodEmpresa, tabCodTabela, tabDenominacao) VALUES (?, ?, ?)", "C01", "FX", "Faixas 2026")
+        Executa("INSERT INTO TABELA_FAIXA (tbfCodEmpresa, tbfCodTabela, tbfDtInicVigencia, tbfDtFimVigencia, tbfValorFaixa, tbfPercentual) VALUES (?, ?, ?, ?, ?, ?)", "C01", "FX", #1/1/2026#, #12/31/2026#, 2500.0, 10.0)
+        Executa("INSERT INTO TABELA_FAIXA (tbfCodEmpresa, tbfCodTabela, tbfDtInicVigencia, tbfDtFimVigencia, tbfValorFaixa, tbfPercentual) VALUES (?, ?, ?, ?, ?, ?)", "C01", "FX", #1/1/2026#, #12/31/2026#, 99999.0, 5.0)
+        Dim t As Timer = Responde(MsgBoxResult.Yes)
+        Dim f As PelmeRa.f76ReajIndependente = Nothing
+        Dim fx As PelmeRa.f76SelecaoTabFaixa = Nothing
+        Try
+            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            f.txCdIdent.Text = "FX1"
+            f.txDescr.Text = "Por faixas"
+            f.txeDataReajuste.Text = "01/12/2026"
+            f.optFormaReaj(1).Value = True
+            ' the dialog cmdTabFx shows (not modal here, see the rounding test)
+            fx = New PelmeRa.f76SelecaoTabFaixa
+            fx.Show()
+            fx.optModo(1).Value = True
+            Escolha = "FX"
+            fx.cmdPList(0).PerformClick()
+            Escolha = ""
+            fx.cmdPList(1).PerformClick()
+            Assert.True(fx.cmdContinua.Enabled, String.Join("|", Avisos))
+            fx.cmdContinua.PerformClick()
+            Assert.Equal("FX", CR77Lib.I_sCodTbFaixas)
+            f.cmdReajusta.PerformClick()
+            Assert.True(2200.0 = CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "FX1", 770301)), String.Join("|", Avisos))
+            Assert.Equal(3150.0, CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "FX1", 770302)))
+        Finally
+            CR77Lib.I_sCodTbFaixas = ""
+            Fecha(t, fx, f, mdi)
+        End Try
+    End Sub
+
+    ' J27 Efetiva: the person linked to GA/01/01/2026 moves to the raised table GB/01/12/2026 and
+    ' gets a bonus history entry with the new value and its variation.
+    <Fact>
+    Public Sub J27_Efetiva_move_as_pessoas_para_a_nova_tabela()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Pessoas(2000)
+        Executa("DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = ?", "C01")
+        Executa("DELETE FROM GRATIF_VALOR WHERE gvlCodEmpresa = ?", "C01")
+        Executa("DELETE FROM GRATIF_PESSOA WHERE gpsCodPessoa = ?", 770301)
+        Executa("DELETE FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = ?", 770301)
+        Executa("INSERT INTO GRATIFICACAO (gtfCodEmpresa, gtfCodTabela, gtfDataVigencia, gtfDenominacao) VALUES (?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "Funções")
+        Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES (?, ?, ?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "G1", "Chefia", 200.0)
+        Executa("INSERT INTO GRATIF_PESSOA (gpsCodPessoa, gpsCodTabela, gpsDataVigencia, gpsCodGratificacao, gpsCodRubrica) VALUES (?, ?, ?, ?, ?)", 770301, "GA", #1/1/2026#, "G1", 10)
+        Dim t As Timer = Responde(MsgBoxResult.Yes)
+        Dim f As PelmeRa.f76TabGratificacaoReajuste = Nothing
+        Try
+            f = AbreTela(Of PelmeRa.f76TabGratificacaoReajuste)(mdi, 3)
+            f.txTabela.Text = "GA"
+            f.txVigTab.Text = "01/01/2026"
+            f.txCTabDest.Text = "GB"
+            f.txNTabDest.Text = "Funções 2026"
+            f.txDtVigTbDest.Text = "01/12/2026"
+            f.txPercent.Text = (1.1).ToString()
+            f.cmdReajusta.PerformClick()
+            f.cmdEfetiva.PerformClick()
+            Assert.True("GB" = Valor("SELECT gpsCodTabela FROM GRATIF_PESSOA WHERE gpsCodPessoa = ?", 770301), String.Join("|", Avisos))
+            Assert.Equal(#12/1/2026#, CDate(Valor("SELECT gpsDataVigencia FROM GRATIF_PESSOA WHERE gpsCodPessoa = ?", 770301)))
+            Assert.Equal(220.0, CDbl(Valor("SELECT ValorGratificacao FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = ? AND CodTabela = ?", 770301, "GB")))
+            Assert.Equal(10.0, CDbl(Valor("SELECT VariacaoPercentual FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = ? AND CodTabela = ?", 770301, "GB")))
+        Finally
             Fecha(t, f, mdi)
         End Try
     End Sub

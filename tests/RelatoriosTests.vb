@@ -4,13 +4,14 @@ Imports CR77LibLogin
 Public Class RelatoriosTests
 
     Private Shared ReadOnly Avisos As New List(Of String)
+    Private Shared Anterior As Func(Of String, MsgBoxStyle, String, MsgBoxResult)
 
     Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
         CR77LibLogin.fConsulta(sSql, v)
     End Sub
 
     ' Behind the licence check: company E01, user ADMREL, the main window with E01 picked; message
-    ' boxes are collected in Avisos and answered Yes.
+    ' boxes (through oErr's hook) are collected in Avisos and answered Yes.
     Private Shared Function Inicia() As PelmeRa.MDICSB
         Assert.True(CR_f77BuscaConfiguracao())
         Assert.True(CR_f77AbreConexao(0))
@@ -24,14 +25,11 @@ Public Class RelatoriosTests
         Assert.True(CR_f77Login(False, False, ""))
         Assert.True(CR_f77BootUp())
         Avisos.Clear()
+        Anterior = CR77Lib.oErr.CRL_Caixa
         CR77Lib.oErr.CRL_Caixa = Function(t As String, e As MsgBoxStyle, c As String)
                                      Avisos.Add(t)
                                      Return MsgBoxResult.Yes
                                  End Function
-        VBLibrary.VB6Methods.MsgBoxHandler = Function(t As Object, e As MsgBoxStyle, c As Object)
-                                                 Avisos.Add(CStr(t))
-                                                 Return MsgBoxResult.Yes
-                                             End Function
         Dim f As New PelmeRa.MDICSB
         VBLibrary.VB6Methods.Load6(f)
         For i As Integer = 0 To f.cbEmpresa.Items.Count - 1
@@ -65,6 +63,7 @@ Public Class RelatoriosTests
             If f IsNot mdi Then f.Close()
         Next
         mdi.Dispose()
+        CR77Lib.oErr.CRL_Caixa = Anterior
     End Sub
 
     ' Person types E1/E2 (group AE), positions EC1/EC2 and branch 1 of company E01.
@@ -86,6 +85,13 @@ Public Class RelatoriosTests
         Next
     End Sub
 
+    ' Picks the combo item with that text, as a click does.
+    Private Shared Sub Escolhe(ByVal c As Object, ByVal sTexto As String)
+        For i As Integer = 0 To c.ListCount - 1
+            If CStr(c.List(i)) = sTexto Then c.ListIndex = i
+        Next
+    End Sub
+
     Private Shared Sub Competencia(ByVal t As Object, ByVal sValor As String)
         t.Mask = "####\/##"
         t.Text = sValor
@@ -100,10 +106,11 @@ Public Class RelatoriosTests
             Dim f As PelmeRa.f76RelCargoSalarios = Abre(Of PelmeRa.f76RelCargoSalarios)(mdi, 0)
             Marca(f.lstTpPes, "E1-")
             Marca(f.LstCargo, "(E01)  EC2 ")
+            Escolhe(f.cbFilial, "0001 - Matriz")
             f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
             Dim s As String = Pagina()
             Assert.Contains("rcrsal", s)
-            Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} = 'E01' AND {MATRICULA_EXTERNA.mteUltSituacao} <> '3' AND {MATRICULA_EXTERNA.mteCandidato} = 0 AND {PESSOA_PESS.pesTipoPessoa} in ['E1'] AND (({PESSOA_FIS_FUNC.pffCodCargo} ='EC2' AND {CES_CARGO.CodEmpresa} = 'E01'))", s)
+            Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} = 'E01' AND {MATRICULA_EXTERNA.mteUltSituacao} <> '3' AND {MATRICULA_EXTERNA.mteCandidato} = 0 AND {PESSOA_PESS.pesTipoPessoa} in ['E1'] and {MATRICULA_EXTERNA.mteNroFilial} = 1 AND (({PESSOA_FIS_FUNC.pffCodCargo} ='EC2' AND {CES_CARGO.CodEmpresa} = 'E01'))", s)
             Assert.Contains("QbrLot= 1", s)
         Finally
             Fecha(mdi)
@@ -119,10 +126,11 @@ Public Class RelatoriosTests
             Dim f As PelmeRa.f76EvolucaoSalarial = Abre(Of PelmeRa.f76EvolucaoSalarial)(mdi, 2)
             Competencia(f.txeCompet, "202603")
             Marca(f.lstTpPes, "E1-", "E2-")
+            Escolhe(f.cbFilial, "0001 - Matriz")
             f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
             Dim s As String = Pagina()
             Assert.Contains("rcevsl", s)
-            Assert.Contains("{PESSOA_PESS.pesTipoPessoa} in ['E1', 'E2']", s)
+            Assert.Contains("{MATRICULA_EXTERNA.mteNroFilial} = 1 AND {PESSOA_PESS.pesTipoPessoa} in ['E1', 'E2']", s)
             Assert.Contains("{FICHAFINANC_HEADER.fihDataCompet}>= 202504", s)
             Assert.Contains("DtAntes11= 202504", s)
         Finally
@@ -138,9 +146,7 @@ Public Class RelatoriosTests
             Cadastros()
             Dim f As PelmeRa.f76CtrlSalarial = Abre(Of PelmeRa.f76CtrlSalarial)(mdi, 5)
             Competencia(f.mskCompet, "202601")
-            For i As Integer = 0 To f.cbTpPess.ListCount - 1
-                If CStr(f.cbTpPess.List(i)).StartsWith("E1-") Then f.cbTpPess.ListIndex = i
-            Next
+            Escolhe(f.cbTpPess, "E1-Efetivo E")
             f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
             Dim s As String = Pagina()
             Assert.Contains("rcctas", s)
@@ -167,13 +173,16 @@ Public Class RelatoriosTests
             f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
             Dim s As String = Pagina()
             Assert.Contains("rcrcs", s)
+            Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} = 'E01' AND  {PESSOA_PESS.pesTipoPessoa} in ['E1','E2','E1']", s)
             Assert.Contains("PercEfetivos= 80.5/100", s)
+            Assert.Contains("QtdEstagiarios= IF {PESSOA_PESS.pesTipoPessoa} in ['E2'] then 1 else 0;", s)
         Finally
             Fecha(mdi)
         End Try
     End Sub
 
-    ' J37: person 990371 was paid in November; 990372 was admitted and paid in December (payroll 0101).
+    ' J37: person 990371 was paid in November and promoted in December; 990372 was admitted in December
+    ' (payroll 0101).
     <Fact>
     Public Sub J37_ResumoSalarial_CalculaEImprime()
         Dim mdi As PelmeRa.MDICSB = Inicia()
@@ -189,6 +198,10 @@ Public Class RelatoriosTests
                 Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa) VALUES (?)", p(0))
                 Executa("INSERT INTO FICHAFINANC_HEADER (fihCodEmpresa, fihNroFilial, fihCodLotacao, fihCodPessoa, fihDataCompet, fihDataPagto, fihSalario, fihHorasFisicas, fihTipoSalario, fihTipoFolhaSecund) VALUES ('E01', 1, 'L1', ?, ?, '2026-12-05', ?, 220, 2, 101)", p(0), p(2), p(3))
             Next
+            ' 990371 was promoted in December: 3000 -> 3300
+            Executa("INSERT INTO FICHAFINANC_HEADER (fihCodEmpresa, fihNroFilial, fihCodLotacao, fihCodPessoa, fihDataCompet, fihDataPagto, fihSalario, fihHorasFisicas, fihTipoSalario, fihTipoFolhaSecund) VALUES ('E01', 1, 'L1', 990371, 202612, '2026-12-05', 3300, 220, 2, 101)")
+            Executa("DELETE FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990371")
+            Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, DataAlteracao, CodMotivo) VALUES (990371, '2026-12-01', '02')")
             Dim f As PelmeRa.f76ResumoSalarial = Abre(Of PelmeRa.f76ResumoSalarial)(mdi, 3)
             Competencia(f.mskCompet, "202612")
             Marca(f.LstFolhas, "01-01 ")
@@ -201,13 +214,13 @@ Public Class RelatoriosTests
             Assert.Contains("rcrssa", s)
             Assert.Contains("{RESUMO_SALARIAL.crsCodEmpresa} = 'E01'", s)
             Assert.Contains("Quebra = 1", s)
-            Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT crsCodPessoa, crsNroFilial, crsQtdMesAnt, crsVlrMesAnt, crsQtdAdmissao, crsVlrAdmissao FROM RESUMO_SALARIAL WHERE crsCodEmpresa = 'E01' ORDER BY crsCodPessoa")
+            Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT crsCodPessoa, crsNroFilial, crsQtdMesAnt, crsVlrMesAnt, crsQtdAdmissao, crsVlrAdmissao, crsQtdPromocao, crsVlrPromocao FROM RESUMO_SALARIAL WHERE crsCodEmpresa = 'E01' ORDER BY crsCodPessoa")
             Dim l As New List(Of String)
             Do While Not rs.EOF
-                l.Add(rs(0).Value & " " & rs(1).Value & " " & rs(2).Value & " " & CDbl(rs(3).Value) & " " & rs(4).Value & " " & CDbl(rs(5).Value))
+                l.Add(rs(0).Value & " " & rs(1).Value & " " & rs(2).Value & " " & CDbl(rs(3).Value) & " " & rs(4).Value & " " & CDbl(rs(5).Value) & " " & rs(6).Value & " " & CDbl(rs(7).Value))
                 rs.MoveNext()
             Loop
-            Assert.Equal({"990371 1 1 3000 0 0", "990372 1 0 0 1 1800"}, l.ToArray())
+            Assert.Equal({"990371 1 1 3000 0 0 1 300", "990372 1 0 0 1 1800 0 0"}, l.ToArray())
         Finally
             Fecha(mdi)
         End Try
@@ -317,6 +330,124 @@ Public Class RelatoriosTests
             f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
             Dim s As String = Pagina()
             Assert.Contains("rcfxrf", s)
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+
+    ' J38: with "Gera arquivo" a monthly range is exported as separated values to the file picked
+    ' in the save dialog (default <company>_TurnOver.csv).
+    <Fact>
+    Public Sub J38_HeadCountPeriodo_ExportaArquivo()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim t As New Timer With {.Interval = 300}
+        Try
+            Pessoas()
+            Dim sArq As String = IO.Path.Combine(HSIS.DiretorioTemp, "E01_TurnOver.csv")
+            If IO.File.Exists(sArq) Then IO.File.Delete(sArq)
+            Dim f As PelmeRa.f77HeadcountNv = Abre(Of PelmeRa.f77HeadcountNv)(mdi, 4)
+            f.opSelPeriodo(0).Value = True
+            Competencia(f.mskCompet, "202611")
+            Competencia(f.mskCompetFinal, "202612")
+            Marca(f.LstTpPess, "E1")
+            f.chkGerArquivo.Value = 1
+            AddHandler t.Tick, Sub()
+                                   For Each d As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If d.Modal AndAlso d.AcceptButton IsNot Nothing Then t.Stop() : CType(d.AcceptButton, Button).PerformClick()
+                                   Next
+                               End Sub
+            t.Start()
+            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Assert.True(IO.File.Exists(sArq), String.Join("|", Avisos) & " " & sArq)
+            Dim s As String = IO.File.ReadAllText(sArq)
+            Assert.Contains("rchdcz", s)
+            Assert.Contains("""Fórmula de seleção"";""{HEADCOUNT.cghCodEmpresa} = 'E01' AND {HEADCOUNTCOMP.Competencia} >= 202611", s)
+        Finally
+            t.Dispose()
+            Fecha(mdi)
+        End Try
+    End Sub
+
+    ' J38 "Posição Acumulada": the people of the whole range, with the number of competences.
+    <Fact>
+    Public Sub J38_HeadCountAcumulado_Imprime()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Try
+            Pessoas()
+            Dim f As PelmeRa.f77HeadcountNv = Abre(Of PelmeRa.f77HeadcountNv)(mdi, 4)
+            f.opSelPeriodo(1).Value = True
+            Competencia(f.txeCompet(0), "202611")
+            Competencia(f.txeCompet(1), "202612")
+            Marca(f.LstTpPess, "E1")
+            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Dim s As String = Pagina()
+            Assert.Contains("rchdca", s)
+            Assert.Contains("NrComp=2", s)
+            Assert.Contains("MesFinal=12", s)
+            Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT cghCodPessoa, cghQtdAtivos, cghQtdAdmitidos, cghQtdDemitidos FROM HEADCOUNT WHERE cghCodEmpresa = 'E01' ORDER BY cghCodPessoa")
+            Dim l As New List(Of String)
+            Do While Not rs.EOF
+                l.Add(rs(0).Value & " " & rs(1).Value & " " & rs(2).Value & " " & rs(3).Value)
+                rs.MoveNext()
+            Loop
+            ' ativos count the months each person worked in the range
+            Assert.Equal("990381 2 0 0", l(0))
+        Finally
+            Fecha(mdi)
+        End Try
+    End Sub
+
+    ' The screens' checks: each refusal shows its message and prints nothing.
+    <Fact>
+    Public Sub Criticas_RecusamSemImprimir()
+        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Try
+            Cadastros()
+            Dim Recusa = Sub(tb As CRToolBar80.CRTBAR, sAviso As String)
+                             Avisos.Clear()
+                             tb.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+                             Assert.Equal("", Pagina())
+                             Assert.Equal({sAviso}, Avisos.ToArray())
+                         End Sub
+
+            Dim c As PelmeRa.f76CtrlSalarial = Abre(Of PelmeRa.f76CtrlSalarial)(mdi, 5)
+            Competencia(c.mskCompet, "202613")
+            Recusa(c.CRTBAR1, CR77Lib.oErr.CRL_TextoMensagem(21))
+            c.Close()
+
+            Dim ev As PelmeRa.f76EvolucaoSalarial = Abre(Of PelmeRa.f76EvolucaoSalarial)(mdi, 2)
+            Competencia(ev.txeCompet, "202603")
+            Recusa(ev.CRTBAR1, CR77Lib.oErr.CRL_TextoMensagem(264))
+            ev.Close()
+
+            Dim h As PelmeRa.f77HeadcountNv = Abre(Of PelmeRa.f77HeadcountNv)(mdi, 4)
+            h.opSelPeriodo(0).Value = True
+            Competencia(h.mskCompet, "202612")
+            Competencia(h.mskCompetFinal, "202611")
+            Recusa(h.CRTBAR1, CR77Lib.oErr.CRL_TextoMensagem(283))
+            Competencia(h.mskCompet, "202512")
+            Competencia(h.mskCompetFinal, "202612")
+            Recusa(h.CRTBAR1, "O intervalo de seleção de competências abrange um período superior a 12 competências!")
+            Competencia(h.mskCompetFinal, "")
+            Recusa(h.CRTBAR1, "Selecione um Tipo de Pessoa!")
+            h.Close()
+
+            Executa("DELETE FROM RESUMO_SALARIAL WHERE crsCodEmpresa = 'E01'")
+            Executa("INSERT INTO RESUMO_SALARIAL (crsCodEmpresa, crsNroFilial, crsCodLotacao, crsCodPessoa) VALUES ('E01', 1, 'L1', 990379)")
+            Dim r As PelmeRa.f76ResumoSalarial = Abre(Of PelmeRa.f76ResumoSalarial)(mdi, 3)
+            Competencia(r.mskCompet, "202612")
+            Recusa(r.CRTBAR1, "Selecione uma Folha de Pagamento!")
+            ' the last summary is kept
+            Assert.Equal(1, CInt(CR77LibLogin.fConsulta("SELECT COUNT(*) FROM RESUMO_SALARIAL WHERE crsCodEmpresa = 'E01'").Fields(0).Value))
+            r.Close()
+
+            Dim rc As PelmeRa.f76ResumoCargoSalario = Abre(Of PelmeRa.f76ResumoCargoSalario)(mdi, 6)
+            Marca(rc.LstTpPessEfet, "E1 ")
+            Marca(rc.LstTpPessTemp, "E1 ")
+            Marca(rc.LstTpPessEstag, "E2 ")
+            rc.txPercEfetivos.Text = "abc"
+            Recusa(rc.CRTBAR1, CR77Lib.oErr.CRL_TextoMensagem(24))
+            rc.Close()
         Finally
             Fecha(mdi)
         End Try

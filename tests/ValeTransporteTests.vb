@@ -7,10 +7,6 @@ Public Class ValeTransporteTests
     Private Const EMP As String = "D01"
     Private Shared ReadOnly Avisos As New List(Of String)
 
-    Friend Shared Sub Log(ByVal s As String)
-        IO.File.AppendAllText("/tmp/vt/log.txt", s & vbLf)
-    End Sub
-
     Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
         CR77LibLogin.fConsulta(sSql, v)
     End Sub
@@ -483,6 +479,168 @@ Public Class ValeTransporteTests
             Linha(f, "D30")
             Assert.Equal("4.50", f.grCot.TextMatrix(f.grCot.Row, 2).Replace(",", "."))
             SemAvisos()
+        Finally
+            Fecha()
+        End Try
+    End Sub
+    ' Posting to payroll: the December payroll 01.02 marked, lot DL1 with rubric 501.
+    <Fact>
+    Public Sub J32_Apuracao_lanca_lote_e_movimento_na_folha()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Try
+            Pessoa()
+            Folha()
+            Executa("DELETE FROM RUBRICA WHERE rubCodEmpresa = ?", EMP)
+            Executa("INSERT INTO RUBRICA (rubCodEmpresa, rubCodigoRubrica, rubDenominacao, rubCodFolhaPadrao, rubHabilitada, rubReferMinima, rubReferMaxima, rubValorMinimo, rubValorMaximo) VALUES (?, '501', 'Vale Transporte', '0102', 0, 0, 999, 0, 9999)", EMP)
+            Executa("DELETE FROM MOVIMENTO WHERE movCodEmpresa = ?", EMP)
+            Executa("DELETE FROM MOVIMENTO_LOTE WHERE mltCodEmpresa = ?", EMP)
+            Menu(mdi, 6)
+            Dim f As PelmeRa.f77VTApuracaoCusto = Application.OpenForms.OfType(Of PelmeRa.f77VTApuracaoCusto)().Single()
+            f.opOpcAtual(0).Value = True
+            f.chkTpPessoa.Value = 1
+            f.txeDataInicio.Text = "01/12/2026"
+            f.txeDataFinal.Text = "31/12/2026"
+            f.opCrtApur(1).Value = True
+            f.txNroDias.Text = "22"
+            Chama(f, "cmdAprop_Click")
+            Assert.Equal("01.02", f.grCot.TextMatrix(1, 0))
+            Assert.Equal("Mensal", f.grCot.TextMatrix(1, 1))
+            Assert.Equal("01/12/2026", f.grCot.TextMatrix(1, 3))
+            f.grCot.TextMatrix(1, 2) = "X"
+            f.txCodLote.Text = "DL1"
+            f.txDenomLote.Text = "VT Dezembro"
+            f.txCodRub.Text = "501"
+            Assert.Equal("01.02", f.grCot.TextMatrix(1, 7))
+            f.chkConfAprop.Value = 1
+            Chama(f, "cmdConfParam_Click")
+            SemAvisos()
+            Chama(f, "cmdAtualiz_Click")
+            Assert.True(Avisos.Count = 1, String.Join(" | ", Avisos))
+            Assert.Equal(198.0, CDbl(Valor("SELECT SUM(movValor) FROM MOVIMENTO WHERE movCodEmpresa = ? AND movCodPessoa = ? AND movCodRubrica = '501'", EMP, 990401)))
+            Assert.Equal("DL1", Valor("SELECT movIdentProces FROM MOVIMENTO WHERE movCodEmpresa = ? AND movCodPessoa = ?", EMP, 990401))
+            Assert.Equal(198.0, CDbl(Valor("SELECT mltTotalLote FROM MOVIMENTO_LOTE WHERE mltCodEmpresa = ? AND mltCodLote = 'DL1'", EMP)))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+    ' Payroll sheet 01.02 (a benefit sheet) of D01 for December 2026.
+    Private Shared Sub Folha()
+        Executa("DELETE FROM TIPO_FOLHA WHERE tpfCodEmpresa = ?", EMP)
+        Executa("INSERT INTO TIPO_FOLHA (tpfCodEmpresa, tpfCodFolha, tpfDenominacao, tpfTipoFolha, tpfFolhaBeneficio) VALUES (?, '0102', 'Mensal', 1, '1')", EMP)
+        Executa("DELETE FROM PARAMETRO_CALCULO WHERE pclCodEmpresa = ?", EMP)
+        Executa("INSERT INTO PARAMETRO_CALCULO (pclCodEmpresa, pclCodFolha, pclCaracFolha, pclDataCompetencia, pclDtInicVigencia, pclDtFimVigencia, pclValidFolha, pclReserva) VALUES (?, 102, 0, 202612, ?, ?, 0, ' 0102')",
+                EMP, New Date(2026, 12, 1), New Date(2026, 12, 31))
+    End Sub
+
+    ' Criterion Folha de Benefícios: the days are the DiasVTrans rubric's references in the sheet.
+    <Fact>
+    Public Sub J30_Mapa_pela_folha_de_beneficios()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Try
+            Pessoa()
+            Folha()
+            Executa("DELETE FROM RUBRICA_VINCULO WHERE rbvCodEmpresa = ?", EMP)
+            Executa("INSERT INTO RUBRICA_VINCULO (rbvCodEmpresa, rbvCodRubrica, rbvNome) VALUES (?, '777', 'DiasVTrans')", EMP)
+            Executa("DELETE FROM FICHAFINANC_DETALHE WHERE finCodPessoa = ?", 990401)
+            Executa("INSERT INTO FICHAFINANC_DETALHE (finCodPessoa, finCodigoRubrica, finDataCompet, finTipoFolhaSecund, FINDTINICVIGENCIA, finDtFimVigencia, finCaracFolha, finValorReferencia) VALUES (?, 777, 202612, '0102', ?, ?, 0, 20)",
+                    990401, New Date(2026, 12, 1), New Date(2026, 12, 31))
+            Menu(mdi, 4)
+            Dim f As PelmeRa.f77VTUtilizacaoVale = Application.OpenForms.OfType(Of PelmeRa.f77VTUtilizacaoVale)().Single()
+            f.optOpc(0).Value = True
+            f.chkTpPessoa.Value = 1
+            f.txeDataInicio.Text = "01/12/2026"
+            f.txeDataFinal.Text = "31/12/2026"
+            f.opCrtApur(3).Value = True
+            Chama(f, "opCrtApur_Click", CShort(3))
+            Assert.Equal("01.02", f.grCot.TextMatrix(1, 0))
+            Assert.Equal("Mensal", f.grCot.TextMatrix(1, 1))
+            f.grCot.TextMatrix(1, 2) = "X"
+            Chama(f, "cmdImprime_Click")
+            SemAvisos()
+            Assert.Equal(40.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ? AND vtiCodLinha = ?", EMP, 990401, "D30")))
+            Assert.Contains("rbutv", Pagina())
+        Finally
+            Fecha()
+        End Try
+    End Sub
+    ' Criterion Calendário: the period's days less the schedule's days off (25-27) and the absence
+    ' (21-22); vacation (14-18) counts only when "Férias Proporcional" is unticked.
+    <Fact>
+    Public Sub J30_Mapa_pelo_calendario_com_ferias_e_afastamento()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Try
+            Pessoa()
+            Executa("UPDATE TIPO_PESSOA SET tppPesFisCadastro = '1' WHERE tppCodTipoPessoa = 'DT'")
+            Executa("DELETE FROM RGL_HORARIO WHERE CodEmpresa = ?", EMP)
+            Executa("INSERT INTO RGL_HORARIO (CodEmpresa, CodHorario, CodGrupo) VALUES (?, '1', 'DG')", EMP)
+            Executa("DELETE FROM RGL_HORARIO_CALENDARIO WHERE CodEmpresa = ?", EMP)
+            For d As Integer = 25 To 27
+                Executa("INSERT INTO RGL_HORARIO_CALENDARIO (CodEmpresa, CodGrupo, Dia, TipoOcorrencia) VALUES (?, 'DG', ?, 1)", EMP, New Date(2026, 12, d))
+            Next
+            Executa("DELETE FROM SITUACAO_PESSOA WHERE sitCodPessoa = ?", 990401)
+            Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitCodSituacao, sitDatainicio, sitDataFim) VALUES (?, '2', ?, ?)", 990401, New Date(2026, 12, 14), New Date(2026, 12, 18))
+            Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitCodSituacao, sitDatainicio, sitDataFim) VALUES (?, '5', ?, ?)", 990401, New Date(2026, 12, 21), New Date(2026, 12, 22))
+            Menu(mdi, 4)
+            Dim f As PelmeRa.f77VTUtilizacaoVale = Application.OpenForms.OfType(Of PelmeRa.f77VTUtilizacaoVale)().Single()
+            f.optOpc(0).Value = True
+            f.chkTpPessoa.Value = 1
+            f.txeDataInicio.Text = "01/12/2026"
+            f.txeDataFinal.Text = "31/12/2026"
+            f.opCrtApur(0).Value = True
+            Chama(f, "opCrtApur_Click", CShort(0))
+            Assert.Equal(1, CInt(f.chkFerias.Value))
+            Chama(f, "cmdImprime_Click")
+            Pagina()
+            Assert.Equal(42.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ?", EMP, 990401)))
+            f.chkFerias.Value = 0
+            Chama(f, "cmdImprime_Click")
+            Pagina()
+            Assert.Equal(52.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ?", EMP, 990401)))
+            SemAvisos()
+        Finally
+            Fecha()
+        End Try
+    End Sub
+    ' Refusals: a period over two months (map), a zero purchase, a line code that does not exist.
+    <Fact>
+    Public Sub Criticas_recusam_sem_gravar()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Try
+            Pessoa()
+            Menu(mdi, 4)
+            Dim m As PelmeRa.f77VTUtilizacaoVale = Application.OpenForms.OfType(Of PelmeRa.f77VTUtilizacaoVale)().Single()
+            m.optOpc(0).Value = True
+            m.txeDataInicio.Text = "01/11/2026"
+            m.txeDataFinal.Text = "05/01/2027"
+            Chama(m, "cmdImprime_Click")
+            Assert.Equal("Período de apuraçao não pode envolver mais de dois meses!", Avisos.Single())
+            Assert.Empty(Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)())
+
+            Avisos.Clear()
+            Menu(mdi, 5)
+            Dim a As PelmeRa.f76VTAquisicaoVale = Application.OpenForms.OfType(Of PelmeRa.f76VTAquisicaoVale)().Single()
+            a.grCot.Row = 1
+            a.grCot.Col = 0
+            Chama(a, "grCot_Click")
+            a.txNroFilial.Text = "1"
+            a.IndData.Text = "10/12/2026"
+            a.IndValor.Text = "0"
+            Chama(a, "cmdConfirma_Click")
+            Assert.Single(Avisos)
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM HIST_AQS_VL_TRANSP WHERE havCodEmpresa = ?", EMP)))
+
+            Avisos.Clear()
+            Menu(mdi, 2)
+            Dim p As PelmeRa.f76VTLinhaIndividual = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhaIndividual)().Single()
+            p.CRMATR1.CR_SetPessoa(990401)
+            ComModal(Of PelmeRa.f76VTLinhaIndivEdita)(Sub(d)
+                                                          d.txCodLinha.Text = "DXX"
+                                                          d.txNroPass.Text = "2"
+                                                          Barra(d.CRTBAR1, "SALVA")()
+                                                          Barra(d.CRTBAR1, "CANCELA")()
+                                                      End Sub, Barra(p.CRTBAR1, "INCLUI"))
+            Assert.Contains("Código de Linha inexistente ou desabilitado!", Avisos)
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM LINHA_INDIV_DATA WHERE lidCodLinha = 'DXX'")))
         Finally
             Fecha()
         End Try

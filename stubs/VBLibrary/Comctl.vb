@@ -28,12 +28,13 @@ Namespace Global.VBLibrary
             Dim tp As TabPage = TryCast(e.Control, TabPage)
             If tp IsNot Nothing AndAlso Not m_All.Contains(tp) Then m_All.Add(tp)
         End Sub
-        ''' <summary>A disabled tab can't be selected and its controls are disabled.</summary>
+        ''' <summary>A disabled tab can't be selected by the user (code still may) and its controls are disabled.</summary>
         Public Sub set_TabEnabled(ByVal Index As Integer, ByVal value As Boolean)
             Page(Index).Enabled = value
         End Sub
+        Friend m_PorCodigo As Boolean
         Protected Overrides Sub OnSelecting(ByVal e As TabControlCancelEventArgs)
-            If e.TabPage IsNot Nothing AndAlso Not e.TabPage.Enabled Then e.Cancel = True
+            If e.TabPage IsNot Nothing AndAlso Not e.TabPage.Enabled AndAlso Not m_PorCodigo Then e.Cancel = True
             MyBase.OnSelecting(e)
         End Sub
     End Class
@@ -61,7 +62,9 @@ Namespace Global.VBLibrary
             End Get
             Set(ByVal value As Short)
                 m_Wanted = value
+                m_PorCodigo = True
                 If value < m_All.Count AndAlso Me.TabPages.Contains(m_All(value)) Then Me.SelectedTab = m_All(value)
+                m_PorCodigo = False
             End Set
         End Property
         Public Property TabCaption(ByVal Index As Integer) As String

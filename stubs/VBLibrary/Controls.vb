@@ -825,6 +825,15 @@ Namespace Global.VBLibrary
             If VB6Support.Live(Me) Then RaiseEvent Change()
             If AutoTab AndAlso Me.Focused AndAlso Me.Mask <> "" AndAlso Me.MaskCompleted Then Me.Parent?.SelectNextControl(Me, True, True, True, True)
         End Sub
+        ''' <summary>An unset value (Nothing) clears the box, as in VB6 (Mono's box fails on Nothing).</summary>
+        Public Overrides Property Text() As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(ByVal value As String)
+                MyBase.Text = If(value, "")
+            End Set
+        End Property
         ''' <summary>Whether cut/copy include the mask's literals.</summary>
         Public Property ClipMode() As MSMask.ClipModeConstants
             Get

@@ -176,7 +176,9 @@ Namespace Global.VBLibrary
                 RemoveHandler Me.EnabledChanged, reativa
                 If m_Unloaded AndAlso Not Me.IsDisposed Then Me.Dispose()
             Else
-                If m_MDIChild AndAlso Me.MdiParent Is Nothing AndAlso VB6MdiForm.Current IsNot Nothing AndAlso Not VB6MdiForm.Current.IsDisposed Then
+                ' A window already created as a top-level one (Show from its own Load) is not moved into the
+                ' MDI window: Mono leaves the old window behind, and its paints never end once the form is disposed
+                If m_MDIChild AndAlso Not Me.IsHandleCreated AndAlso Me.MdiParent Is Nothing AndAlso VB6MdiForm.Current IsNot Nothing AndAlso Not VB6MdiForm.Current.IsDisposed Then
                     Me.MdiParent = VB6MdiForm.Current
                 End If
                 If OwnerForm IsNot Nothing AndAlso Me.MdiParent Is Nothing AndAlso TypeOf OwnerForm Is Form Then Me.Owner = CType(OwnerForm, Form)
