@@ -19,7 +19,7 @@ Partial Class f76ReajIndependente
 
     Public WithEvents opHistR615 As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
     Public WithEvents opConcAvo As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
-    Public cmdPlist As VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)
+    Public WithEvents cmdPlist As VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)
     Public WithEvents optFormaReaj As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container

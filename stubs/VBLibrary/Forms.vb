@@ -53,12 +53,14 @@ Namespace Global.VBLibrary
             While t IsNot Nothing AndAlso t IsNot GetType(VB6Form)
                 For Each fi As FieldInfo In t.GetFields(flags Or BindingFlags.DeclaredOnly)
                     If Not fi.FieldType.IsGenericType OrElse fi.FieldType.GetGenericTypeDefinition() IsNot GetType(VB6ControlArray(Of )) Then Continue For
+                    ' A WithEvents array is held in a field named _array.
+                    Dim nome As String = fi.Name.TrimStart("_"c)
                     Dim arr As IVB6ControlArray = CType(fi.GetValue(Me), IVB6ControlArray)
                     If arr Is Nothing Then
                         arr = CType(Activator.CreateInstance(fi.FieldType), IVB6ControlArray)
                         Dim itemType As Type = fi.FieldType.GetGenericArguments()(0)
                         For Each f2 As FieldInfo In t.GetFields(flags)
-                            If f2.Name.Length = fi.Name.Length + 4 AndAlso f2.Name.StartsWith(fi.Name & "_", StringComparison.OrdinalIgnoreCase) AndAlso itemType.IsAssignableFrom(f2.FieldType) Then
+                            If f2.Name.Length = nome.Length + 4 AndAlso f2.Name.StartsWith(nome & "_", StringComparison.OrdinalIgnoreCase) AndAlso itemType.IsAssignableFrom(f2.FieldType) Then
                                 Dim c As Object = f2.GetValue(Me)
                                 If c IsNot Nothing Then arr.AddObject(c)
                             End If
@@ -68,7 +70,7 @@ Namespace Global.VBLibrary
                     End If
                     If m_Bound.Contains(arr) Then Continue For
                     m_Bound.Add(arr)
-                    arr.Bind(Me, fi.Name)
+                    arr.Bind(Me, nome)
                 Next
                 t = t.BaseType
             End While
