@@ -886,3 +886,5 @@ CREATE TABLE IF NOT EXISTS TABELA_FAIXA (tbfCodEmpresa VARCHAR(10) NOT NULL, tbf
 ALTER TABLE MOVIMENTO MODIFY movDataCompetencia INT;
 -- The Folha de Benefícios criterion sums FICHAFINANC_DETALHE by finDataCompet = yyyymm.
 ALTER TABLE FICHAFINANC_DETALHE MODIFY finDataCompet INT;
+-- The schedule-group criterion takes the VT days of the person's schedule group.
+ALTER TABLE RGL_GRUPO_HORARIO ADD COLUMN IF NOT EXISTS DiasValeTransporte SMALLINT;

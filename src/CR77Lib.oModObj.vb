@@ -181,10 +181,10 @@ Namespace Global.CR77Lib
                 Dim sql As String
                 Dim rs As ADODB.Recordset
                 If pTipo = 1 Then
-                    sql = "SELECT V.CodTabela, V.DataVigencia FROM CES_TABREF_HEADER H, CES_TABREF_VIGENCIA V WHERE H.CodEmpresa = V.CodEmpresa AND H.CodGrupo = V.CodGrupo AND H.CodTabela = V.CodTabela AND H.CodEmpresa = ? AND H.CodGrupo = ? AND H.Ativa = 1 AND V.DataVigencia <= ? ORDER BY V.DataVigencia DESC"
+                    sql = "SELECT V.CodTabela, V.DataVigencia FROM CES_TABREF_HEADER H, CES_TABREF_VIGENCIA V WHERE H.CodEmpresa = V.CodEmpresa AND H.CodGrupo = V.CodGrupo AND H.CodTabela = V.CodTabela AND H.CodEmpresa = ? AND H.CodGrupo = ? AND V.Ativa = 1 AND V.DataVigencia <= ? ORDER BY V.DataVigencia DESC"
                     rs = CRL_Consulta(sql, P_EmpCargo & "", pCodGrupo & "", Today)
                 Else
-                    sql = "SELECT V.CodTabela, V.DataVigencia FROM CES_TABSAL_HEADER H, CES_TABSAL_VIGENCIA V WHERE H.CodEmpresa = V.CodEmpresa AND H.CodGrupo = V.CodGrupo AND H.CodTabela = V.CodTabela AND H.CodEmpresa = ? AND H.CodGrupo = ? AND H.Ativa = 1 AND V.DataVigencia <= ?"
+                    sql = "SELECT V.CodTabela, V.DataVigencia FROM CES_TABSAL_HEADER H, CES_TABSAL_VIGENCIA V WHERE H.CodEmpresa = V.CodEmpresa AND H.CodGrupo = V.CodGrupo AND H.CodTabela = V.CodTabela AND H.CodEmpresa = ? AND H.CodGrupo = ? AND V.Ativa = 1 AND V.DataVigencia <= ?"
                     If pParam = 1 Then
                         sql &= " AND H.CodSindicato = ?"
                         rs = CRL_Consulta(sql & " ORDER BY V.DataVigencia DESC", P_EmpTabSalar & "", pCodGrupo & "", Today, Trim(pCodSind & ""))
@@ -195,7 +195,8 @@ Namespace Global.CR77Lib
                 pCodTabela = ""
                 If Not rs.EOF Then
                     pCodTabela = Texto(rs.Fields("CodTabela").Value)
-                    pDataVigencia = rs.Fields("DataVigencia").Value
+                    ' as text, the way the screens hold dates (they compare it with "")
+                    pDataVigencia = Format(rs.Fields("DataVigencia").Value, "dd/MM/yyyy")
                 End If
                 Return True
             Catch ex As Exception

@@ -111,7 +111,7 @@ Namespace Global.CRToolBar80
         Public Const crBtnEXIBE As crEnumTBBotoes = crEnumTBBotoes.EDITA
         Public Const crLocaliza As crEnumTBBotoes = crEnumTBBotoes.EXCLUI
         Public Const crCRTBanc As crEnumTBBotoes = crEnumTBBotoes.SALVA
-        Public Const CR_BTN_FLECHA2 As crEnumTBBotoes = crEnumTBBotoes.SALVA
+        Public Const CR_BTN_FLECHA2 As crEnumTBBotoes = crEnumTBBotoes.CANCELA
         Public Const CR_DB_BUSCA As crEnumTBBotoes = crEnumTBBotoes.SALVA
         Public Const crLimpaGrid As crEnumTBBotoes = crEnumTBBotoes.CANCELA
         Public Const crBtnBUSCA As crEnumTBBotoes = crEnumTBBotoes.CANCELA

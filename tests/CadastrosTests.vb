@@ -13,6 +13,7 @@ Public Class CadastrosTests
     ' Main window behind the licence check with company A01 picked; message boxes answer pResposta
     ' and their texts are kept in Avisos.
     Private Shared Avisos As New List(Of String)
+    Private Shared Caixa As Func(Of String, MsgBoxStyle, String, MsgBoxResult)
     Private Shared Function Inicia(ByVal pResposta As MsgBoxResult) As PelmeRa.MDICSB
         Assert.True(CR_f77BuscaConfiguracao())
         Assert.True(CR_f77AbreConexao(0))
@@ -26,6 +27,7 @@ Public Class CadastrosTests
         Assert.True(CR_f77Login(False, False, ""))
         Assert.True(CR_f77BootUp())
         Avisos.Clear()
+        If Caixa Is Nothing Then Caixa = CR77Lib.oErr.CRL_Caixa
         CR77Lib.oErr.CRL_Caixa = Function(t As String, e As MsgBoxStyle, c As String)
                                      Avisos.Add(t)
                                      Return pResposta
@@ -59,6 +61,8 @@ Public Class CadastrosTests
             If fm IsNot mdi Then fm.Close() : fm.Dispose()
         Next
         mdi.Dispose()
+        CR77Lib.oErr.CRL_Caixa = Caixa
+        Caixa = Nothing
     End Sub
 
     <Fact>
@@ -207,9 +211,20 @@ Public Class CadastrosTests
     ' Runs pAcao on the modal window of type T as soon as it is shown, then closes it.
     Private Shared Function NoModal(Of T As Form)(ByVal pAcao As Action(Of T)) As Timer
         Dim tm As New Timer With {.Interval = 200}
+        Dim n As Integer = 0
         AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                                n += 1
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
+                                If f Is Nothing Then
+                                    ' never shown: after 20 s any modal window is closed so the test ends
+                                    If n < 100 Then Exit Sub
+                                    tm.Stop()
+                                    Avisos.Add("janela " & GetType(T).Name & " não apareceu")
+                                    For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If fm.Modal Then fm.Close()
+                                    Next
+                                    Exit Sub
+                                End If
                                 tm.Stop()
                                 Try
                                     pAcao(f)

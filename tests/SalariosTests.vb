@@ -14,6 +14,13 @@ Public Class SalariosTests
     End Function
 
     Private Shared ReadOnly Avisos As New List(Of String)
+    Private Shared mdiAtual As PelmeRa.MDICSB
+
+    Private Shared Sub Fecha()
+        For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            fm.Dispose()
+        Next
+    End Sub
 
     ' Company B01 and user ADMSAL in the main window; message boxes are noted and answered pResposta.
     Private Shared Function Inicia(ByVal pResposta As MsgBoxResult) As PelmeRa.MDICSB
@@ -42,13 +49,15 @@ Public Class SalariosTests
             GetType(PelmeRa.MDICSB).GetMethod("cbEmpresa_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
         End If
         Assert.Equal("B01", CR77Lib.P_EmpCargo)
+        ' The session stays; the screens open as plain windows (MDI children hang under Mono here).
+        f.Dispose()
+        mdiAtual = f
         Return f
     End Function
 
     ' Clicks Salários > item iIndex, as the menu does, and returns the screen it opened.
     Private Shared Function AbreMenu(Of T As Form)(ByVal mdi As PelmeRa.MDICSB, ByVal iIndex As Short) As T
         GetType(PelmeRa.MDICSB).GetMethod("mnuSalOpc_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mdi, New Object() {iIndex})
-        Application.DoEvents()
         Return Application.OpenForms.OfType(Of T)().Single()
     End Function
 
@@ -101,7 +110,7 @@ Public Class SalariosTests
                 If s.Replace("|", "") <> "" Then linhas.Add(s)
             Next
             ' The class row carries the bands; the class's other cargos follow it by name.
-            Assert.Equal({"CL1|Assistente|1.000,00|1.100,00|1.200,00|", "|Auxiliar||||", "||||||", "CL2|Analista|2.000,00|2.200,00||"}, linhas)
+            Assert.Equal({"CL1|Assistente|1.000,00|1.100,00|1.200,00|", "|Auxiliar||||", "CL2|Analista|2.000,00|2.200,00||"}, linhas)
             Assert.Empty(Avisos)
             Clica(f.CRTBAR1, "IMPRIME")
             Dim s2 As String = Pagina()
@@ -109,7 +118,320 @@ Public Class SalariosTests
             Assert.Contains("{CES_TABSAL_NIVEL.CodEmpresa} = 'B01' AND {CES_TABSAL_NIVEL.CodGrupo} = 'G1'", s2)
             f.Close()
         Finally
-            mdi.Dispose()
+            For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                fm.Dispose()
+            Next
+        End Try
+    End Sub
+
+    Private Shared Function Salario(ByVal lCodPessoa As Integer) As Double
+        Return CDbl(Valor("SELECT pffValorSalario FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", lCodPessoa))
+    End Function
+
+    ' Persons 990181 (2000) and 990182 (3000) of B01, cargo CG1 level 1.
+    Private Shared Sub Pessoas()
+        For Each p As Object() In {New Object() {990181, 2000.0}, New Object() {990182, 3000.0}}
+            For Each t As String In {"PESSOA_FUNC WHERE pfuCodPessoa", "PESSOA_PESS WHERE pesCodPessoa", "PESSOA_FIS_FUNC WHERE pffCodPessoa",
+                                     "MATRICULA_EXTERNA WHERE mteCodPessoa", "CES_SALARIO_ALTPROG WHERE CodPessoa", "RGL_HISTORICO_SALARIAL WHERE CodPessoa",
+                                     "RGL_LOG_APROVACAO WHERE CodPessoa"}
+                Executa("DELETE FROM " & t & " = ?", p(0))
+            Next
+            Executa("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCandidato, mteUltSituacao) VALUES ('B01', ?, 1, ?, ?, 0, '1')", p(0), p(0), "Pessoa " & p(0))
+            Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato, pfuTipoSalario) VALUES (?, '2020-01-01', '1')", p(0))
+            Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesTipoPessoa) VALUES (?, ?, '1')", p(0), "Pessoa " & p(0))
+            Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffCodClasse, pffNivelSalarial, pffValorSalario) VALUES (?, 'CG1', 'CL1', 1, ?)", p(0), p(1))
+        Next
+    End Sub
+
+    ' J21: a month's scheduled changes are carried out; other months stay pending; print.
+    <Fact>
+    Public Sub J21_ProgramadasProcessaMesEImprime()
+        Inicia(MsgBoxResult.Ok)
+        Try
+            Pessoas()
+            Executa("INSERT INTO CES_SALARIO_ALTPROG (CodEmpresa, CodPessoa, Competencia, CodServico, FormaDoReajuste, PercOuValorReajuste, Executado) VALUES ('B01', 990181, 202612, 3, 0, 10, 0)")
+            Executa("INSERT INTO CES_SALARIO_ALTPROG (CodEmpresa, CodPessoa, Competencia, CodServico, SalarioProposto, Executado) VALUES ('B01', 990182, 202612, 2, 3500, 0)")
+            Executa("INSERT INTO CES_SALARIO_ALTPROG (CodEmpresa, CodPessoa, Competencia, CodServico, SalarioProposto, Executado) VALUES ('B01', 990182, 202701, 2, 9999, 0)")
+            Dim f As PelmeRa.f76SalarioProgProcessa = AbreMenu(Of PelmeRa.f76SalarioProgProcessa)(mdiAtual, 5)
+            f.txeCompet.Text = "2026/12"
+            Assert.True(f.cmdProcessa.Enabled)
+            f.cmdProcessa.PerformClick()
+            Assert.Empty(Avisos)
+            Assert.Equal(2200.0, Salario(990181))
+            Assert.Equal(3500.0, Salario(990182))
+            Assert.Equal(0, CInt(Valor("SELECT Executado FROM CES_SALARIO_ALTPROG WHERE CodPessoa = 990182 AND Competencia = 202701")))
+            Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM CES_SALARIO_ALTPROG WHERE CodEmpresa = 'B01' AND Executado = 1")))
+
+            Clica(f.CRTBAR1, "IMPRIME")
+            Dim r As PelmeRa.f76RelSalProgramado = Application.OpenForms.OfType(Of PelmeRa.f76RelSalProgramado)().Single()
+            r.optOpc(1).Value = True
+            r.txeCompet(0).Text = "2026/12"
+            r.txeCompet(1).Text = "2026/12"
+            r.opAltProc(1).Value = True
+            Clica(r.CRTBAR1, "IMPRIME")
+            Dim s As String = Pagina()
+            Assert.Contains("rcprsl", s)
+            Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} = 'B01'", s)
+            Assert.Contains("{CES_SALARIO_ALTPROG.Competencia} >= 202612 AND {CES_SALARIO_ALTPROG.Competencia} <= 202612", s)
+            Assert.Contains("{CES_SALARIO_ALTPROG.Executado} = 1", s)
+            ' a month that does not exist is refused
+            f.txeCompet.Text = "2026/13"
+            f.cmdProcessa.PerformClick()
+            Assert.Single(Avisos)
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
+    Private Shared Sub Invoca(ByVal o As Object, ByVal sMetodo As String)
+        o.GetType().GetMethod(sMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o, Nothing)
+    End Sub
+
+    ' J20: pending changes listed; the marked one applied (salary and history), the other rejected.
+    <Fact>
+    Public Sub J20_Aprovacoes_EfetivaERejeita()
+        Inicia(MsgBoxResult.Yes)
+        Try
+            Tabela()
+            Pessoas()
+            Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
+            For Each p As Object() In {New Object() {990181, 2500.0}, New Object() {990182, 3300.0}}
+                Executa("INSERT INTO RGL_LOG_APROVACAO (CodPessoa, CodEmpresa, CodEmpresaCargo, NroFilial, NroMatricula, NroRegistro, DATAALTERACAO, CodMotivo, CodCargo, Denominacao, ValorSalario, VariacaoPercentual, CodGrupo, CodClasse, NroNivel) " &
+                        "VALUES (?, 'B01', 'B01', 1, ?, 1, '2026-12-01', '02', 'CG2', 'Assistente', ?, 10, 'G1', 'CL1', 2)", p(0), p(0), p(1))
+            Next
+            Dim f As PelmeRa.f76AprovSalarialIndiv = AbreMenu(Of PelmeRa.f76AprovSalarialIndiv)(mdiAtual, 2)
+            Dim g = f.grCot
+            Dim l As Integer = If(g.TextMatrix(1, 11) = "990181", 1, 2)
+            Assert.Equal("990181", g.TextMatrix(l, 2))
+            Assert.Equal("Pessoa 990181", g.TextMatrix(l, 3))
+            Assert.Equal("02-Promoção", g.TextMatrix(l, 6))
+            Assert.Equal("990182", g.TextMatrix(3 - l, 11))
+            g.Row = l : g.Col = 0
+            Invoca(f, "grCot_Click")
+            Assert.True(f.cmdEfetiva.Enabled)
+            f.cmdEfetiva.PerformClick()
+            Assert.Empty(Avisos)
+            Assert.Equal(2500.0, Salario(990181))
+            Assert.Equal("CG2", CStr(Valor("SELECT pffCodCargo FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990181")))
+            Assert.Equal(2500.0, CDbl(Valor("SELECT ValorSalario FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181")))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_LOG_APROVACAO WHERE CodPessoa = 990181")))
+            ' the applied row left the list; the other one is rejected
+            Assert.Equal("990182", g.TextMatrix(1, 11))
+            Assert.Equal("", g.TextMatrix(2, 11))
+            g.Row = 1 : g.Col = 0
+            Invoca(f, "grCot_Click")
+            Clica(f.CRTBAR1, "EXCLUI")
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_LOG_APROVACAO WHERE CodPessoa = 990182")))
+            Assert.Equal(3000.0, Salario(990182))
+            Assert.Equal("", g.TextMatrix(1, 11))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
+    ' J23: employees without a level are listed; the one whose salary is a level of its cargo's class
+    ' gets level and class, the other goes to the summary.
+    <Fact>
+    Public Sub J23_Enquadramento_EnquadraEResumeNaoEnquadrados()
+        Inicia(MsgBoxResult.Ok)
+        Dim sResumo As String = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If fm.Modal AndAlso fm.Text.StartsWith("Relação de colaboradores") Then
+                                       sResumo = fm.Controls.OfType(Of TextBox)().Single().Text
+                                       fm.Close()
+                                   End If
+                               Next
+                           End Sub
+        Try
+            Tabela()
+            Pessoas()
+            Executa("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = 0, pffCodClasse = NULL, pffValorSalario = 1100 WHERE pffCodPessoa = 990181")
+            Executa("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = 0, pffCodClasse = NULL WHERE pffCodPessoa = 990182")
+            Dim f As PelmeRa.f77EnquadramentoSalarial = AbreMenu(Of PelmeRa.f77EnquadramentoSalarial)(mdiAtual, 8)
+            f.cbGrupos.ListIndex = 1
+            Dim g = f.grGrade
+            Dim lista As New List(Of String)
+            For r As Integer = 1 To g.Rows - 1
+                If g.TextMatrix(r, 1).Trim() = "" Then Exit For
+                lista.Add(g.TextMatrix(r, 5))
+                g.Row = r : g.Col = 0
+                Invoca(f, "grGrade_Click")
+            Next
+            Assert.Equal({"990181", "990182"}, lista.OrderBy(Function(x) x))
+            f.SSTab1.Tab = 6
+            t.Start()
+            f.cmdEnquadrarTabela.PerformClick()
+            t.Stop()
+            Assert.Equal(2, CInt(Valor("SELECT pffNivelSalarial FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990181")))
+            Assert.Equal("CL1", CStr(Valor("SELECT pffCodClasse FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990181")))
+            Assert.Equal(0, CInt(Valor("SELECT pffNivelSalarial FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990182")))
+            Assert.Contains("990182", sResumo)
+            Assert.DoesNotContain("990181", sResumo)
+            ' the fitted employee left the list
+            Assert.Equal("990182", g.TextMatrix(1, 5))
+            Assert.Equal("", g.TextMatrix(2, 1).Trim())
+        Finally
+            t.Dispose()
+            Fecha()
+        End Try
+    End Sub
+
+    ' J22: a salary history entry added through the screen is written, printed and deleted.
+    <Fact>
+    Public Sub J22_Historico_IncluiImprimeExclui()
+        Inicia(MsgBoxResult.Yes)
+        Try
+            Pessoas()
+            Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
+            Dim f As PelmeRa.f77HistoricoSalarial = AbreMenu(Of PelmeRa.f77HistoricoSalarial)(mdiAtual, 7)
+            f.CRMATR1.CR_SetPessoa(990181)
+            Assert.True(f.SSTab1.Enabled)
+            Clica(f.CRTBAR1, "INCLUI")
+            f.txeData.Text = "01122026"
+            f.txMotivoAlter.Text = "02"
+            f.txCodCargo.Text = "CG2"
+            f.txDenomCargo.Text = "Assistente"
+            f.txValor.Text = "2500"
+            f.txVarPercentual.Text = "25"
+            f.txCodEmpresa.Text = "B01"
+            f.txNroFilial.Text = "1"
+            f.txNroMatric.Text = "990181"
+            f.txNroRegistro.Text = "1"
+            Clica(f.CRTBAR1, "SALVA")
+            ' saved once; the edit frame closes ("edição concluída")
+            Assert.Empty(Avisos)
+            Assert.False(f.frEdicaoHS.Visible)
+            Assert.Equal(2500.0, CDbl(Valor("SELECT ValorSalario FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181 AND CodMotivo = '02'")))
+            Assert.Equal("CG2", CStr(Valor("SELECT CodCargo FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181")))
+            ' print: the salary history report of this employee
+            Clica(f.CRTBAR1, "IMPRIME")
+            Dim imp As PelmeRa.f77HistoricoSalImprime = Application.OpenForms.OfType(Of PelmeRa.f77HistoricoSalImprime)().Single()
+            imp.opRel(0).Value = True
+            Clica(imp.CRTBAR1, "IMPRIME")
+            Dim sPagina As String = Pagina()
+            Assert.Contains("rahssl", sPagina)
+            Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} = 'B01'", sPagina)
+            Assert.Contains("{MATRICULA_EXTERNA.mteNroMatrExterno} = 990181", sPagina)
+            imp.Close()
+            ' the entry, picked in the grid, is deleted
+            Assert.Equal("01/12/2026", f.grCot.TextMatrix(1, 0))
+            f.grCot.Row = 1 : f.grCot.Col = 0
+            Invoca(f, "grCot_Click")
+            Clica(f.CRTBAR1, "EXCLUI")
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181")))
+            Assert.Equal("", f.grCot.TextMatrix(1, 0).Trim())
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
+    ' J19: an employee picked, the salary changed and saved: history through the history dialog,
+    ' and the person's salary.
+    <Fact>
+    Public Sub J19_ManutencaoIndividual_AlteraSalario()
+        AlteraSalario(0)
+        Assert.Equal(1200.0, Salario(990181))
+        Assert.Equal(3, CInt(Valor("SELECT pffNivelSalarial FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990181")))
+        Assert.Equal(1200.0, CDbl(Valor("SELECT ValorSalario FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181 AND CodMotivo = '02'")))
+    End Sub
+
+    ' With approval required the change waits in the approval log (picked up by J20); the salary stays.
+    <Fact>
+    Public Sub J19_ComAprovacao_VaiParaOLog()
+        AlteraSalario(1)
+        Assert.Equal(1000.0, Salario(990181))
+        Assert.Equal(1200.0, CDbl(Valor("SELECT ValorSalario FROM RGL_LOG_APROVACAO WHERE CodPessoa = 990181 AND CodMotivo = '02'")))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181")))
+    End Sub
+
+    Private Sub AlteraSalario(ByVal iAprov As Short)
+        Inicia(MsgBoxResult.Yes)
+        PelmeRa.C_CES.C_Opcoes.AprovReajuste = iAprov
+        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
+        Dim f As PelmeRa.f76ManutSalarialIndiv = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim aFormas As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
+                               If Form.ActiveForm IsNot Nothing Then aFormas.Insert(0, Form.ActiveForm)
+                               For Each fm As Form In aFormas
+                                   If TypeOf fm Is CRHstSal80.fDadosHistorico Then
+                                       Dim tx As List(Of TextBox) = fm.Controls.OfType(Of TextBox)().ToList()
+                                       tx(0).Text = "01/12/2026"
+                                       tx(1).Text = "02"
+                                       CType(fm.AcceptButton, Button).PerformClick()
+                                       If fm.Visible Then fm.Close()
+                                   ElseIf fm.Modal Then
+                                       Avisos.Add("janela: " & fm.Text)
+                                       fm.Close()
+                                   End If
+                               Next
+                           End Sub
+        Try
+            Tabela()
+            Pessoas()
+            Executa("UPDATE PESSOA_FIS_FUNC SET pffValorSalario = 1000 WHERE pffCodPessoa = 990181")
+            f = AbreMenu(Of PelmeRa.f76ManutSalarialIndiv)(mdiAtual, 1)
+            f.CRMATR1.CR_SetPessoa(990181)
+            Assert.Equal("CG1", f.txCargo.Text)
+            Assert.Equal("1.000,00", f.txValor.Text)
+            Assert.Equal(1, f.cbNiveis.ListIndex)
+            ' level 3 of class CL1
+            f.cbNiveis.ListIndex = 3
+            Assert.Equal("1200,00", f.txValor.Text)
+            t.Start()
+            Clica(f.CRTBAR1, "SALVA")
+            t.Stop()
+            Assert.Empty(Avisos)
+        Finally
+            PelmeRa.C_CES.C_Opcoes.AprovReajuste = 0
+            t.Dispose()
+            Fecha()
+        End Try
+    End Sub
+
+    ' J19 scheduled change: INCLUI on the Programação tab opens f76SalarioProgramacao; a direct
+    ' change (service 2) for 2027/01 is written to CES_SALARIO_ALTPROG for J21 to carry out.
+    <Fact>
+    Public Sub J19_Programacao_IncluiAlteracaoDireta()
+        Inicia(MsgBoxResult.Yes)
+        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
+        Dim sErro As String = ""
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If TypeOf fm Is PelmeRa.f76SalarioProgramacao Then
+                                       t.Stop()
+                                       Try
+                                           Dim p As PelmeRa.f76SalarioProgramacao = CType(fm, PelmeRa.f76SalarioProgramacao)
+                                           p.SSTab1.Tab = 2
+                                           p.txeCompet.Text = "2027/01"
+                                           p.txCodMotivo.Text = "02"
+                                           p.txASSalarioProp.Text = "1500"
+                                           Clica(p.CRTBAR1, "SALVA")
+                                       Catch ex As Exception
+                                           sErro = ex.ToString()
+                                       End Try
+                                       If fm.Visible Then fm.Close()
+                                   End If
+                               Next
+                           End Sub
+        Try
+            Tabela()
+            Pessoas()
+            Dim f As PelmeRa.f76ManutSalarialIndiv = AbreMenu(Of PelmeRa.f76ManutSalarialIndiv)(mdiAtual, 1)
+            f.CRMATR1.CR_SetPessoa(990181)
+            f.SSTab1.Tab = 3
+            t.Start()
+            Clica(f.CRTBAR1, "INCLUI")
+            t.Stop()
+            Assert.Equal("", sErro)
+            Assert.Empty(Avisos)
+            Assert.Equal(1500.0, CDbl(Valor("SELECT SalarioProposto FROM CES_SALARIO_ALTPROG WHERE CodPessoa = 990181 AND Competencia = 202701 AND CodServico = 2 AND Executado = 0")))
+        Finally
+            t.Dispose()
+            Fecha()
         End Try
     End Sub
 

@@ -94,6 +94,11 @@ Public Class StartTests
     ' The main window behind the licence check with company F01 picked; the library's message
     ' boxes answer pResposta.
     Private Shared Function AbreMDIF01(ByVal pResposta As MsgBoxResult) As PelmeRa.MDICSB
+        ' windows and a lock left by earlier tests
+        For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            fm.Dispose()
+        Next
+        CR77Lib.I_ModBloqInatRestAcesso = False
         Assert.True(CR_f77BuscaConfiguracao())
         Assert.True(CR_f77AbreConexao(0))
         Executa("REPLACE INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES (?, ?)", "F01", "Empresa F")

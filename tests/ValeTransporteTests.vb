@@ -32,6 +32,8 @@ Public Class ValeTransporteTests
         Assert.True(CR_f77Login(False, False, ""))
         Assert.True(CR_f77BootUp())
         Avisos.Clear()
+        CaixaAnterior = CR77Lib.oErr.CRL_Caixa
+        MsgBoxAnterior = VBLibrary.VB6Methods.MsgBoxHandler
         CR77Lib.oErr.CRL_Caixa = Function(t As String, e As MsgBoxStyle, c As String)
                                      Avisos.Add(t & " [" & c & "]")
                                      Return pResposta
@@ -81,8 +83,7 @@ Public Class ValeTransporteTests
                                     Else
                                         Avisos.Add(fm.Text)
                                     End If
-                                    ' Mono leaves the dialog disabled while a timer runs in its loop,
-                                    ' so its own Unload6 may not close it: end the loop.
+                                    ' A dialog left open (a refusal) must not block the test.
                                     If fm.Visible Then fm.DialogResult = DialogResult.Cancel
                                 Next
                             End Sub
@@ -109,10 +110,16 @@ Public Class ValeTransporteTests
         p.Close()
     End Function
 
+    Private Shared CaixaAnterior As Func(Of String, MsgBoxStyle, String, MsgBoxResult)
+    Private Shared MsgBoxAnterior As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult)
+
+    ' Closes every window and gives the message boxes back to whoever answered them before.
     Private Shared Sub Fecha()
         For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
             fm.Close()
         Next
+        CR77Lib.oErr.CRL_Caixa = CaixaAnterior
+        VBLibrary.VB6Methods.MsgBoxHandler = MsgBoxAnterior
     End Sub
 
     Private Shared Sub Prestador()
@@ -566,7 +573,7 @@ Public Class ValeTransporteTests
     ' Criterion Calendário: the period's days less the schedule's days off (25-27) and the absence
     ' (21-22); vacation (14-18) counts only when "Férias Proporcional" is unticked.
     <Fact>
-    Public Sub J30_Mapa_pelo_calendario_com_ferias_e_afastamento()
+    Public Sub J30_Mapa_pelo_calendario_e_pelo_grupo_de_horario()
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
         Try
             Pessoa()
@@ -596,6 +603,14 @@ Public Class ValeTransporteTests
             Chama(f, "cmdImprime_Click")
             Pagina()
             Assert.Equal(52.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ?", EMP, 990401)))
+            ' Criterion Dias Grupo Horário: 20 VT days of schedule group DG.
+            Executa("DELETE FROM RGL_GRUPO_HORARIO WHERE CodEmpresa = ?", EMP)
+            Executa("INSERT INTO RGL_GRUPO_HORARIO (CodEmpresa, CodGrupo, DiasValeTransporte) VALUES (?, 'DG', 20)", EMP)
+            f.opCrtApur(2).Value = True
+            Chama(f, "opCrtApur_Click", CShort(2))
+            Chama(f, "cmdImprime_Click")
+            Pagina()
+            Assert.Equal(40.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ?", EMP, 990401)))
             SemAvisos()
         Finally
             Fecha()
