@@ -189,6 +189,7 @@ Namespace Global.CR77LibLogin
                 CR77Lib.oSQL = New CRSql80.CRSql
                 oRegistry = New CRRegMgr80.CRRegistro
                 If oLogin Is Nothing Then oLogin = New CRLgnMgr80.CRLgnMgr
+                Global.PelmeRa.C_CES.oOpcMgr = New CROpcMgr80.CRGerenciadorOpcoes
                 Global.PelmeRa.C_Main.oCESObj.BD = HSIS.BDConexao
                 Global.PelmeRa.C_Main.oCESObj.TipoBanco = HSIS.BDClasse
                 CR77Lib.oAudit.CR_aUserID = UCase(HSIS.UsrNome)

@@ -68,6 +68,9 @@ Public Class FormsTests
                 Catch ex As Exception
                     falhas.Add(tipo.Name & ": " & If(ex.InnerException, ex).Message)
                 Finally
+                    ' A screen without a close box is left through its toolbar's Sair, as its user does.
+                    Dim barra = If(f Is Nothing OrElse f.ControlBox, Nothing, TryCast(f.GetType().GetField("_CRTBAR1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)?.GetValue(f), CRToolBar80.CRTBAR))
+                    If barra IsNot Nothing AndAlso Not f.IsDisposed Then barra.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.SAI)
                     If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Close() : f.Dispose()
                 End Try
             Next
