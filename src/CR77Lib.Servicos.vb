@@ -1,6 +1,5 @@
 ' CR77Lib services: messages and errors (oErr), formatting (oLib), system options and
 ' parameters (oFAD), audit trail (oAudit) and access restriction (oSegMgr).
-Imports System.Globalization
 
 Namespace Global.CR77Lib
 

@@ -1,6 +1,5 @@
 ' The suite's own library (CR77Lib): globals, enumerations, messages, formatting, options,
 ' audit and security helpers that the module's screens and data classes call.
-Imports System.Globalization
 
 Namespace Global.CR77Lib
 

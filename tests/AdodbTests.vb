@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' The data classes of the program writing and reading their rows through the ADODB stand-in on MariaDB.
 Public Class AdodbTests
 

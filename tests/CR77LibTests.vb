@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' The suite's library (CR77Lib, CRSql80, CRSegMgr80) on MariaDB.
 Public Class CR77LibTests
 

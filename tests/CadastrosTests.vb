@@ -1,6 +1,3 @@
-Imports CR77LibLogin
-Imports CRToolBar80
-
 ' Cadastros menu (J11-J17): each screen opened from the main window's menu, driven through its toolbar.
 Public Class CadastrosTests
 

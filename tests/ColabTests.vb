@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' J35 Colaboradores por Faixa de Referência (f76ColabFaxSalImpNv): the print fills CES_FAIXAS_RTG.
 Public Class ColabTests
 

@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' The suite's own controls on the program's screens: the toolbar on f76Grupos (J11), the pick list on
 ' f76GrupoCargos and the employee selector on f77HistoricoSalarial (J22).
 Public Class ControlsTests

@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' The module's data classes added for issue 8, writing and reading their rows on MariaDB.
 Public Class DataClassesTests
 

@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' Every screen of the program opens (designers, split files, resources), and the toolbar handlers
 ' added to the registration screens write and delete through their data classes.
 Public Class FormsTests

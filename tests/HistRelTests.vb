@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' Salary history (CRHstSal80, J19/J22) and reports (CRRelMgr80 and its engine stand-in, J11 print).
 Public Class HistRelTests
 

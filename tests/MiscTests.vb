@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' The VT fares (CRVTPassagem.CR_fTratPassAtu) that the voucher screens join, on MariaDB.
 Public Class MiscTests
 

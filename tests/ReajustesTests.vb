@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' Reajustes (J24-J27): the screens of Salários > Reajustes opened from the main window's menu.
 Public Class ReajustesTests
 

@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' Relatórios jobs (J34-J41): each screen opened from the main window's Relatórios menu.
 Public Class RelatoriosTests
 

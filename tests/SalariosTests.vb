@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' Salários menu (J18–J23): each screen opened from the main window's menu, behind the licence check.
 Public Class SalariosTests
 

@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' Start and main window (J01/J02): the tests begin behind the licence check, as Sub Main would
 ' go on after it.
 Public Class StartTests

@@ -1,6 +1,3 @@
-Imports Xunit.Abstractions
-Imports Xunit.Sdk
-
 ' Tests share the program's globals (HSIS, the open forms), so they run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 <Assembly: TestFramework("PelmeRa.Tests.SemCaixas", "PelmeRa.Tests")>

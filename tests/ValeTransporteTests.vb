@@ -1,5 +1,3 @@
-Imports CR77LibLogin
-
 ' Vale Transporte (J28-J33): the screens opened from the main window's Vale Transporte menu, on
 ' company D01.
 Public Class ValeTransporteTests

@@ -1,8 +1,5 @@
 ' Stands in for ADO (Microsoft ActiveX Data Objects: Connection, Recordset, Field, Command, Parameter)
 ' on top of MySqlConnector. Rows are read into memory when a statement runs (static cursor).
-Imports System.Data
-Imports System.Text.RegularExpressions
-Imports MySqlConnector
 
 Namespace ADODB
 

@@ -1,6 +1,5 @@
 ' Stand-in for the system calculator (outside program, started by the main window as calc.exe):
 ' a window titled "Calculadora" that works out the arithmetic expression typed.
-Imports System.Windows.Forms
 
 Public Module Calculadora
 

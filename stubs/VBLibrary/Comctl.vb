@@ -1,6 +1,5 @@
 ' Stands in for the VB6-migration support library: the common controls (tab, status bar, toolbar,
 ' tree, image list, timer, line, shape, common dialog, user control base) on Windows Forms.
-Imports System.ComponentModel
 
 Namespace Global.VBLibrary
 

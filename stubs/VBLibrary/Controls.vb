@@ -1,6 +1,5 @@
 ' Stands in for the VB6-migration support library: the VB6 intrinsic controls on Windows Forms
 ' (VB6 member names and event signatures; Left/Top/Width/Height in twips as VB6 code computes them).
-Imports System.ComponentModel
 
 Namespace Global.VBLibrary
 

@@ -1,7 +1,5 @@
 ' Stands in for the VB6-migration support library: the form bases (VB6Form, VB6MdiForm),
 ' control arrays and the VB6 globals (App6, Screen6, Forms6) on plain Windows Forms.
-Imports System.ComponentModel
-Imports System.Reflection
 
 Namespace Global.VBLibrary
 

@@ -1,6 +1,5 @@
 ' Stands in for the VB6-migration support library: the MSFlexGrid control, drawn with Windows Forms
 ' (cells set through Text/TextMatrix, widths in twips, VB6 Click/DblClick).
-Imports System.ComponentModel
 
 Namespace Global.VBLibrary
 

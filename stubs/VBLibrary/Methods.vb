@@ -1,6 +1,5 @@
 ' Stands in for the VB6-migration support library: VB6 runtime functions (Load6, Unload6, MsgBox6,
 ' Format6 ...) and helpers, on plain .NET.
-Imports System.Globalization
 
 Namespace Global.VBLibrary
 
