@@ -39,7 +39,7 @@ Partial Class f76HistSalGradeEdita
 
                 With oHistGrad
                     .CodPessoa = C_CES.P_hslCodPessoa
-                    .DataAlteracao = txeData
+                    .DataAlteracao = txeData.Text
                     .TipoAlteracao = txMotivoAlter.Text
                     .Condicao = txCondicao.Text
 

@@ -528,4 +528,87 @@ Public Class ReajustesTests
         End Try
     End Sub
 
+    ' J24 proportional dissídio: the raise is prorated by the avos since admission (01/06/2026 to
+    ' 01/12/2026: 7 of 12, 2000 + 200 / 12 * 7 cut to cents); one admitted long before gets it all.
+    <Fact>
+    Public Sub J24_Dissidio_proporcional_pelos_avos()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Pessoas(2000, 3000)
+        Executa("UPDATE PESSOA_FUNC SET pfuDtInicioContrato = ? WHERE pfuCodPessoa = ?", #6/1/2026#, 770301)
+        Dim t As Timer = Responde(MsgBoxResult.Yes)
+        Dim f As PelmeRa.f76ReajIndependente = Nothing
+        Try
+            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            f.txCdIdent.Text = "DP1"
+            f.txDescr.Text = "Dissídio proporcional"
+            f.txeDataReajuste.Text = "01/12/2026"
+            f.txPercent.Text = (1.1).ToString()
+            f.chkDissidio.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
+            f.txHistDissidio.Text = "05"
+            f.txeDtDissidio.Text = "01/12/2025"
+            f.chkDissProp.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
+            f.cmdReajusta.PerformClick()
+            Assert.True(2116.66 = CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "DP1", 770301)), String.Join("|", Avisos))
+            Assert.Equal(3300.0, CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "DP1", 770302)))
+        Finally
+            Fecha(t, f, mdi)
+        End Try
+    End Sub
+
+    ' J25 dissídio: T1 (1000/2000) raised by 1,10 into T2, the people read on the current table
+    ' TA picked in the list; level 1 gets 1100, level 3 (not in T1) keeps TA's 2000 on a level
+    ' added to T2. Command1 then discards every table raise of the company and leaves the
+    ' Salários Independentes ones (type 1).
+    <Fact>
+    Public Sub J25_TabelaSalarial_dissidio_e_descarta_todos()
+        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Pessoas(1000, 1500)
+        Executa("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = 1, pffCodClasse = 'A', pffCodTabSalarial = 'GS' WHERE pffCodPessoa = ?", 770301)
+        Executa("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = 3, pffCodClasse = 'A', pffCodTabSalarial = 'GS' WHERE pffCodPessoa = ?", 770302)
+        For Each sTab As String In {"CES_TABSAL_HEADER", "CES_TABSAL_VIGENCIA", "CES_TABSAL_NIVEL", "CES_CLASSE_CARGO"}
+            Executa("DELETE FROM " & sTab & " WHERE CodEmpresa = ?", "C01")
+        Next
+        Executa("INSERT INTO CES_CLASSE_CARGO (CodEmpresa, CodGrupo, CodClasse, CodCargo) VALUES (?, ?, ?, ?)", "C01", "GS", "A", "CG")
+        Executa("INSERT INTO CES_TABSAL_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao, NroNiveisPorClasse) VALUES (?, ?, ?, ?, ?)", "C01", "GS", "T1", "Tabela 2025", 2)
+        Executa("INSERT INTO CES_TABSAL_VIGENCIA (CodEmpresa, CodGrupo, CodTabela, DataVigencia, Ativa) VALUES (?, ?, ?, ?, ?)", "C01", "GS", "T1", #1/1/2026#, 1)
+        Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GS", "T1", #1/1/2026#, "A", 1, 1000.0)
+        Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GS", "T1", #1/1/2026#, "A", 2, 2000.0)
+        Executa("INSERT INTO CES_TABSAL_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao, NroNiveisPorClasse) VALUES (?, ?, ?, ?, ?)", "C01", "GS", "TA", "Tabela atual", 3)
+        Executa("INSERT INTO CES_TABSAL_VIGENCIA (CodEmpresa, CodGrupo, CodTabela, DataVigencia, Ativa) VALUES (?, ?, ?, ?, ?)", "C01", "GS", "TA", #1/1/2025#, 0)
+        For i As Integer = 1 To 3
+            Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GS", "TA", #1/1/2025#, "A", i, 500.0 * (i + 1))
+        Next
+        Executa("INSERT INTO CES_LOG_REAJUSTE_HEADER (CodEmpresa, CodIdentReaj, Descricao, TipoReajuste) VALUES (?, ?, ?, ?)", "C01", "RI9", "Independente", 1)
+        Dim t As Timer = Responde(MsgBoxResult.Yes)
+        Dim f As PelmeRa.f76ReajTabSalarial = Nothing
+        Try
+            f = AbreTela(Of PelmeRa.f76ReajTabSalarial)(mdi, 1)
+            f.txCdIdent.Text = "TD1"
+            f.txDescr.Text = "Dissídio tabela"
+            f.chkDissidio.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
+            Escolha = "GS"
+            f.cmdPlist(1).PerformClick()
+            f.txCodTabDest.Text = "T2"
+            f.txNomeTabDest.Text = "Tabela 2026"
+            f.txeVigTabDest.Text = "01/12/2026"
+            Escolha = "TA"
+            f.cmdPlist(3).PerformClick()
+            Assert.True("TA" = f.txCodTabAtual.Text, String.Join("|", Avisos))
+            f.optFormaReaj(0).Value = True
+            f.txPercent.Text = (1.1).ToString()
+            f.cmdReajusta.PerformClick()
+            Assert.True(2200.0 = CDbl(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa = ? AND CodTabela = ? AND NroNivel = ?", "C01", "T2", 2)), String.Join("|", Avisos))
+            Assert.True(1100.0 = CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "TD1", 770301)), String.Join("|", Avisos))
+            Assert.Equal(1, CInt(Valor("SELECT NivelAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "TD1", 770301)))
+            Dim iNivel As Integer = CInt(Valor("SELECT NivelAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ? AND ValorAtual = ?", "C01", "TD1", 770302, 2000.0))
+            Assert.Equal(2000.0, CDbl(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa = ? AND CodTabela = ? AND NroNivel = ?", "C01", "T2", iNivel)))
+
+            f.Command1.PerformClick()
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ?", "C01")))
+            Assert.Equal("RI9", Valor("SELECT CodIdentReaj FROM CES_LOG_REAJUSTE_HEADER WHERE CodEmpresa = ?", "C01"))
+        Finally
+            Fecha(t, f, mdi)
+        End Try
+    End Sub
+
 End Class

@@ -433,4 +433,211 @@ Public Class SalariosTests
         End Try
     End Sub
 
+    ' Answers the history dialog (date, motive 02) whenever it shows; other modal windows are noted and closed.
+    Private Shared Function RespondeHistorico() As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If TypeOf fm Is CRHstSal80.fDadosHistorico Then
+                                       Dim tx As List(Of TextBox) = fm.Controls.OfType(Of TextBox)().ToList()
+                                       tx(0).Text = "01/12/2026"
+                                       tx(1).Text = "02"
+                                       CType(fm.AcceptButton, Button).PerformClick()
+                                       If fm.Visible Then fm.Close()
+                                   ElseIf fm.Modal Then
+                                       Avisos.Add("janela: " & fm.Text)
+                                       fm.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ' J19 bonuses: one added on the Gratificações tab (bonus row and its history), its rubric edited, then deleted.
+    <Fact>
+    Public Sub J19_Gratificacoes_IncluiEditaExclui()
+        Inicia(MsgBoxResult.Yes)
+        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
+        Dim t As Timer = Nothing
+        Try
+            Tabela()
+            Pessoas()
+            For Each s As String In {"DELETE FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181", "DELETE FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181", "DELETE FROM GRATIF_VALOR WHERE gvlCodEmpresa = 'B01'"}
+                Executa(s)
+            Next
+            Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES ('B01', 'TG1', '2026-01-01', 'GR1', 'Chefia', 300)")
+            Dim f As PelmeRa.f76ManutSalarialIndiv = AbreMenu(Of PelmeRa.f76ManutSalarialIndiv)(mdiAtual, 1)
+            f.CRMATR1.CR_SetPessoa(990181)
+            f.SSTab1.Tab = 2
+            Clica(f.CRTBAR1, "INCLUI")
+            Assert.True(f.frEdicaoGrat.Visible)
+            f.txCodTab.Text = "TG1" : f.txDtVig.Text = "01/01/2026" : f.txCodGratif.Text = "GR1"
+            f.txDenom.Text = "Chefia" : f.txValorGratif.Text = "300,00" : f.txCodRub.Text = "10"
+            t = RespondeHistorico()
+            Clica(f.CRTBAR1, "SALVA")
+            Assert.Empty(Avisos)
+            Assert.False(f.frEdicaoGrat.Visible)
+            Assert.Equal(10, CInt(Valor("SELECT gpsCodRubrica FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181 AND gpsCodGratificacao = 'GR1'")))
+            Assert.Equal(300.0, CDbl(Valor("SELECT ValorGratificacao FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181 AND CodGratificacao = 'GR1'")))
+            Assert.Equal("GR1", f.grCot.TextMatrix(1, 0))
+            Assert.Equal("300,00", f.grCot.TextMatrix(1, 1))
+            ' edit: the row double-clicked opens it; a new rubric is saved
+            f.grCot.Row = 1 : f.grCot.Col = 0
+            Invoca(f, "grCot_DblClick")
+            Assert.True(f.frEdicaoGrat.Visible)
+            Assert.Equal("Chefia", f.txDenom.Text)
+            f.txCodRub.Text = "20"
+            Clica(f.CRTBAR1, "SALVA")
+            Assert.Empty(Avisos)
+            Assert.Equal(20, CInt(Valor("SELECT gpsCodRubrica FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181 AND gpsCodGratificacao = 'GR1'")))
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181")))
+            ' delete: the history keeps a zero-value entry
+            f.grCot.Row = 1 : f.grCot.Col = 0
+            Invoca(f, "grCot_DblClick")
+            Clica(f.CRTBAR1, "CANCELA")
+            Clica(f.CRTBAR1, "EXCLUI")
+            Assert.Equal({"Confirma a exclusão do registro?"}, Avisos)
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181")))
+            Assert.Equal(0.0, CDbl(Valor("SELECT ValorGratificacao FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181 AND CodGratificacao = 'GR1'")))
+            Assert.Equal("", f.grCot.TextMatrix(1, 0))
+        Finally
+            If t IsNot Nothing Then t.Dispose()
+            Fecha()
+        End Try
+    End Sub
+
+    ' J22 bonus history: an entry added on the Gratificações tab is written, shown and deleted.
+    <Fact>
+    Public Sub J22_HistoricoGratificacao_IncluiExclui()
+        Inicia(MsgBoxResult.Yes)
+        Try
+            Pessoas()
+            Executa("DELETE FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181")
+            Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
+            Dim f As PelmeRa.f77HistoricoSalarial = AbreMenu(Of PelmeRa.f77HistoricoSalarial)(mdiAtual, 7)
+            f.CRMATR1.CR_SetPessoa(990181)
+            f.SSTab1.Tab = 1
+            Clica(f.CRTBAR1, "INCLUI")
+            f.txeHGData.Text = "01122026"
+            f.txHGCodMotivo.Text = "02"
+            f.txHGCodTab.Text = "TG1"
+            f.txHGDataVigencia.Text = "01/01/2026"
+            f.txHGCodGratif.Text = "GR1"
+            f.txHGDenomGratif.Text = "Chefia"
+            f.txHGValor.Text = "300"
+            f.txHGVarPercentual.Text = "0"
+            Clica(f.CRTBAR1, "SALVA")
+            Assert.Empty(Avisos)
+            Assert.False(f.frEdicaoHG.Visible)
+            Assert.Equal(300.0, CDbl(Valor("SELECT ValorGratificacao FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181 AND CodTabela = 'TG1' AND CodGratificacao = 'GR1'")))
+            Assert.Equal("01/12/2026", f.grGrat.TextMatrix(1, 0))
+            f.grGrat.Row = 1 : f.grGrat.Col = 0
+            Invoca(f, "grGrat_Click")
+            Clica(f.CRTBAR1, "EXCLUI")
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181")))
+            Assert.Equal("", f.grGrat.TextMatrix(1, 0).Trim())
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
+    ' Drives the modal editor of type T when it shows: fills it, saves, and closes it.
+    Private Shared Function EditaModal(Of T As Form)(ByVal pPreenche As Action(Of T), ByVal pBarra As Func(Of T, CRToolBar80.CRTBAR)) As Timer
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                For Each fm As T In Application.OpenForms.OfType(Of T)().ToList()
+                                    If Not fm.Visible Then Continue For
+                                    tm.Stop()
+                                    pPreenche(fm)
+                                    pBarra(fm).CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBBotoesSALVA)
+                                    pBarra(fm).CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.tbbCancela)
+                                    If fm.Visible Then Avisos.Add("aberta: " & fm.Text) : fm.Dispose()
+                                Next
+                            End Sub
+        tm.Start()
+        Return tm
+    End Function
+
+    ' The complementary pay and grade tabs are shown for CST0007 only.
+    Private Shared Function AbreHistoricoCST0007() As PelmeRa.f77HistoricoSalarial
+        Inicia(MsgBoxResult.Yes)
+        Pessoas()
+        Executa("DELETE FROM HIST_SALARIO_COMPL WHERE hscCodPessoa = 990181")
+        Executa("DELETE FROM HIST_SALARIO_GRADE WHERE hsgCodPessoa = 990181")
+        HSIS.CustomID = "CST0007"
+        Dim f As PelmeRa.f77HistoricoSalarial = AbreMenu(Of PelmeRa.f77HistoricoSalarial)(mdiAtual, 7)
+        f.CRMATR1.CR_SetPessoa(990181)
+        Return f
+    End Function
+
+    ' J22 complementary pay: added and edited through f76HistSalRemCompEdita, then deleted.
+    <Fact>
+    Public Sub J22_RemuneracaoComplementar_IncluiEditaExclui()
+        Dim sCustom As String = HSIS.CustomID
+        Dim t As Timer = Nothing
+        Try
+            Dim f As PelmeRa.f77HistoricoSalarial = AbreHistoricoCST0007()
+            f.SSTab1.Tab = 2
+            t = EditaModal(Of PelmeRa.f76HistSalRemCompEdita)(Sub(e)
+                                                                 e.txeData.Text = "01/12/2026"
+                                                                 e.txMotivoAlter.Text = "02"
+                                                                 e.txDenom.Text = "Anuênio"
+                                                                 e.txValor.Text = "150"
+                                                             End Sub, Function(e) e.CRTBAR1)
+            Clica(f.CRTBAR1, "INCLUI")
+            Assert.Empty(Avisos)
+            Assert.Equal(150.0, CDbl(Valor("SELECT hscValor FROM HIST_SALARIO_COMPL WHERE hscCodPessoa = 990181 AND hscTipoAlteracao = '02' AND hscDataAlteracao = '2026-12-01'")))
+            Assert.Equal("01/12/2026", f.grRem.TextMatrix(1, 0))
+            t.Dispose()
+            t = EditaModal(Of PelmeRa.f76HistSalRemCompEdita)(Sub(e) e.txValor.Text = "175", Function(e) e.CRTBAR1)
+            f.grRem.Row = 1 : f.grRem.Col = 0
+            Invoca(f, "grRem_DblClick")
+            Assert.Empty(Avisos)
+            Assert.Equal(175.0, CDbl(Valor("SELECT hscValor FROM HIST_SALARIO_COMPL WHERE hscCodPessoa = 990181")))
+            f.grRem.Row = 1 : f.grRem.Col = 0
+            Invoca(f, "grRem_Click")
+            Clica(f.CRTBAR1, "EXCLUI")
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM HIST_SALARIO_COMPL WHERE hscCodPessoa = 990181")))
+        Finally
+            If t IsNot Nothing Then t.Dispose()
+            HSIS.CustomID = sCustom
+            Fecha()
+        End Try
+    End Sub
+
+    ' J22 grade: a condition added and edited through f76HistSalGradeEdita, then deleted.
+    <Fact>
+    Public Sub J22_Grade_IncluiEditaExclui()
+        Dim sCustom As String = HSIS.CustomID
+        Dim t As Timer = Nothing
+        Try
+            Dim f As PelmeRa.f77HistoricoSalarial = AbreHistoricoCST0007()
+            f.SSTab1.Tab = 3
+            t = EditaModal(Of PelmeRa.f76HistSalGradeEdita)(Sub(e)
+                                                               e.txeData.Text = "01/12/2026"
+                                                               e.txMotivoAlter.Text = "11"
+                                                               e.txCondicao.Text = "C1"
+                                                           End Sub, Function(e) e.CRTBAR1)
+            Clica(f.CRTBAR1, "INCLUI")
+            Assert.Empty(Avisos)
+            Assert.Equal("C1", CStr(Valor("SELECT hsgCondicao FROM HIST_SALARIO_GRADE WHERE hsgCodPessoa = 990181 AND hsgTipoAlteracao = '11' AND hsgDataAlteracao = '2026-12-01'")))
+            Assert.Equal("01/12/2026", f.grGrade.TextMatrix(1, 0))
+            t.Dispose()
+            t = EditaModal(Of PelmeRa.f76HistSalGradeEdita)(Sub(e) e.txCondicao.Text = "C2", Function(e) e.CRTBAR1)
+            f.grGrade.Row = 1 : f.grGrade.Col = 0
+            Invoca(f, "grGrade_DblClick")
+            Assert.Empty(Avisos)
+            Assert.Equal("C2", CStr(Valor("SELECT hsgCondicao FROM HIST_SALARIO_GRADE WHERE hsgCodPessoa = 990181")))
+            f.grGrade.Row = 1 : f.grGrade.Col = 0
+            Invoca(f, "grGrade_Click")
+            Clica(f.CRTBAR1, "EXCLUI")
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM HIST_SALARIO_GRADE WHERE hsgCodPessoa = 990181")))
+        Finally
+            If t IsNot Nothing Then t.Dispose()
+            HSIS.CustomID = sCustom
+            Fecha()
+        End Try
+    End Sub
+
 End Class
