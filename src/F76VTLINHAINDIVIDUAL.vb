@@ -150,8 +150,9 @@ Friend Class f76VTLinhaIndividual
             VT_lidMatricula = CRMATR1.CR_oMatricula
             ' realiza montagem da grid
             Call sMostraGrid()
-            ' habilita o botão imprimir
+            ' habilita os botões imprimir e incluir
             CRTBAR1.CR_SetBotao((crEnumTBBotoes.crBtImprimir), crEnumTBBotaoStatus.crHabilitado)
+            CRTBAR1.CR_SetBotao(crEnumTBBotoes.CRTB_INCLUI, crEnumTBBotaoStatus.crHabilitado)
 
             '  Tratar o Dias de VT
             Call sTrataDiasFixo(0)
@@ -177,8 +178,9 @@ Friend Class f76VTLinhaIndividual
             Call sTrataDiasFixo(1)
 
             Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
-            ' desabilita o botão imprimir
+            ' desabilita os botões imprimir e incluir
             CRTBAR1.CR_SetBotao((crEnumTBBotoes.crBtImprimir), crEnumTBBotaoStatus.crDesabilitado)
+            CRTBAR1.CR_SetBotao(crEnumTBBotoes.CRTB_INCLUI, crEnumTBBotaoStatus.crDesabilitado)
         End If
     End Sub
 #End Region
@@ -376,11 +378,12 @@ Friend Class f76VTLinhaIndividual
                     Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
                 End If
 
-            ' Undoes what grCot_Click sets: edit and delete off, print on, and person selection
-            ' unblocked.
+            ' Undoes what grCot_Click sets: edit and delete off, print on, include on while a person
+            ' is chosen, and person selection unblocked.
             Case "CANCELA"
                 ' inicializando botões
                 CRTBAR1.CR_SetBotao(crEnumTBBotoes.crBtImprimir, crEnumTBBotaoStatus.crHabilitado)
+                CRTBAR1.CR_SetBotao(crEnumTBBotoes.CRTB_INCLUI, IIf(VT_lidCodPessoa = -1, crEnumTBBotaoStatus.crDesabilitado, crEnumTBBotaoStatus.crHabilitado))
                 CRTBAR1.CR_SetBotao(crEnumTBBotoes.crBtExcluir, crEnumTBBotaoStatus.crDesabilitado)
                 CRTBAR1.CR_SetBotao(crEnumTBBotoes.crBtCancelar, crEnumTBBotaoStatus.crDesabilitado)
                 CRTBAR1.CR_SetBotao(crEnumTBBotoes.crBtEditar, crEnumTBBotaoStatus.crDesabilitado)

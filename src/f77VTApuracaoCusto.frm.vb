@@ -340,8 +340,9 @@ Partial Class f77VTApuracaoCusto
                 End If
             Else
                 If opCrtApur(0).Value Then
-                    ' With the vacation box unchecked, vacation days are paid as worked days.
-                    If Me.chkFerias.Value = 0 Then dTrab = dTrab + dFerias
+                    ' With the vacation box unchecked, vacation days are paid as worked days, once
+                    ' per person: dFerias is spent on the person's first line.
+                    If Me.chkFerias.Value = 0 Then dTrab = dTrab + dFerias : dFerias = 0
                     If dTrab = 0 Then GoTo cont
                     oVlTrIn.QtdeVales = dset.Fields("lidNroPassagDia").Value * dTrab
                     oVlTrIn.ValorVales = Format6(dset.Fields("lidNroPassagDia").Value * dTrab * oLib.CR_fFormataValor(dset.Fields("lpaValorPassagem").Value), "fixed", 0, 0)

@@ -956,9 +956,10 @@ SetaExclusive:
                 Else
                     If opCrtApur(0).Value Then
                         ' With proportional vacation unchecked, vacation days count as worked
-                        ' days.
+                        ' days, once per person: dFerias is spent on the person's first line.
                         If chkFerias.Value = 0 Then
                             dTrab = dTrab + dFerias
+                            dFerias = 0
                         End If
                         If dTrab Then
                             oVlTrIn.QtdeVales = dset.Fields("lidNroPassagDia").Value * dTrab

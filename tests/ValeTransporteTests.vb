@@ -3,122 +3,6 @@
 Public Class ValeTransporteTests
 
     Private Const EMP As String = "D01"
-    Private Shared ReadOnly Avisos As New List(Of String)
-
-    Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
-        CR77LibLogin.fConsulta(sSql, v)
-    End Sub
-
-    Private Shared Function Valor(ByVal sSql As String, ByVal ParamArray v() As Object) As Object
-        Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta(sSql, v)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
-    ' Behind the licence check: settings, connection, company D01 and its user, boot-up, the main
-    ' window with D01 picked; message boxes are noted and answered pResposta.
-    Private Shared Function Inicia(ByVal pResposta As MsgBoxResult) As PelmeRa.MDICSB
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
-        Executa("REPLACE INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES (?, ?)", EMP, "Empresa VT")
-        Executa("REPLACE INTO CR_USUARIO (usrCodigo, usrNome, usrNivel, usrNomeNivel, usrPrivilegioNivel) VALUES (?, ?, ?, ?, ?)",
-                "ADMVT", "ADMVT", 0, "Nivel 0", "")
-        Executa("REPLACE INTO CR_USUARIO_EMPRESA (usrCodigo, empCodigo) VALUES (?, ?)", "ADMVT", EMP)
-        HConexLoginAtivo.UserID = "ADMVT"
-        HConexLoginAtivo.UsrNivel = 0
-        HSIS.NroModulo = 3
-        Assert.True(CR_f77Login(False, False, ""))
-        Assert.True(CR_f77BootUp())
-        Avisos.Clear()
-        CaixaAnterior = CR77Lib.oErr.CRL_Caixa
-        MsgBoxAnterior = VBLibrary.VB6Methods.MsgBoxHandler
-        CR77Lib.oErr.CRL_Caixa = Function(t As String, e As MsgBoxStyle, c As String)
-                                     Avisos.Add(t & " [" & c & "]")
-                                     Return pResposta
-                                 End Function
-        VBLibrary.VB6Methods.MsgBoxHandler = Function(t As Object, e As MsgBoxStyle, c As Object)
-                                                 Avisos.Add(CStr(t))
-                                                 Return pResposta
-                                             End Function
-        Dim f As New PelmeRa.MDICSB
-        VBLibrary.VB6Methods.Load6(f)
-        Dim idx As Integer = -1
-        For i As Integer = 0 To f.cbEmpresa.Items.Count - 1
-            If CStr(f.cbEmpresa.Items(i)) = EMP & " - Empresa VT" Then idx = i
-        Next
-        f.cbEmpresa.SelectedIndex = idx
-        If HSIS.CodEmpresa <> EMP Then
-            GetType(PelmeRa.MDICSB).GetMethod("cbEmpresa_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
-        End If
-        Assert.Equal(EMP, HSIS.CodEmpresa)
-        Avisos.Clear()
-        Return f
-    End Function
-
-    ' Vale Transporte menu item pIndex, as its click does.
-    Private Shared Sub Menu(ByVal mdi As PelmeRa.MDICSB, ByVal pIndex As Short)
-        GetType(PelmeRa.MDICSB).GetMethod("mnuVTOpc_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mdi, New Object() {pIndex})
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub Chama(ByVal f As Object, ByVal sMetodo As String, ByVal ParamArray a() As Object)
-        f.GetType().GetMethod(sMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(f, If(a.Length = 0, Nothing, a))
-    End Sub
-
-    ' While pAcao runs, the first modal window of type T that opens is handed to pResponde;
-    ' any other modal window (message box) is noted and closed.
-    ' While pAcao runs, the first modal window of type T that opens is handed to pResponde and then
-    ' closed; any other modal window is noted and closed.
-    Private Shared Sub ComModal(Of T As Form)(ByVal pResponde As Action(Of T), ByVal pAcao As Action)
-        Dim feito As Boolean = False
-        Dim tm As New Timer With {.Interval = 150}
-        AddHandler tm.Tick, Sub()
-                                For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                    If Not fm.Modal OrElse Not fm.Visible Then Continue For
-                                    If Not feito AndAlso TypeOf fm Is T Then
-                                        feito = True
-                                        pResponde(CType(fm, T))
-                                    Else
-                                        Avisos.Add(fm.Text)
-                                    End If
-                                    ' A dialog left open (a refusal) must not block the test.
-                                    If fm.Visible Then fm.DialogResult = DialogResult.Cancel
-                                Next
-                            End Sub
-        tm.Start()
-        Try
-            pAcao()
-        Finally
-            tm.Dispose()
-        End Try
-    End Sub
-
-    Private Shared Function Barra(ByVal tb As Object, ByVal sChave As String) As Action
-        Return Sub() CType(tb.Controls(0), ToolStrip).Items(sChave).PerformClick()
-    End Function
-
-    Private Shared Sub SemAvisos()
-        Assert.True(Avisos.Count = 0, String.Join(" | ", Avisos))
-    End Sub
-
-    Private Shared Function Pagina() As String
-        Application.DoEvents()
-        Dim p As RelatoriosStandIn.FPreviaRelatorio = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().Last()
-        Pagina = p.txPagina.Text
-        p.Close()
-    End Function
-
-    Private Shared CaixaAnterior As Func(Of String, MsgBoxStyle, String, MsgBoxResult)
-    Private Shared MsgBoxAnterior As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult)
-
-    ' Closes every window and gives the message boxes back to whoever answered them before.
-    Private Shared Sub Fecha()
-        For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            fm.Close()
-        Next
-        CR77Lib.oErr.CRL_Caixa = CaixaAnterior
-        VBLibrary.VB6Methods.MsgBoxHandler = MsgBoxAnterior
-    End Sub
 
     Private Shared Sub Prestador()
         Executa("DELETE FROM LINHA_INDIV_DATA WHERE lidCodLinha LIKE 'D%'")
@@ -146,18 +30,17 @@ Public Class ValeTransporteTests
 
     <Fact>
     Public Sub J28_Linhas_Inclui_Edita_Exclui_e_Imprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Yes)
         Try
             Prestador()
-            Menu(mdi, 0)
-            Dim f As PelmeRa.f76VTLinhasTransp = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhasTransp)().Single()
+            Dim f = Menu(Of PelmeRa.f76VTLinhasTransp)(mdi.mnuVTOpc(0))
             ComModal(Of PelmeRa.f76VTLinhaEdita)(Sub(d)
                                                      d.txCodLinha.Text = "D10"
                                                      d.txDenominacao.Text = "Centro"
                                                      d.txCodPrestador.Text = "DP1"
                                                      d.cbTipoPassagem.ListIndex = 0
-                                                     Chama(d, "cmdOk_Click")
-                                                 End Sub, Barra(f.CRTBAR1, "INCLUI"))
+                                                     Clica(d.cmdOk)
+                                                 End Sub, Sub() Botao(f.CRTBAR1, "INCLUI"))
             Assert.Equal("Centro", Valor("SELECT linDenominacao FROM LINHA WHERE linCodLinha = ?", "D10"))
             Assert.Equal("Viação D", f.grCot.TextMatrix(1, 4))
             Linha(f, "D10")
@@ -165,8 +48,8 @@ Public Class ValeTransporteTests
                                                      Assert.Equal("Centro", d.txDenominacao.Text)
                                                      d.txDenominacao.Text = "Centro-Bairro"
                                                      d.cbTipoPassagem.ListIndex = 2
-                                                     Chama(d, "cmdOk_Click")
-                                                 End Sub, Barra(f.CRTBAR1, "EDITA"))
+                                                     Clica(d.cmdOk)
+                                                 End Sub, Sub() Botao(f.CRTBAR1, "EDITA"))
             Assert.Equal("Centro-Bairro", Valor("SELECT linDenominacao FROM LINHA WHERE linCodLinha = ?", "D10"))
             Assert.Equal("3", CStr(Valor("SELECT linTipoPassagem FROM LINHA WHERE linCodLinha = ?", "D10")))
             Assert.Equal("Facial", f.grCot.TextMatrix(1, 5))
@@ -175,21 +58,24 @@ Public Class ValeTransporteTests
             Executa("INSERT INTO LINHA_PRECO (lprCodLinha, lprDataPreco, lprValorPassagem, lprReserva) VALUES (?, ?, ?, '1')", "D10", New Date(2026, 1, 1), 4.5)
             Avisos.Clear()
             Linha(f, "D10")
-            Barra(f.CRTBAR1, "EXCLUI")()
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.NotEmpty(Avisos)
             Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM LINHA WHERE linCodLinha = ?", "D10")))
-            Executa("DELETE FROM LINHA_PRECO WHERE lprCodLinha = ?", "D10")
-            Barra(f.CRTBAR1, "EXCLUI")()
-            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM LINHA WHERE linCodLinha = ?", "D10")))
 
-            Barra(f.CRTBAR1, "IMPRIME")()
+            ' Printed while the line is listed.
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim imp As PelmeRa.f76VTLinhasImp = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhasImp)().Single()
             imp.txPrestI.Text = "DP1"
-            Barra(imp.CRTBAR1, "IMPRIME")()
+            Botao(imp.CRTBAR1, "IMPRIME")
             Dim pag As String = Pagina()
             Assert.Contains("rbLinh", pag)
             Assert.Contains("{PRESTADOR_BENEFICIO.PRSCODEMPRESA} = 'D01' AND {LINHA.linCodPrestador} >='DP1' AND {LINHA.linCodPrestador} <='DP1'", pag)
             Assert.Contains("NomEmpr= 'Empresa VT'", pag)
+
+            Executa("DELETE FROM LINHA_PRECO WHERE lprCodLinha = ?", "D10")
+            Linha(f, "D10")
+            Botao(f.CRTBAR1, "EXCLUI")
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM LINHA WHERE linCodLinha = ?", "D10")))
         Finally
             Fecha()
         End Try
@@ -214,18 +100,17 @@ Public Class ValeTransporteTests
 
     <Fact>
     Public Sub J30_Mapa_calcula_vales_por_pessoa_e_linha_e_imprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Ok)
         Try
             Pessoa()
-            Menu(mdi, 4)
-            Dim f As PelmeRa.f77VTUtilizacaoVale = Application.OpenForms.OfType(Of PelmeRa.f77VTUtilizacaoVale)().Single()
+            Dim f = Menu(Of PelmeRa.f77VTUtilizacaoVale)(mdi.mnuVTOpc(4))
             f.optOpc(0).Value = True
             f.chkTpPessoa.Value = 1
             f.txeDataInicio.Text = "01/12/2026"
             f.txeDataFinal.Text = "31/12/2026"
             f.opCrtApur(1).Value = True
             f.txNroDias.Text = "22"
-            Chama(f, "cmdImprime_Click")
+            Botao(f.CRTBAR1, "IMPRIME")
             SemAvisos()
             Assert.Equal(44.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ? AND vtiCodLinha = ?", EMP, 990401, "D30")))
             Assert.Equal(198.0, CDbl(Valor("SELECT vtiValorVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ?", EMP, 990401)))
@@ -240,12 +125,11 @@ Public Class ValeTransporteTests
 
     <Fact>
     Public Sub J31_Aquisicao_soma_estoque_e_grava_historico()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Ok)
         Try
             Pessoa()
             Executa("INSERT INTO ESTQ_VALE_TRANSP (evlCodEmpresa, evlCodLinha, evlNroFilial, evlEstoque) VALUES (?, ?, 1, 100)", EMP, "D30")
-            Menu(mdi, 5)
-            Dim f As PelmeRa.f76VTAquisicaoVale = Application.OpenForms.OfType(Of PelmeRa.f76VTAquisicaoVale)().Single()
+            Dim f = Menu(Of PelmeRa.f76VTAquisicaoVale)(mdi.mnuVTOpc(5))
             Dim i As Integer = 1
             Do While f.grCot.TextMatrix(i, 0) <> "D30"
                 i += 1
@@ -257,7 +141,7 @@ Public Class ValeTransporteTests
             f.txNroFilial.Text = "1"
             f.IndData.Text = "10/12/2026"
             f.IndValor.Text = "40"
-            Chama(f, "cmdConfirma_Click")
+            Clica(f.cmdConfirma)
             SemAvisos()
             Assert.Equal(140.0, CDbl(Valor("SELECT evlEstoque FROM ESTQ_VALE_TRANSP WHERE evlCodEmpresa = ? AND evlCodLinha = ? AND evlNroFilial = 1", EMP, "D30")))
             Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT havEstqAnt, havAquisicao, havDtAquisicao FROM HIST_AQS_VL_TRANSP WHERE havCodEmpresa = ? AND havCodLinha = ?", EMP, "D30")
@@ -268,23 +152,27 @@ Public Class ValeTransporteTests
 
             ' The history of the line at branch 1: listed, one more entry, printed.
             Chama(f, "grCot_Click")
-            Chama(f, "cmdHistAqs_Click")
+            Clica(f.cmdHistAqs)
             Dim h As PelmeRa.f76VTAquisicaoHistorico = Application.OpenForms.OfType(Of PelmeRa.f76VTAquisicaoHistorico)().Single()
-            h.txNroFilial.Text = "1"
-            Chama(h, "sMostraGrid")
+            ComModal(Of CRPLst80.fPickList)(Sub(l)
+                                                l.txLocaliza.Text = "1"
+                                                Clica(l.cmdOK)
+                                                ' Closed with its OK answer, before the helper would cancel it.
+                                                l.Close()
+                                            End Sub, Sub() Clica(h.cmdPlist))
             Assert.Equal("10/12/2026", h.grCot.TextMatrix(1, 0))
             ComModal(Of PelmeRa.f76VTAquisicaoHistEdita)(Sub(d)
                                                              d.IndData.Text = "11/12/2026"
                                                              d.IndValor.Text = "140"
                                                              d.IndAqs.Text = "10"
-                                                             Barra(d.CRTBAR1, "SALVA")()
-                                                         End Sub, Barra(h.CRTBAR1, "INCLUI"))
+                                                             Botao(d.CRTBAR1, "SALVA")
+                                                         End Sub, Sub() Botao(h.CRTBAR1, "INCLUI"))
             Assert.Equal(10.0, CDbl(Valor("SELECT havAquisicao FROM HIST_AQS_VL_TRANSP WHERE havCodEmpresa = ? AND havCodLinha = ? AND havDtAquisicao = ?", EMP, "D30", New Date(2026, 12, 11))))
             Assert.Equal("11/12/2026", h.grCot.TextMatrix(1, 0))
-            Barra(h.CRTBAR1, "IMPRIME")()
+            Botao(h.CRTBAR1, "IMPRIME")
             Dim hi As PelmeRa.f76VTAquisicaoHistImp = Application.OpenForms.OfType(Of PelmeRa.f76VTAquisicaoHistImp)().Single()
             hi.optOpc(1).Value = True
-            Barra(hi.CRTBAR1, "IMPRIME")()
+            Botao(hi.CRTBAR1, "IMPRIME")
             Dim pag As String = Pagina()
             Assert.Contains("rbhsav", pag)
             Assert.Contains("{HIST_AQS_VL_TRANSP.havCodLinha} = 'D30'", pag)
@@ -295,7 +183,7 @@ Public Class ValeTransporteTests
     End Sub
     <Fact>
     Public Sub J32_Apuracao_grava_vales_e_baixa_estoque()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Yes)
         Try
             Pessoa()
             Executa("INSERT INTO ESTQ_VALE_TRANSP (evlCodEmpresa, evlCodLinha, evlNroFilial, evlEstoque) VALUES (?, ?, 1, 100)", EMP, "D30")
@@ -308,8 +196,7 @@ Public Class ValeTransporteTests
             For Each v As Double In {100, 50, 20, 5, 1}
                 Executa("INSERT INTO COMPOSICAO_CEDULA (ccdCodIndicEconomico, ccdValorFacial, ccdTpClassif) VALUES ('DI1', ?, 2)", v)
             Next
-            Menu(mdi, 6)
-            Dim f As PelmeRa.f77VTApuracaoCusto = Application.OpenForms.OfType(Of PelmeRa.f77VTApuracaoCusto)().Single()
+            Dim f = Menu(Of PelmeRa.f77VTApuracaoCusto)(mdi.mnuVTOpc(6))
             f.opOpcAtual(0).Value = True
             f.chkTpPessoa.Value = 1
             f.txeDataInicio.Text = "01/12/2026"
@@ -318,7 +205,7 @@ Public Class ValeTransporteTests
             f.txNroDias.Text = "22"
             f.ckAtualizEstq.Value = 1
             Avisos.Clear()
-            Chama(f, "cmdAtualiz_Click")
+            Clica(f.cmdAtualiz)
             Assert.Equal(44.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ? AND vtiCodLinha = ?", EMP, 990401, "D30")))
             Assert.Equal(56.0, CDbl(Valor("SELECT evlEstoque FROM ESTQ_VALE_TRANSP WHERE evlCodEmpresa = ? AND evlCodLinha = ? AND evlNroFilial = 1", EMP, "D30")))
             Assert.Equal(802.0, CDbl(Valor("SELECT evlEstoque FROM ESTQ_VALE_TRANSP WHERE evlCodEmpresa = ? AND evlCodLinha = ? AND evlNroFilial = 1", EMP, "D40")))
@@ -337,55 +224,60 @@ Public Class ValeTransporteTests
 
     <Fact>
     Public Sub J33_Distribuicao_imprime_entrega_e_apoio()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Ok)
         Try
-            Menu(mdi, 7)
-            Dim f As PelmeRa.f76VTEntregaVale = Application.OpenForms.OfType(Of PelmeRa.f76VTEntregaVale)().Single()
+            Dim f = Menu(Of PelmeRa.f76VTEntregaVale)(mdi.mnuVTOpc(7))
             f.optOpc(0).Value = True
             f.chkTpPessoa.Value = 1
             f.txeDataInicio.Text = "01/12/2026"
             f.txeDataFinal.Text = "31/12/2026"
             f.opRelat(0).Value = True
-            Barra(f.CRTBAR1, "IMPRIME")()
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim pag As String = Pagina()
             Assert.Contains("rbenvl", pag)
             Assert.Contains("{VALE_TRANSP_INDIV.vtiCodEmpresa} = 'D01' and {MATRICULA_EXTERNA.mteCandidato} = 0", pag)
             Assert.Contains("QbrLot= 1", pag)
             f.opRelat(1).Value = True
-            Barra(f.CRTBAR1, "IMPRIME")()
+            Botao(f.CRTBAR1, "IMPRIME")
             Assert.Contains("rbenap", Pagina())
             SemAvisos()
         Finally
             Fecha()
         End Try
     End Sub
+    ' The matrícula typed in the selector and Enter pressed.
+    Private Shared Sub Matricula(ByVal f As PelmeRa.f76VTLinhaIndividual, ByVal sMatricula As String)
+        f.CRMATR1.txMatricula.Text = sMatricula
+        Chama(f.CRMATR1, "txMatricula_KeyPress", f.CRMATR1.txMatricula, New KeyPressEventArgs(ChrW(13)))
+    End Sub
+
     <Fact>
     Public Sub J29_Linhas_por_pessoa_inclui_dias_fixos_imprime_e_exclui()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Yes)
         Try
             Pessoa()
             Executa("INSERT INTO LINHA (linCodLinha, linDenominacao, linCodPrestador, linTipoPassagem, linHabilitado) VALUES (?, ?, ?, '1', 0)", "D31", "Expresso", "DP1")
             Executa("INSERT INTO LINHA_PRECO (lprCodLinha, lprDataPreco, lprValorPassagem, lprReserva) VALUES (?, ?, ?, '1')", "D31", New Date(2026, 6, 1), 6.0)
-            Menu(mdi, 2)
-            Dim f As PelmeRa.f76VTLinhaIndividual = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhaIndividual)().Single()
-            f.CRMATR1.CR_SetPessoa(990401)
+            Dim f = Menu(Of PelmeRa.f76VTLinhaIndividual)(mdi.mnuVTOpc(2))
+            Assert.False(BotaoAtivo(f.CRTBAR1, "INCLUI"))
+            Matricula(f, "401")
             Assert.Equal("D30", f.grCot.TextMatrix(1, 0))
             ComModal(Of PelmeRa.f76VTLinhaIndivEdita)(Sub(d)
                                                           d.txCodLinha.Text = "D31"
                                                           d.txNroPass.Text = "3"
-                                                          Barra(d.CRTBAR1, "SALVA")()
-                                                      End Sub, Barra(f.CRTBAR1, "INCLUI"))
+                                                          Botao(d.CRTBAR1, "SALVA")
+                                                      End Sub, Sub() Botao(f.CRTBAR1, "INCLUI"))
             Assert.Equal(3, CInt(Valor("SELECT lidNroPassagDia FROM LINHA_INDIV_DATA WHERE lidCodPessoa = ? AND lidCodLinha = ?", 990401, "D31")))
             Assert.Equal("D31", f.grCot.TextMatrix(2, 0))
 
             f.txDVlTransp.Text = "15"
-            Chama(f, "cmdSalva_Click")
+            Clica(f.cmdSalva)
             Assert.Equal(15, CInt(Valor("SELECT pffDiasVlTransp FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", 990401)))
 
-            Barra(f.CRTBAR1, "IMPRIME")()
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim imp As PelmeRa.f76VTLinhaIndivImp = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhaIndivImp)().Single()
             imp.optOpc(3).Value = True
-            Barra(imp.CRTBAR1, "IMPRIME")()
+            Botao(imp.CRTBAR1, "IMPRIME")
             Dim pag As String = Pagina()
             Assert.Contains("rblnin", pag)
             Assert.Contains("{MATRICULA_EXTERNA.mteNroFilial} = 1 and {MATRICULA_EXTERNA.mteNroMatrExterno} = 401", pag)
@@ -393,20 +285,24 @@ Public Class ValeTransporteTests
             SemAvisos()
 
             f.grCot.Row = 2
-            Barra(f.CRTBAR1, "EXCLUI")()
+            Chama(f, "grCot_Click")
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM LINHA_INDIV_DATA WHERE lidCodPessoa = ? AND lidCodLinha = ?", 990401, "D31")))
             Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM LINHA_INDIV_DATA WHERE lidCodPessoa = ?", 990401)))
+            ' Incluir stays while the person is chosen, and goes with a matrícula not found.
+            Assert.True(BotaoAtivo(f.CRTBAR1, "INCLUI"))
+            Matricula(f, "999")
+            Assert.False(BotaoAtivo(f.CRTBAR1, "INCLUI"))
         Finally
             Fecha()
         End Try
     End Sub
     <Fact>
     Public Sub J28_Precos_e_estoque_da_linha()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Yes)
         Try
             Pessoa()
-            Menu(mdi, 0)
-            Dim f As PelmeRa.f76VTLinhasTransp = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhasTransp)().Single()
+            Dim f = Menu(Of PelmeRa.f76VTLinhasTransp)(mdi.mnuVTOpc(0))
             Linha(f, "D30")
             Assert.Equal("4.50", f.grCot.TextMatrix(f.grCot.Row, 2).Replace(",", "."))
             ' The price screen: a new price, printed; leaving it ends the wait of the lines screen.
@@ -419,20 +315,20 @@ Public Class ValeTransporteTests
                                        ComModal(Of PelmeRa.f76VTPassagemEdita)(Sub(d)
                                                                                    d.IndData.Text = "01/12/2026"
                                                                                    d.IndValor.Text = "5"
-                                                                                   Barra(d.CRTBAR1, "SALVA")()
-                                                                               End Sub, Barra(p.CRTBAR1, "INCLUI"))
-                                       Barra(p.CRTBAR1, "IMPRIME")()
+                                                                                   Botao(d.CRTBAR1, "SALVA")
+                                                                               End Sub, Sub() Botao(p.CRTBAR1, "INCLUI"))
+                                       Botao(p.CRTBAR1, "IMPRIME")
                                        Dim imp As PelmeRa.f76VTPassagemPrecoImprime = Application.OpenForms.OfType(Of PelmeRa.f76VTPassagemPrecoImprime)().Single()
                                        imp.optOpc(1).Value = True
-                                       Barra(imp.CRTBAR1, "IMPRIME")()
+                                       Botao(imp.CRTBAR1, "IMPRIME")
                                        pag = Pagina()
                                        imp.Close()
                                    Finally
-                                       Barra(p.CRTBAR1, "SAI")()
+                                       Botao(p.CRTBAR1, "SAI")
                                    End Try
                                End Sub
             t.Start()
-            Chama(f, "cmdPrecos_Click")
+            Clica(f.cmdPrecos)
             t.Dispose()
             Assert.Equal(5.0, CDbl(Valor("SELECT lprValorPassagem FROM LINHA_PRECO WHERE lprCodLinha = ? AND lprDataPreco = ?", "D30", New Date(2026, 12, 1))))
             Assert.Equal("1", Valor("SELECT lprReserva FROM LINHA_PRECO WHERE lprCodLinha = ? AND lprDataPreco = ?", "D30", New Date(2026, 12, 1)))
@@ -443,20 +339,20 @@ Public Class ValeTransporteTests
             Assert.Equal("5.00", f.grCot.TextMatrix(f.grCot.Row, 2).Replace(",", "."))
 
             ' The stock screen: branch 1 gets 300 vouchers, printed for this line.
-            Chama(f, "cmdEstoque_Click")
+            Clica(f.cmdEstoque)
             Dim e As PelmeRa.f76VTEstoque = Application.OpenForms.OfType(Of PelmeRa.f76VTEstoque)().Single()
             ComModal(Of PelmeRa.f76VTEstoqueEdita)(Sub(d)
                                                        d.txNroFilial.Text = "1"
                                                        d.txNomeFilial.Text = "Filial Um"
                                                        d.IndValor.Text = "300"
-                                                       Barra(d.CRTBAR1, "SALVA")()
-                                                   End Sub, Barra(e.CRTBAR1, "INCLUI"))
+                                                       Botao(d.CRTBAR1, "SALVA")
+                                                   End Sub, Sub() Botao(e.CRTBAR1, "INCLUI"))
             Assert.Equal(300.0, CDbl(Valor("SELECT evlEstoque FROM ESTQ_VALE_TRANSP WHERE evlCodEmpresa = ? AND evlCodLinha = ? AND evlNroFilial = 1", EMP, "D30")))
             Assert.Equal("Filial Um", e.grCot.TextMatrix(1, 1))
-            Barra(e.CRTBAR1, "IMPRIME")()
+            Botao(e.CRTBAR1, "IMPRIME")
             Dim ei As PelmeRa.f76VTEstoqueImprime = Application.OpenForms.OfType(Of PelmeRa.f76VTEstoqueImprime)().Single()
             ei.optOpc(1).Value = True
-            Barra(ei.CRTBAR1, "IMPRIME")()
+            Botao(ei.CRTBAR1, "IMPRIME")
             pag = Pagina()
             Assert.Contains("rbestq", pag)
             Assert.Contains("{LINHA.linCodLinha} = 'D30'and {ESTQ_VALE_TRANSP.evlCodEmpresa} = 'D01'", pag)
@@ -468,17 +364,16 @@ Public Class ValeTransporteTests
     ' A line whose newest price is not the active one stops the list until the definition runs.
     <Fact>
     Public Sub J28_Definir_precos_ativos_marca_o_preco_mais_novo()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Yes)
         Try
             Pessoa()
             Executa("UPDATE LINHA_PRECO SET lprReserva = '0' WHERE lprCodLinha = ?", "D30")
             Executa("INSERT INTO LINHA_PRECO (lprCodLinha, lprDataPreco, lprValorPassagem, lprReserva) VALUES (?, ?, ?, '1')", "D30", New Date(2025, 6, 1), 3.0)
-            Menu(mdi, 0)
-            Dim f As PelmeRa.f76VTLinhasTransp = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhasTransp)().Single()
+            Dim f = Menu(Of PelmeRa.f76VTLinhasTransp)(mdi.mnuVTOpc(0))
             Assert.Contains(Avisos, Function(a) a.StartsWith("Execute a rotina de definição dos preços ativos!"))
             Assert.Equal("", f.grCot.TextMatrix(1, 0))
             Avisos.Clear()
-            Chama(f, "cmdDefPrecos_Click")
+            Clica(f.cmdDefPrecos)
             Assert.Equal("1", Valor("SELECT lprReserva FROM LINHA_PRECO WHERE lprCodLinha = ? AND lprDataPreco = ?", "D30", New Date(2026, 11, 1)))
             Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM LINHA_PRECO WHERE lprCodLinha = ? AND lprReserva = '1'", "D30")))
             Linha(f, "D30")
@@ -491,7 +386,7 @@ Public Class ValeTransporteTests
     ' Posting to payroll: the December payroll 01.02 marked, lot DL1 with rubric 501.
     <Fact>
     Public Sub J32_Apuracao_lanca_lote_e_movimento_na_folha()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Yes)
         Try
             Pessoa()
             Folha()
@@ -499,27 +394,28 @@ Public Class ValeTransporteTests
             Executa("INSERT INTO RUBRICA (rubCodEmpresa, rubCodigoRubrica, rubDenominacao, rubCodFolhaPadrao, rubHabilitada, rubReferMinima, rubReferMaxima, rubValorMinimo, rubValorMaximo) VALUES (?, '501', 'Vale Transporte', '0102', 0, 0, 999, 0, 9999)", EMP)
             Executa("DELETE FROM MOVIMENTO WHERE movCodEmpresa = ?", EMP)
             Executa("DELETE FROM MOVIMENTO_LOTE WHERE mltCodEmpresa = ?", EMP)
-            Menu(mdi, 6)
-            Dim f As PelmeRa.f77VTApuracaoCusto = Application.OpenForms.OfType(Of PelmeRa.f77VTApuracaoCusto)().Single()
+            Dim f = Menu(Of PelmeRa.f77VTApuracaoCusto)(mdi.mnuVTOpc(6))
             f.opOpcAtual(0).Value = True
             f.chkTpPessoa.Value = 1
             f.txeDataInicio.Text = "01/12/2026"
             f.txeDataFinal.Text = "31/12/2026"
             f.opCrtApur(1).Value = True
             f.txNroDias.Text = "22"
-            Chama(f, "cmdAprop_Click")
+            Clica(f.cmdAprop)
             Assert.Equal("01.02", f.grCot.TextMatrix(1, 0))
             Assert.Equal("Mensal", f.grCot.TextMatrix(1, 1))
             Assert.Equal("01/12/2026", f.grCot.TextMatrix(1, 3))
-            f.grCot.TextMatrix(1, 2) = "X"
+            f.SSTab1.SelectedIndex = 1
+            f.grCot.Row = 1
+            Chama(f, "grCot_Click")
             f.txCodLote.Text = "DL1"
             f.txDenomLote.Text = "VT Dezembro"
             f.txCodRub.Text = "501"
             Assert.Equal("01.02", f.grCot.TextMatrix(1, 7))
             f.chkConfAprop.Value = 1
-            Chama(f, "cmdConfParam_Click")
+            Clica(f.cmdConfParam)
             SemAvisos()
-            Chama(f, "cmdAtualiz_Click")
+            Clica(f.cmdAtualiz)
             Assert.True(Avisos.Count = 1, String.Join(" | ", Avisos))
             Assert.Equal(198.0, CDbl(Valor("SELECT SUM(movValor) FROM MOVIMENTO WHERE movCodEmpresa = ? AND movCodPessoa = ? AND movCodRubrica = '501'", EMP, 990401)))
             Assert.Equal("DL1", Valor("SELECT movIdentProces FROM MOVIMENTO WHERE movCodEmpresa = ? AND movCodPessoa = ?", EMP, 990401))
@@ -540,7 +436,7 @@ Public Class ValeTransporteTests
     ' Criterion Folha de Benefícios: the days are the DiasVTrans rubric's references in the sheet.
     <Fact>
     Public Sub J30_Mapa_pela_folha_de_beneficios()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Ok)
         Try
             Pessoa()
             Folha()
@@ -549,18 +445,17 @@ Public Class ValeTransporteTests
             Executa("DELETE FROM FICHAFINANC_DETALHE WHERE finCodPessoa = ?", 990401)
             Executa("INSERT INTO FICHAFINANC_DETALHE (finCodPessoa, finCodigoRubrica, finDataCompet, finTipoFolhaSecund, FINDTINICVIGENCIA, finDtFimVigencia, finCaracFolha, finValorReferencia) VALUES (?, 777, 202612, '0102', ?, ?, 0, 20)",
                     990401, New Date(2026, 12, 1), New Date(2026, 12, 31))
-            Menu(mdi, 4)
-            Dim f As PelmeRa.f77VTUtilizacaoVale = Application.OpenForms.OfType(Of PelmeRa.f77VTUtilizacaoVale)().Single()
+            Dim f = Menu(Of PelmeRa.f77VTUtilizacaoVale)(mdi.mnuVTOpc(4))
             f.optOpc(0).Value = True
             f.chkTpPessoa.Value = 1
             f.txeDataInicio.Text = "01/12/2026"
             f.txeDataFinal.Text = "31/12/2026"
             f.opCrtApur(3).Value = True
-            Chama(f, "opCrtApur_Click", CShort(3))
             Assert.Equal("01.02", f.grCot.TextMatrix(1, 0))
             Assert.Equal("Mensal", f.grCot.TextMatrix(1, 1))
-            f.grCot.TextMatrix(1, 2) = "X"
-            Chama(f, "cmdImprime_Click")
+            f.grCot.Row = 1
+            Chama(f, "grCot_Click")
+            Botao(f.CRTBAR1, "IMPRIME")
             SemAvisos()
             Assert.Equal(40.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ? AND vtiCodLinha = ?", EMP, 990401, "D30")))
             Assert.Contains("rbutv", Pagina())
@@ -572,7 +467,7 @@ Public Class ValeTransporteTests
     ' (21-22); vacation (14-18) counts only when "Férias Proporcional" is unticked.
     <Fact>
     Public Sub J30_Mapa_pelo_calendario_e_pelo_grupo_de_horario()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Ok)
         Try
             Pessoa()
             Executa("UPDATE TIPO_PESSOA SET tppPesFisCadastro = '1' WHERE tppCodTipoPessoa = 'DT'")
@@ -585,28 +480,25 @@ Public Class ValeTransporteTests
             Executa("DELETE FROM SITUACAO_PESSOA WHERE sitCodPessoa = ?", 990401)
             Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitCodSituacao, sitDatainicio, sitDataFim) VALUES (?, '2', ?, ?)", 990401, New Date(2026, 12, 14), New Date(2026, 12, 18))
             Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitCodSituacao, sitDatainicio, sitDataFim) VALUES (?, '5', ?, ?)", 990401, New Date(2026, 12, 21), New Date(2026, 12, 22))
-            Menu(mdi, 4)
-            Dim f As PelmeRa.f77VTUtilizacaoVale = Application.OpenForms.OfType(Of PelmeRa.f77VTUtilizacaoVale)().Single()
+            Dim f = Menu(Of PelmeRa.f77VTUtilizacaoVale)(mdi.mnuVTOpc(4))
             f.optOpc(0).Value = True
             f.chkTpPessoa.Value = 1
             f.txeDataInicio.Text = "01/12/2026"
             f.txeDataFinal.Text = "31/12/2026"
             f.opCrtApur(0).Value = True
-            Chama(f, "opCrtApur_Click", CShort(0))
             Assert.Equal(1, CInt(f.chkFerias.Value))
-            Chama(f, "cmdImprime_Click")
+            Botao(f.CRTBAR1, "IMPRIME")
             Pagina()
             Assert.Equal(42.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ?", EMP, 990401)))
             f.chkFerias.Value = 0
-            Chama(f, "cmdImprime_Click")
+            Botao(f.CRTBAR1, "IMPRIME")
             Pagina()
             Assert.Equal(52.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ?", EMP, 990401)))
             ' Criterion Dias Grupo Horário: 20 VT days of schedule group DG.
             Executa("DELETE FROM RGL_GRUPO_HORARIO WHERE CodEmpresa = ?", EMP)
             Executa("INSERT INTO RGL_GRUPO_HORARIO (CodEmpresa, CodGrupo, DiasValeTransporte) VALUES (?, 'DG', 20)", EMP)
             f.opCrtApur(2).Value = True
-            Chama(f, "opCrtApur_Click", CShort(2))
-            Chama(f, "cmdImprime_Click")
+            Botao(f.CRTBAR1, "IMPRIME")
             Pagina()
             Assert.Equal(40.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ?", EMP, 990401)))
             SemAvisos()
@@ -617,43 +509,111 @@ Public Class ValeTransporteTests
     ' Refusals: a period over two months (map), a zero purchase, a line code that does not exist.
     <Fact>
     Public Sub Criticas_recusam_sem_gravar()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Ok)
         Try
             Pessoa()
-            Menu(mdi, 4)
-            Dim m As PelmeRa.f77VTUtilizacaoVale = Application.OpenForms.OfType(Of PelmeRa.f77VTUtilizacaoVale)().Single()
+            Dim m = Menu(Of PelmeRa.f77VTUtilizacaoVale)(mdi.mnuVTOpc(4))
             m.optOpc(0).Value = True
             m.txeDataInicio.Text = "01/11/2026"
             m.txeDataFinal.Text = "05/01/2027"
-            Chama(m, "cmdImprime_Click")
+            Botao(m.CRTBAR1, "IMPRIME")
             Assert.Equal("Período de apuraçao não pode envolver mais de dois meses!", Avisos.Single())
             Assert.Empty(Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)())
 
             Avisos.Clear()
-            Menu(mdi, 5)
-            Dim a As PelmeRa.f76VTAquisicaoVale = Application.OpenForms.OfType(Of PelmeRa.f76VTAquisicaoVale)().Single()
+            Dim a = Menu(Of PelmeRa.f76VTAquisicaoVale)(mdi.mnuVTOpc(5))
             a.grCot.Row = 1
             a.grCot.Col = 0
             Chama(a, "grCot_Click")
             a.txNroFilial.Text = "1"
             a.IndData.Text = "10/12/2026"
             a.IndValor.Text = "0"
-            Chama(a, "cmdConfirma_Click")
+            Clica(a.cmdConfirma)
             Assert.Single(Avisos)
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM HIST_AQS_VL_TRANSP WHERE havCodEmpresa = ?", EMP)))
 
             Avisos.Clear()
-            Menu(mdi, 2)
-            Dim p As PelmeRa.f76VTLinhaIndividual = Application.OpenForms.OfType(Of PelmeRa.f76VTLinhaIndividual)().Single()
-            p.CRMATR1.CR_SetPessoa(990401)
+            Dim p = Menu(Of PelmeRa.f76VTLinhaIndividual)(mdi.mnuVTOpc(2))
+            Matricula(p, "401")
             ComModal(Of PelmeRa.f76VTLinhaIndivEdita)(Sub(d)
                                                           d.txCodLinha.Text = "DXX"
                                                           d.txNroPass.Text = "2"
-                                                          Barra(d.CRTBAR1, "SALVA")()
-                                                          Barra(d.CRTBAR1, "CANCELA")()
-                                                      End Sub, Barra(p.CRTBAR1, "INCLUI"))
+                                                          Botao(d.CRTBAR1, "SALVA")
+                                                          Botao(d.CRTBAR1, "CANCELA")
+                                                      End Sub, Sub() Botao(p.CRTBAR1, "INCLUI"))
             Assert.Contains("Código de Linha inexistente ou desabilitado!", Avisos)
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM LINHA_INDIV_DATA WHERE lidCodLinha = 'DXX'")))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+    ' Person 990401 with a second line D31 (fare 4,50), two passages each, on the calendar of December
+    ' 2026: 22 working days (weekends and the 25th off), 2 on vacation (14-15) and 2 absent (21-22).
+    Private Shared Sub DuasLinhas()
+        Pessoa()
+        Executa("INSERT INTO LINHA (linCodLinha, linDenominacao, linCodPrestador, linTipoPassagem, linHabilitado) VALUES (?, ?, ?, '1', 0)", "D31", "Expresso", "DP1")
+        Executa("INSERT INTO LINHA_PRECO (lprCodLinha, lprDataPreco, lprValorPassagem, lprReserva) VALUES (?, ?, ?, '1')", "D31", New Date(2026, 1, 1), 4.5)
+        Executa("INSERT INTO LINHA_INDIV_DATA (lidCodPessoa, lidCodLinha, lidNroPassagDia) VALUES (?, ?, 2)", 990401, "D31")
+        Executa("UPDATE TIPO_PESSOA SET tppPesFisCadastro = '1' WHERE tppCodTipoPessoa = 'DT'")
+        Executa("DELETE FROM RGL_HORARIO WHERE CodEmpresa = ?", EMP)
+        Executa("INSERT INTO RGL_HORARIO (CodEmpresa, CodHorario, CodGrupo) VALUES (?, '1', 'DG')", EMP)
+        Executa("DELETE FROM RGL_HORARIO_CALENDARIO WHERE CodEmpresa = ?", EMP)
+        For Each d As Integer In {5, 6, 12, 13, 19, 20, 25, 26, 27}
+            Executa("INSERT INTO RGL_HORARIO_CALENDARIO (CodEmpresa, CodGrupo, Dia, TipoOcorrencia) VALUES (?, 'DG', ?, 1)", EMP, New Date(2026, 12, d))
+        Next
+        Executa("DELETE FROM SITUACAO_PESSOA WHERE sitCodPessoa = ?", 990401)
+        Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitCodSituacao, sitDatainicio, sitDataFim) VALUES (?, '2', ?, ?)", 990401, New Date(2026, 12, 14), New Date(2026, 12, 15))
+        Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitCodSituacao, sitDatainicio, sitDataFim) VALUES (?, '5', ?, ?)", 990401, New Date(2026, 12, 21), New Date(2026, 12, 22))
+    End Sub
+
+    ' Line, vouchers and value of each of person 990401's lines.
+    Private Shared Function Vales() As String
+        Dim l As New List(Of String)
+        Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT vtiCodLinha, vtiQtdeVales, vtiValorVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ? ORDER BY vtiCodLinha", EMP, 990401)
+        Do While Not rs.EOF
+            l.Add(rs.Fields(0).Value & " " & CDbl(rs.Fields(1).Value) & " " & CDbl(rs.Fields(2).Value).ToString("0.00"))
+            rs.MoveNext()
+        Loop
+        rs.Close()
+        Return String.Join(" | ", l)
+    End Function
+
+    ' Criterion Calendário with "Férias Proporcional" unticked: the vacation days count once per person.
+    <Fact>
+    Public Sub J30_Mapa_conta_as_ferias_uma_vez_por_pessoa()
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Ok)
+        Try
+            DuasLinhas()
+            Dim f = Menu(Of PelmeRa.f77VTUtilizacaoVale)(mdi.mnuVTOpc(4))
+            f.optOpc(0).Value = True
+            f.chkTpPessoa.Value = 1
+            f.txeDataInicio.Text = "01/12/2026"
+            f.txeDataFinal.Text = "31/12/2026"
+            f.opCrtApur(0).Value = True
+            f.chkFerias.Value = 0
+            Botao(f.CRTBAR1, "IMPRIME")
+            Assert.Contains("rbutv", Pagina())
+            SemAvisos()
+            Assert.Equal("D30 40 180.00 | D31 40 180.00", Vales().Replace(",", "."))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J32_Apuracao_conta_as_ferias_uma_vez_por_pessoa()
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Yes)
+        Try
+            DuasLinhas()
+            Dim f = Menu(Of PelmeRa.f77VTApuracaoCusto)(mdi.mnuVTOpc(6))
+            f.opOpcAtual(0).Value = True
+            f.chkTpPessoa.Value = 1
+            f.txeDataInicio.Text = "01/12/2026"
+            f.txeDataFinal.Text = "31/12/2026"
+            f.opCrtApur(0).Value = True
+            f.chkFerias.Value = 0
+            Clica(f.cmdAtualiz)
+            Assert.Equal("D30 40 180.00 | D31 40 180.00", Vales().Replace(",", "."))
         Finally
             Fecha()
         End Try
