@@ -103,3 +103,11 @@ INSERT IGNORE INTO CR_MENSAGEM (numero, texto) VALUES
 (1020,'Tipo de banco de dados não definido.'),
 (1024,'É preciso buscar o registro antes de gravá-lo.')
 ON DUPLICATE KEY UPDATE texto = VALUES(texto);
+
+-- edit masks the screens read (CR_fGetMascEdicao): CGC 4, CEI 5, CPF 6, CBO 11, PIS 14
+INSERT IGNORE INTO CR_MASCARA_EDICAO (nroMascara, escopo, mascara, formato) VALUES
+(4, 'global', '##.###.###/####-##', '@@.@@@.@@@/@@@@-@@'),
+(5, 'global', '##.###.#####/##', '@@.@@@.@@@@@/@@'),
+(6, 'global', '###.###.###-##', '@@@.@@@.@@@-@@'),
+(11, 'global', '####-##', '####-##'),
+(14, 'global', '###.#####.##-#', '@@@.@@@@@.@@-@');

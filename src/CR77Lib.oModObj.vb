@@ -121,13 +121,13 @@ Namespace Global.CR77Lib
             Return v & ""
         End Function
 
-        ' Edit mask pNro of scope pEscopo: pMascara/pFormato filled; > 0 when found.
+        ' Edit mask pNro of scope pEscopo: pMascara/pFormato filled; 0 when found, > 0 when not.
         Public Function CR_fGetMascEdicao(ByVal pNro As Integer, ByVal pEscopo As String, ByRef pMascara As Object, ByRef pFormato As Object) As Short
             Dim rs As ADODB.Recordset = CRL_Consulta("SELECT mascara, formato FROM CR_MASCARA_EDICAO WHERE nroMascara = ? AND escopo = ?", pNro, pEscopo & "")
-            If rs.EOF Then Return 0
+            If rs.EOF Then Return 1
             pMascara = Texto(rs.Fields("mascara").Value)
             pFormato = Texto(rs.Fields("formato").Value)
-            Return CShort(pNro)
+            Return 0
         End Function
 
         ' Length of the lotação code prefix down to sub-division level pNivel (17 = whole code).

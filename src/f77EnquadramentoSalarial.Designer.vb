@@ -30,7 +30,7 @@ Partial Class f77EnquadramentoSalarial
   Private components As System.ComponentModel.IContainer
 
   Public cmdSelTodos As VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)
-	Public cmdDesTodos As VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)
+	Public cmdDesmTodos As VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)
 	'OBSERVAÇÃO: O procedimento a seguir é exigido pelo Windows Form Designer
 	'Pode ser modificado usando o Windows Form Designer.
 	'Não o modifique usando o editor de códigos.

@@ -705,7 +705,6 @@ Partial Class f77HistoricoSalarial
 		'SSTab1_TabPage2
 		'
 		Me.SSTab1_TabPage2.BackColor = System.Drawing.SystemColors.Control
-		Me.SSTab1_TabPage2.Controls.Add(Me.frEdicaoHG)
 		Me.SSTab1_TabPage2.Controls.Add(Me.grRem)
 		Me.SSTab1_TabPage2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.SSTab1_TabPage2.Location = New System.Drawing.Point(4, 24)
@@ -1359,6 +1358,7 @@ Partial Class f77HistoricoSalarial
 		Me.BorderStyle = 1
 		Me.ClientSize = New System.Drawing.Size(985, 470)
 		Me.Controls.Add(Me.frEdicaoHS)
+		Me.Controls.Add(Me.frEdicaoHG)
 		Me.Controls.Add(Me.CRTBAR1)
 		Me.Controls.Add(Me.Picture1)
 		Me.Controls.Add(Me.CRMATR1)

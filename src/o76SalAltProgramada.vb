@@ -157,7 +157,7 @@ Friend Class o76SalAltProgramada
 			Select Case CodServico
 				Case 0
 					Exec("UPDATE PESSOA_FIS_FUNC SET pffCodCargo = ?, pffCodClasse = ?, pffCodTabSalarial = ?, pffDtVigTabSal = ?, pffNivelSalarial = ?, pffValorSalario = ? WHERE pffCodPessoa = ?",
-						CodCargoProposto, CodClasseProposta, CodTabelaProposta, CES_fData(VigTabelaProposta), NroNivelProposto, SalarioProposto, CodPessoa)
+						CodCargoProposto, CodClasseProposta, CodGrupoProposto, CES_fData(VigTabelaProposta), NroNivelProposto, SalarioProposto, CodPessoa)
 				Case 1
 					Exec("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = ?, pffValorSalario = ? WHERE pffCodPessoa = ?", NroNivelProposto, SalarioProposto, CodPessoa)
 				Case 2

@@ -1,19 +1,15 @@
 ' J35 Colaboradores por Faixa de Referência (f76ColabFaxSalImpNv): the print fills CES_FAIXAS_RTG.
 Public Class ColabTests
+    Implements IDisposable
 
-    Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
-        CR77LibLogin.fConsulta(sSql, v)
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fecha()
     End Sub
 
     ' Company T35: class CL1 with levels 1000/2000/3000 on 220 h; person 990351 earns 2500,
     ' person 990352 earns 900.
-    Private Shared Sub Dados()
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
-        HSIS.CodEmpresa = "T35"
-        CR77Lib.P_EmpCargo = "T35"
-        CR77Lib.P_EmpHorar = "T35"
-        CR77LibView.CR_s76SetMDI(New Form)
+    Private Shared Function Dados() As PelmeRa.MDICSB
+        Dados = Inicia("T35", "Empresa T35", "ADMT35", MsgBoxResult.Ok)
         For Each t As String In {"CES_FAIXAS_RTG WHERE CodEmpresa", "CES_CLASSE_CARGO WHERE CodEmpresa", "CES_TABREF_HEADER WHERE CodEmpresa",
                                  "CES_TABREF_VIGENCIA WHERE CodEmpresa", "CES_TABREF_NIVEL WHERE CodEmpresa", "RGL_HORARIO WHERE CodEmpresa",
                                  "RGL_GRUPO_HORARIO WHERE CodEmpresa", "MATRICULA_EXTERNA WHERE mteCodEmpresa"}
@@ -36,20 +32,16 @@ Public Class ColabTests
             Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (?, '1')", p(0))
             Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffCodHorario, pffValorSalario, pffCodTabSalarial) VALUES (?, 'CG1', 35, ?, 'G1')", p(0), p(1))
         Next
-    End Sub
+    End Function
 
-    Private Shared Function Imprime(ByVal iTpRel As Short) As String
-        Dim f As New PelmeRa.f76ColabFaxSalImpNv
-        VBLibrary.VB6Methods.Load6(f)
-        f.mskCompet.Mask = "####\/##"
+    ' Colaboradores por Faixa de Referência, competence 2026/12, report iTpRel printed: the page shown.
+    Private Shared Function Imprime(ByVal mdi As PelmeRa.MDICSB, ByVal iTpRel As Short) As String
+        Dim f As PelmeRa.f76ColabFaxSalImpNv = Menu(Of PelmeRa.f76ColabFaxSalImpNv)(mdi.mnuRelOpc(1))
+        f.mskCompet.Focus()
         f.mskCompet.Text = "202612"
         f.opTpRel(iTpRel).Value = True
-        Dim antes As Integer = Application.OpenForms.Count
-        GetType(PelmeRa.f76ColabFaxSalImpNv).GetMethod("sImprime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
-        Dim previa As Form = Application.OpenForms.Cast(Of Form).OfType(Of RelatoriosStandIn.FPreviaRelatorio).LastOrDefault()
-        Imprime = If(previa Is Nothing, "", CType(previa, RelatoriosStandIn.FPreviaRelatorio).txPagina.Text)
-        If previa IsNot Nothing Then previa.Close()
-        f.Close()
+        Botao(f.CRTBAR1, "IMPRIME")
+        Return Pagina()
     End Function
 
     Private Shared Function Faixa(ByVal lCodPessoa As Integer) As String
@@ -60,8 +52,7 @@ Public Class ColabTests
 
     <Fact>
     Public Sub Imprime_EnquadraCadaColaboradorNosNiveis()
-        Dados()
-        Dim sPagina As String = Imprime(0)
+        Dim sPagina As String = Imprime(Dados(), 0)
         Assert.Equal("2 Dentro 2000 2999.99 125", Faixa(990351))
         Assert.Equal("0 Abaixo 0 999.99 45", Faixa(990352))
         Assert.Contains("rcfxrf", sPagina)
@@ -71,12 +62,12 @@ Public Class ColabTests
     ' RTG reports fit the salary to the table's RTG percentages of the middle level (2000).
     <Fact>
     Public Sub ImprimeRTG_EnquadraNosParametros()
-        Dados()
+        Dim mdi As PelmeRa.MDICSB = Dados()
         Executa("DELETE FROM CES_TABREF_PARAMETRO WHERE CodEmpresa = 'T35'")
         For Each p As Object() In {New Object() {1, 80.0}, New Object() {2, 100.0}, New Object() {3, 120.0}}
             Executa("INSERT INTO CES_TABREF_PARAMETRO (CodEmpresa, CodGrupo, CodTabela, nroParametro, Percentual) VALUES ('T35', 'G1', 'TB1', ?, ?)", p(0), p(1))
         Next
-        Dim sPagina As String = Imprime(4)
+        Dim sPagina As String = Imprime(mdi, 4)
         Assert.Equal("4 Acima 2400.01 0 125", Faixa(990351))
         Assert.Contains("rcsfrt", sPagina)
     End Sub

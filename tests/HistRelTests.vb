@@ -1,31 +1,15 @@
 ' Salary history (CRHstSal80, J19/J22) and reports (CRRelMgr80 and its engine stand-in, J11 print).
 Public Class HistRelTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fecha()
+    End Sub
 
     Private Const COD_PESSOA As Integer = 990041
-    Private Shared ReadOnly Avisos As New List(Of String)
-
-    Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
-        CR77LibLogin.fConsulta(sSql, v)
-    End Sub
-
-    Private Shared Function Valor(ByVal sSql As String, ByVal ParamArray v() As Object) As Object
-        Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta(sSql, v)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
-    Private Shared Sub Sessao(ByVal sEmpresa As String)
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
-        HSIS.UsrNivel = 0
-        HSIS.CodEmpresa = sEmpresa
-        CR77Lib.P_EmpCargo = sEmpresa
-        CR77LibView.CR_s76SetMDI(New Form)
-    End Sub
-
     ' A person in position C1 earning 2000, and the position C2 of company T41.
     Private Shared Function Pessoa() As CRHstSal80.CRHistoricoSalarial
-        Sessao("T41")
+        Inicia("T41", "Empresa T41", "ADMT41", MsgBoxResult.Ok)
         Executa("DELETE FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = ?", COD_PESSOA)
         Executa("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", COD_PESSOA)
         Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario, pffNroRegistro) VALUES (?, ?, ?, ?, ?)", COD_PESSOA, "C1", 1, 2000.0, 7)
@@ -58,34 +42,13 @@ Public Class HistRelTests
 
     ' Answers the history dialog: the date and reason typed, or "no history" ticked.
     Private Shared Function PedeDados(ByVal h As CRHstSal80.CRHistoricoSalarial, ByVal sData As String, ByVal bDispensa As Boolean) As CRHstSal80.crEnumHSTipoRetorno
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If TypeOf f Is CRHstSal80.fDadosHistorico Then
-                                       t.Stop()
-                                       Dim tx As List(Of TextBox) = f.Controls.OfType(Of TextBox)().ToList()
-                                       tx(0).Text = sData
-                                       tx(1).Text = "02"
-                                       f.Controls.OfType(Of CheckBox)().First().Checked = bDispensa
-                                       CType(f.AcceptButton, Button).PerformClick()
-                                       ' a refusal leaves the dialog open: cancel it
-                                       If f.Visible Then CType(f.CancelButton, Button).PerformClick()
-                                       Exit For
-                                   End If
-                               Next
-                           End Sub
-        Dim anterior = CR77Lib.oErr.CRL_Caixa
-        CR77Lib.oErr.CRL_Caixa = Function(sTexto As String, e As MsgBoxStyle, sTitulo As String)
-                                     Avisos.Add(sTexto)
-                                     Return MsgBoxResult.Ok
-                                 End Function
-        t.Start()
-        Try
-            Return h.CR_PedeDadosHistorico()
-        Finally
-            t.Dispose()
-            CR77Lib.oErr.CRL_Caixa = anterior
-        End Try
+        ComModal(Of CRHstSal80.fDadosHistorico)(Sub(f)
+                                                    Dim tx As List(Of TextBox) = f.Controls.OfType(Of TextBox)().ToList()
+                                                    tx(0).Text = sData
+                                                    tx(1).Text = "02"
+                                                    f.Controls.OfType(Of CheckBox)().First().Checked = bDispensa
+                                                    Clica(CType(f.AcceptButton, Button))
+                                                End Sub, Sub() PedeDados = h.CR_PedeDadosHistorico())
     End Function
 
     <Fact>
@@ -114,8 +77,8 @@ Public Class HistRelTests
 
     <Fact>
     Public Sub Historico_dispensado_muda_o_salario_sem_gravar_historico()
-        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES (?, ?, ?)", "HSTSALAR", "02", "Promoção")
         Dim h As CRHstSal80.CRHistoricoSalarial = Pessoa()
+        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES (?, ?, ?)", "HSTSALAR", "02", "Promoção")
         h.CR_iPodeDispensar = True
         Assert.Equal(CRHstSal80.crEnumHSTipoRetorno.crHSDispensaHistorico, PedeDados(h, "01/12/2026", True))
         h.CR_AtualizaCargoSalario()
@@ -126,8 +89,8 @@ Public Class HistRelTests
 
     <Fact>
     Public Sub Data_anterior_ao_limite_e_recusada()
-        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES (?, ?, ?)", "HSTSALAR", "02", "Promoção")
         Dim h As CRHstSal80.CRHistoricoSalarial = Pessoa()
+        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES (?, ?, ?)", "HSTSALAR", "02", "Promoção")
         h.CR_iDataLimite = "01/11/2026"
         Avisos.Clear()
         Assert.Equal(CRHstSal80.crHSCancela, PedeDados(h, "15/10/2026", False))
@@ -139,28 +102,16 @@ Public Class HistRelTests
 
     <Fact>
     Public Sub Grupos_Imprime_mostra_a_pagina_do_relatorio_com_a_empresa()
-        Sessao("T41")
-        Dim f As New PelmeRa.f76Grupos
-        Try
-            f.Show()
-            Application.DoEvents()
-            CType(f.CRTBAR1.Controls(0), ToolStrip).Items("IMPRIME").PerformClick()
-            Dim imp As PelmeRa.f76GruposImprime = Application.OpenForms.OfType(Of PelmeRa.f76GruposImprime)().Single()
-            Assert.True(imp.Visible)
-            imp.optOpc(0).Value = True
-            CType(imp.CRTBAR1.Controls(0), ToolStrip).Items("IMPRIME").PerformClick()
-            Application.DoEvents()
-            Dim p As RelatoriosStandIn.FPreviaRelatorio = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().Single()
-            Try
-                Assert.Equal("Grupos de Atividades", p.Text)
-                Assert.Contains("rcgrat.rpt", p.txPagina.Text)
-                Assert.Contains("{CES_GRUPO_ATIVIDADE.CODEMPRESA} = 'T41'", p.txPagina.Text)
-            Finally
-                p.Close()
-                imp.Close()
-            End Try
-        Finally
-            f.Dispose()
-        End Try
+        Dim mdi As PelmeRa.MDICSB = Inicia("T41", "Empresa T41", "ADMT41", MsgBoxResult.Ok)
+        Dim f As PelmeRa.f76Grupos = Menu(Of PelmeRa.f76Grupos)(mdi.mnuCadOpc(0))
+        Botao(f.CRTBAR1, "IMPRIME")
+        Dim imp As PelmeRa.f76GruposImprime = Application.OpenForms.OfType(Of PelmeRa.f76GruposImprime)().Single()
+        Assert.True(imp.Visible)
+        imp.optOpc(0).Value = True
+        Botao(imp.CRTBAR1, "IMPRIME")
+        Dim p As String = Pagina()
+        Assert.StartsWith("Grupos de Atividades" & vbCrLf, p)
+        Assert.Contains("rcgrat.rpt", p)
+        Assert.Contains("{CES_GRUPO_ATIVIDADE.CODEMPRESA} = 'T41'", p)
     End Sub
 End Class

@@ -640,4 +640,101 @@ Public Class SalariosTests
         End Try
     End Sub
 
+    ' Issue 19 (J21-J23), company B21: group G1 with table TB1 (cargo CG1 in class CL1 at 1000, cargo CG2
+    ' in class CL2 at 2000) and person 990211 in CG1 earning 1000; message boxes answered Yes.
+    Private Shared Function Base19() As PelmeRa.MDICSB
+        Base19 = Comum.Inicia("B21", "Empresa B21", "ADMB21", MsgBoxResult.Yes)
+        For Each t As String In {"CES_GRUPO_ATIVIDADE", "CES_CARGO", "CES_CLASSE_CARGO", "CES_TABSAL_HEADER", "CES_TABSAL_VIGENCIA", "CES_TABSAL_NIVEL"}
+            Comum.Executa("DELETE FROM " & t & " WHERE CodEmpresa = 'B21'")
+        Next
+        Comum.Executa("INSERT INTO CES_GRUPO_ATIVIDADE (CodEmpresa, CodGrupo, Denominacao) VALUES ('B21', 'G1', 'Administrativo')")
+        Comum.Executa("INSERT INTO CES_TABSAL_HEADER (CodEmpresa, CodGrupo, CodTabela) VALUES ('B21', 'G1', 'TB1')")
+        Comum.Executa("INSERT INTO CES_TABSAL_VIGENCIA (Ativa, CodEmpresa, CodGrupo, CodTabela, DataVigencia) VALUES (1, 'B21', 'G1', 'TB1', '2026-01-01')")
+        For Each c As Object() In {New Object() {"CL1", "CG1", "Auxiliar", 1000.0}, New Object() {"CL2", "CG2", "Analista", 2000.0}}
+            Comum.Executa("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao) VALUES ('B21', ?, ?)", c(1), c(2))
+            Comum.Executa("INSERT INTO CES_CLASSE_CARGO (CodEmpresa, CodGrupo, CodClasse, CodCargo) VALUES ('B21', 'G1', ?, ?)", c(0), c(1))
+            Comum.Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES ('B21', 'G1', 'TB1', '2026-01-01', ?, 1, ?)", c(0), c(3))
+        Next
+        For Each t As String In {"PESSOA_FUNC WHERE pfuCodPessoa", "PESSOA_PESS WHERE pesCodPessoa", "PESSOA_FIS_FUNC WHERE pffCodPessoa",
+                                 "MATRICULA_EXTERNA WHERE mteCodPessoa", "CES_SALARIO_ALTPROG WHERE CodPessoa", "RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa"}
+            Comum.Executa("DELETE FROM " & t & " = 990211")
+        Next
+        Comum.Executa("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCandidato, mteUltSituacao) VALUES ('B21', 990211, 1, 990211, 'Pessoa 990211', 0, '1')")
+        Comum.Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato, pfuTipoSalario) VALUES (990211, '2020-01-01', '1')")
+        Comum.Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesTipoPessoa) VALUES (990211, 'Pessoa 990211', '1')")
+        Comum.Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffCodClasse, pffNivelSalarial, pffValorSalario, pffCodTabSalarial) VALUES (990211, 'CG1', 'CL1', 1, 1000, 'G1')")
+    End Function
+
+    ' J21: a vertical move carried out leaves the person in the proposed cargo and group.
+    <Fact>
+    Public Sub J21_MovimentacaoVertical_GravaOGrupoProposto()
+        Dim mdi As PelmeRa.MDICSB = Base19()
+        Try
+            Comum.Executa("INSERT INTO CES_SALARIO_ALTPROG (CodEmpresa, CodPessoa, Competencia, CodServico, CodCargoProposto, CodGrupoProposto, CodClasseProposta, CodTabelaProposta, VigTabelaProposta, NroNivelProposto, SalarioProposto, Executado) " &
+                          "VALUES ('B21', 990211, 202612, 0, 'CG2', 'G1', 'CL2', 'TB1', '2026-01-01', 1, 2000, 0)")
+            Dim f As PelmeRa.f76SalarioProgProcessa = Menu(Of PelmeRa.f76SalarioProgProcessa)(mdi.mnuSalOpc(5))
+            f.txeCompet.Text = "2026/12"
+            Comum.Clica(f.cmdProcessa)
+            SemAvisos()
+            Assert.Equal("CG2", CStr(Comum.Valor("SELECT pffCodCargo FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990211")))
+            Assert.Equal("G1", CStr(Comum.Valor("SELECT pffCodTabSalarial FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990211")))
+        Finally
+            Comum.Fecha()
+        End Try
+    End Sub
+
+    ' J22: Incluir on the Gratificações tab of the history shows the bonus-history edit frame.
+    <Fact>
+    Public Sub J22_HistoricoGratificacao_IncluiMostraOQuadro()
+        Dim mdi As PelmeRa.MDICSB = Base19()
+        Try
+            Dim f As PelmeRa.f77HistoricoSalarial = Menu(Of PelmeRa.f77HistoricoSalarial)(mdi.mnuSalOpc(7))
+            f.CRMATR1.CR_SetPessoa(990211)
+            f.SSTab1.Tab = 1
+            Botao(f.CRTBAR1, "INCLUI")
+            Assert.True(f.frEdicaoHG.Visible)
+        Finally
+            Comum.Fecha()
+        End Try
+    End Sub
+
+    ' J22: with the edit masks set, Imprimir prints the salary history.
+    <Fact>
+    Public Sub J22_HistoricoImprime_ComMascarasDeEdicao()
+        Dim mdi As PelmeRa.MDICSB = Base19()
+        Try
+            For Each m As Object() In {New Object() {4, "##.###.###/####-##", "@@.@@@.@@@/@@@@-@@"}, New Object() {5, "##.###.#####/##", "@@.@@@.@@@@@/@@"},
+                                       New Object() {6, "###.###.###-##", "@@@.@@@.@@@-@@"}, New Object() {14, "###.#####.##-#", "@@@.@@@@@.@@-@"}}
+                Comum.Executa("REPLACE INTO CR_MASCARA_EDICAO (nroMascara, escopo, mascara, formato) VALUES (?, 'global', ?, ?)", m(0), m(1), m(2))
+            Next
+            Dim f As PelmeRa.f77HistoricoSalarial = Menu(Of PelmeRa.f77HistoricoSalarial)(mdi.mnuSalOpc(7))
+            f.CRMATR1.CR_SetPessoa(990211)
+            Botao(f.CRTBAR1, "IMPRIME")
+            Dim imp As PelmeRa.f77HistoricoSalImprime = Application.OpenForms.OfType(Of PelmeRa.f77HistoricoSalImprime)().Single()
+            imp.opRel(0).Value = True
+            Botao(imp.CRTBAR1, "IMPRIME")
+            SemAvisos()
+            Assert.Contains("rahssl", Comum.Pagina())
+        Finally
+            Comum.Fecha()
+        End Try
+    End Sub
+
+    ' J23: on the Cargo tab, Seleciona Todos ticks every cargo of the group; Desmarca Todos clears them.
+    <Fact>
+    Public Sub J23_Enquadramento_SelecionaEDesmarcaTodos()
+        Dim mdi As PelmeRa.MDICSB = Base19()
+        Try
+            Dim f As PelmeRa.f77EnquadramentoSalarial = Menu(Of PelmeRa.f77EnquadramentoSalarial)(mdi.mnuSalOpc(8))
+            f.cbGrupos.ListIndex = 1
+            f.SSTab1.Tab = 3
+            Comum.Clica(f.cmdSelTodos_003)
+            Assert.Equal(2, CInt(f.lstCargo.SelCount))
+            Comum.Clica(f.cmdDesmTodos_003)
+            Assert.Equal(0, CInt(f.lstCargo.SelCount))
+        Finally
+            Comum.Fecha()
+        End Try
+    End Sub
+
 End Class

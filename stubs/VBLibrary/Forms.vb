@@ -58,7 +58,9 @@ Namespace Global.VBLibrary
                         arr = CType(Activator.CreateInstance(fi.FieldType), IVB6ControlArray)
                         Dim itemType As Type = fi.FieldType.GetGenericArguments()(0)
                         For Each f2 As FieldInfo In t.GetFields(flags)
-                            If f2.Name.Length = nome.Length + 4 AndAlso f2.Name.StartsWith(nome & "_", StringComparison.OrdinalIgnoreCase) AndAlso itemType.IsAssignableFrom(f2.FieldType) Then
+                            ' A WithEvents item is held in a field named _array_NNN.
+                            Dim nomeItem As String = f2.Name.TrimStart("_"c)
+                            If nomeItem.Length = nome.Length + 4 AndAlso nomeItem.StartsWith(nome & "_", StringComparison.OrdinalIgnoreCase) AndAlso itemType.IsAssignableFrom(f2.FieldType) Then
                                 Dim c As Object = f2.GetValue(Me)
                                 If c IsNot Nothing Then arr.AddObject(c)
                             End If
