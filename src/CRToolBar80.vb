@@ -19,7 +19,7 @@ Namespace Global.CRToolBar80
         crTBAlterar = 4
         crTBEditar = 4
         crtbAltera = 4
-        crtbEdita = 4
+        crtbEdita = 6
         crtbModificar = 4
         e4tbRegistro = 4
         tbEditar = 4

@@ -41,6 +41,15 @@ Partial Friend Class f76CargoCadastro
                         chkMenorAprendiz.Value = .MenorAprendiz
                         chkHabilitado.Value = .HABILITADO
                         chkElegivelFuncConf.Value = .ElegivelFuncConf
+                        chkNIntegraESocial.Value = .NIntegraESocial
+                        chkESindCargoPublico.Value = If(.ESindCargoPublico = 1, 1, 0)
+                        chkESindCarreiraPublica.Value = If(.ESindCargoPublico = 2, 1, 0)
+                        txCarreira.Text = .Carreira
+                        lblCarreira.Caption = CR77Lib.oModObj.CR_f76GetNomeCargo(CR77Lib.P_EmpCargo, .Carreira)
+                        txNrLei.Text = .NrLei
+                        txeESDtLei.Text = .ESDtLei
+                        sSetaOpcao(opSitCargo, .SitCargo) : sSetaOpcao(opContagemEsp, .ContagemEsp)
+                        sSetaOpcao(opDedicExcl, .DedicExcl) : sSetaOpcao(opAcumCargo, .AcumCargo)
                         liModoEdicao = 0
                         frEdicao.Enabled = True
                         frEdicao.Caption = "Edição"
@@ -87,6 +96,13 @@ Partial Friend Class f76CargoCadastro
                     .MenorAprendiz = chkMenorAprendiz.Value
                     .HABILITADO = chkHabilitado.Value
                     .ElegivelFuncConf = chkElegivelFuncConf.Value
+                    .NIntegraESocial = chkNIntegraESocial.Value
+                    .ESindCargoPublico = If(chkESindCarreiraPublica.Value = 1, 2, chkESindCargoPublico.Value)
+                    .Carreira = Trim(txCarreira.Text)
+                    .NrLei = Trim(txNrLei.Text)
+                    .ESDtLei = If(Trim(txeESDtLei.ClipText) = "", "", txeESDtLei.FormattedText)
+                    .SitCargo = fOpcao(opSitCargo) : .ContagemEsp = fOpcao(opContagemEsp)
+                    .DedicExcl = fOpcao(opDedicExcl) : .AcumCargo = fOpcao(opAcumCargo)
                     .BuscaChave()
                     .Salva(liModoEdicao)
                     If .Retorno > 2 Then
@@ -152,4 +168,13 @@ Erro_Clicado:
             pOpcoes(i).Value = (i + 1 = pValor)
         Next i
     End Sub
+
+    ''' <summary>The option picked, 1 for the first, 0 when none (as sSetaOpcao takes it).</summary>
+    Private Function fOpcao(ByVal pOpcoes As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)) As Short
+        Dim i As Short
+        For i = 0 To pOpcoes.Count - 1
+            If pOpcoes(i).Value Then Return i + 1
+        Next i
+        Return 0
+    End Function
 End Class

@@ -7,7 +7,7 @@ Friend Class f76TabGratificacao
 
     Private oTabGrat As o76TabGratificacao
     ''' <summary>
-    ''' While True, the Change handlers leave the Edit and Cancel buttons alone, so fields filled by
+    ''' While True, the Change handlers leave the Save and Cancel buttons alone, so fields filled by
     ''' code don't count as user edits.
     ''' </summary>
     Dim lfLoading As Boolean
@@ -84,7 +84,7 @@ Friend Class f76TabGratificacao
 
     End Sub
     ''' <summary>
-    ''' The Edit button is active only after the name or date changed. On Yes the close is cancelled
+    ''' The Save button is active only after the name or date changed. On Yes the close is cancelled
     ''' and that button is clicked. On No the form closes.
     ''' </summary>
     Private Sub Form_QueryUnload(ByRef Cancel As Short, ByRef UnloadMode As Short) Handles MyBase.QueryUnload
@@ -224,7 +224,7 @@ Friend Class f76TabGratificacao
 
             Case "EDITA"
 
-                ' Keeps the refill below from enabling Edit and Cancel.
+                ' Keeps the refill below from enabling Save and Cancel.
                 Me.lfLoading = True
 
                 With Me.oTabGrat
@@ -242,6 +242,7 @@ Friend Class f76TabGratificacao
                             .txCodTabela.Text = .oTabGrat.CodTabela
                             .txDenominacao.Text = .oTabGrat.Denominacao
                             .txeDataVigencia.Text = .oTabGrat.DataVigencia
+                            .liModoEdicao = 0
                             .CRTBAR1.CR_SetBarra("2012101")
 
                         End With
@@ -358,7 +359,7 @@ TrataErro:
 
     End Sub
     ''' <summary>
-    ''' Typing a name enables Edit and Cancel unless code is filling the field.
+    ''' Typing a name enables Save and Cancel unless code is filling the field.
     ''' </summary>
     Private Sub txDenominacao_Change() Handles txDenominacao.Change
         If Not Me.lfLoading Then

@@ -74,7 +74,7 @@ Friend Class f76TabelaSalarialImp
 			slConteudo = "Fixo"
 		End If
 
-		Report1.SetFormula("TipoStep= '" & slConteudo & "'", 1)
+		Report1.SetFormula("TipoStep= '" & slConteudo & "'", 2)
 
 
 		Report1.ReportFileName = CR_f76MontaNomeExterno("rctabs", False, 0)

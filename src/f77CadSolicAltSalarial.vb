@@ -498,7 +498,7 @@ Partial Class f77CadSolicAltSalarial
 						' The level number is the text before the first "-" of the selected level
 						' entry. An entry starting "3 - " gives "3".
 						.NroNivel = Trim(VB.Left(cbNiveis.List(cbNiveis.ListIndex), InStr(cbNiveis.List(cbNiveis.ListIndex), "-") - 1))
-						.Salario = CDbl(Trim(VB.Right(cbNiveis.List(cbNiveis.ListIndex), InStr(cbNiveis.List(cbNiveis.ListIndex), "-"))))
+						.Salario = CDbl(Trim(Mid(cbNiveis.List(cbNiveis.ListIndex), InStr(cbNiveis.List(cbNiveis.ListIndex), "-") + 1)))
 					End If
 					If IsDate6(txeDataAcaoAprovador.FormattedText) Then
 						.DataAprovacao = txeDataAcaoAprovador.FormattedText
@@ -1177,6 +1177,7 @@ Trata_Erro:
                                 Dim iRetNiveis As Short = oErr.CR_ExibeErros(253,"",16,"Crítica", 1)
                             ElseIf .Retorno = 0 Then 
                                 cbNiveis.Visible = True
+                                txSalario.Visible = False
                                 ' The level is used directly as a combo index. Values outside 1 to
                                 ' ListCount-1 select the first entry.
                                 If pNroNivel > 0 And pNroNivel < cbNiveis.ListCount Then

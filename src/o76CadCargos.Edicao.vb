@@ -12,11 +12,15 @@ Partial Friend Class o76CadCargos
 		If lModo = -1 Then Exit Sub
 		Try
 			If lModo = 1 Then
-				Exec("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, DenomEstrangeira, CodCBO, CodCBO2002, MenorAprendiz, ElegivelFuncConf, Habilitado) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-					CodEmpresa, CodCargo, Denominacao, DenomEstrangeira, CodCBO, CodCBO2002, MenorAprendiz, ElegivelFuncConf, Habilitado)
+				Exec("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, DenomEstrangeira, CodCBO, CodCBO2002, MenorAprendiz, ElegivelFuncConf, Habilitado," &
+					" NIntegraESocial, ESindCargoPublico, Carreira, NrLei, ESDtLei, SitCargo, ContagemEsp, DedicExcl, AcumCargo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+					CodEmpresa, CodCargo, Denominacao, DenomEstrangeira, CodCBO, CodCBO2002, MenorAprendiz, ElegivelFuncConf, Habilitado,
+					NIntegraESocial, ESindCargoPublico, Carreira, NrLei, CES_fData(ESDtLei), SitCargo, ContagemEsp, DedicExcl, AcumCargo)
 			Else
-				Exec("UPDATE CES_CARGO SET Denominacao = ?, DenomEstrangeira = ?, CodCBO = ?, CodCBO2002 = ?, MenorAprendiz = ?, ElegivelFuncConf = ?, Habilitado = ? WHERE CodEmpresa = ? AND CodCargo = ?",
-					Denominacao, DenomEstrangeira, CodCBO, CodCBO2002, MenorAprendiz, ElegivelFuncConf, Habilitado, CodEmpresa, CodCargo)
+				Exec("UPDATE CES_CARGO SET Denominacao = ?, DenomEstrangeira = ?, CodCBO = ?, CodCBO2002 = ?, MenorAprendiz = ?, ElegivelFuncConf = ?, Habilitado = ?," &
+					" NIntegraESocial = ?, ESindCargoPublico = ?, Carreira = ?, NrLei = ?, ESDtLei = ?, SitCargo = ?, ContagemEsp = ?, DedicExcl = ?, AcumCargo = ? WHERE CodEmpresa = ? AND CodCargo = ?",
+					Denominacao, DenomEstrangeira, CodCBO, CodCBO2002, MenorAprendiz, ElegivelFuncConf, Habilitado,
+					NIntegraESocial, ESindCargoPublico, Carreira, NrLei, CES_fData(ESDtLei), SitCargo, ContagemEsp, DedicExcl, AcumCargo, CodEmpresa, CodCargo)
 			End If
 			mBuscou = False
 			mRetorno = 0

@@ -10,6 +10,17 @@ Friend Class o76CadCargos
 	Public Property CodCBO2002 As String = ""
 	Public Property MenorAprendiz As Short
 	Public Property ElegivelFuncConf As Short
+	'eSocial tab: 1 Cargo Público, 2 Carreira Pública (the Carreira lookup lists ESindCargoPublico = 2)
+	Public Property ESindCargoPublico As Short
+	Public Property NIntegraESocial As Short
+	Public Property Carreira As String = ""
+	Public Property NrLei As String = ""
+	Public Property ESDtLei As Object = ""
+	'the option picked, 1 for the first, 0 none
+	Public Property SitCargo As Short
+	Public Property ContagemEsp As Short
+	Public Property DedicExcl As Short
+	Public Property AcumCargo As Short
 	Public Property CustomID As String = ""
 	'Filter: 9 only enabled positions (Habilitado null or 0), other values all. After a read: 1 disabled.
 	Public Property Habilitado As Short
@@ -52,5 +63,14 @@ Friend Class o76CadCargos
 		MenorAprendiz = Campo("MenorAprendiz", 0)
 		ElegivelFuncConf = Campo("ElegivelFuncConf", 0)
 		Habilitado = Campo("Habilitado", 0)
+		ESindCargoPublico = Campo("ESindCargoPublico", 0)
+		NIntegraESocial = Campo("NIntegraESocial", 0)
+		Carreira = Campo("Carreira", "")
+		NrLei = Campo("NrLei", "")
+		ESDtLei = Campo("ESDtLei", "")
+		SitCargo = Campo("SitCargo", 0)
+		ContagemEsp = Campo("ContagemEsp", 0)
+		DedicExcl = Campo("DedicExcl", 0)
+		AcumCargo = Campo("AcumCargo", 0)
 	End Sub
 End Class

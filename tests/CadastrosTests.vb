@@ -1,94 +1,38 @@
 ' Cadastros menu (J11-J17): each screen opened from the main window's menu, driven through its toolbar.
 Public Class CadastrosTests
 
-    Private Shared Function Valor(ByVal sSql As String, ByVal ParamArray v() As Object) As Object
-        Dim rs As ADODB.Recordset = fConsulta(sSql, v)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
-    ' Main window behind the licence check with company A01 picked; message boxes answer pResposta
-    ' and their texts are kept in Avisos.
-    Private Shared Avisos As New List(Of String)
-    Private Shared Caixa As Func(Of String, MsgBoxStyle, String, MsgBoxResult)
+    ' Main window behind the licence check with company A01 picked; message boxes answer pResposta.
     Private Shared Function Inicia(ByVal pResposta As MsgBoxResult) As PelmeRa.MDICSB
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
-        fConsulta("REPLACE INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES (?, ?)", "A01", "Empresa Cadastros")
-        fConsulta("REPLACE INTO CR_USUARIO (usrCodigo, usrNome, usrNivel, usrNomeNivel, usrPrivilegioNivel) VALUES (?, ?, ?, ?, ?)",
-                  "ACAD", "ACAD", 0, "Nivel 0", "")
-        fConsulta("REPLACE INTO CR_USUARIO_EMPRESA (usrCodigo, empCodigo) VALUES (?, ?)", "ACAD", "A01")
-        HConexLoginAtivo.UserID = "ACAD"
-        HConexLoginAtivo.UsrNivel = 0
-        HSIS.NroModulo = 3
-        Assert.True(CR_f77Login(False, False, ""))
-        Assert.True(CR_f77BootUp())
-        Avisos.Clear()
-        If Caixa Is Nothing Then Caixa = CR77Lib.oErr.CRL_Caixa
-        CR77Lib.oErr.CRL_Caixa = Function(t As String, e As MsgBoxStyle, c As String)
-                                     Avisos.Add(t)
-                                     Return pResposta
-                                 End Function
-        Dim f As New PelmeRa.MDICSB
-        VBLibrary.VB6Methods.Load6(f)
-        f.Show()
-        Dim idx As Integer = -1
-        For i As Integer = 0 To f.cbEmpresa.Items.Count - 1
-            If CStr(f.cbEmpresa.Items(i)).StartsWith("A01 - ") Then idx = i
-        Next
-        f.cbEmpresa.SelectedIndex = idx
-        If HSIS.CodEmpresa <> "A01" Then Chama(f, "cbEmpresa_Click")
-        Assert.Equal("A01", CR77Lib.P_EmpCargo)
-        Return f
+        Return Comum.Inicia("A01", "Empresa Cadastros", "ACAD", pResposta)
     End Function
-
-    Private Shared Sub Chama(ByVal o As Object, ByVal sNome As String, ByVal ParamArray a() As Object)
-        o.GetType().GetMethod(sNome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(o, a)
-    End Sub
-
-    ' The Cadastros menu item pIndex, as the user clicks it; returns the screen it opened.
-    Private Shared Function Menu(Of T As Form)(ByVal mdi As PelmeRa.MDICSB, ByVal pIndex As Short) As T
-        Chama(mdi, "mnuCadOpc_Click", pIndex)
-        Application.DoEvents()
-        Return Application.OpenForms.OfType(Of T)().Single()
-    End Function
-
-    Private Shared Sub Fecha(ByVal mdi As PelmeRa.MDICSB)
-        For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If fm IsNot mdi Then fm.Close() : fm.Dispose()
-        Next
-        mdi.Dispose()
-        CR77Lib.oErr.CRL_Caixa = Caixa
-        Caixa = Nothing
-    End Sub
 
     <Fact>
     Public Sub J11_Grupos_Inclui_Edita_Classes_Cargos_Exclui()
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
         For Each t In {"CES_CLASSE_CARGO", "CES_CLASSE", "CES_GRUPO_ATIVIDADE", "CES_CARGO"}
-            fConsulta("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
+            Executa("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
         Next
         Try
-            Dim f = Menu(Of PelmeRa.f76Grupos)(mdi, 0)
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            Dim f = Menu(Of PelmeRa.f76Grupos)(mdi.mnuCadOpc(0))
+            Botao(f.CRTBAR1, "INCLUI")
             f.txCodGrupo.Text = "g1"
             f.txDenom.Text = "Grupo Um"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(f.CRTBAR1, "SALVA")
             Assert.Equal("Grupo Um", Valor("SELECT Denominacao FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa='A01' AND CodGrupo='G1'"))
             f.grGrade.Row = 1
             Chama(f, "grGrade_Click")
             Assert.Equal("G1", f.txCodGrupo.Text)
             f.txDenom.Text = "Grupo Alterado"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(f.CRTBAR1, "SALVA")
             Assert.Equal("Grupo Alterado", Valor("SELECT Denominacao FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa='A01' AND CodGrupo='G1'"))
 
             ' print of the current group keeps the company filter
             f.grGrade.Row = 1
             Chama(f, "grGrade_Click")
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim imp = Application.OpenForms.OfType(Of PelmeRa.f76GruposImprime)().Single()
             imp.optOpc(1).Value = True
-            imp.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Botao(imp.CRTBAR1, "IMPRIME")
             Dim sPag As String = Pagina()
             imp.Close()
             Assert.Contains("{CES_GRUPO_ATIVIDADE.CODEMPRESA} = 'A01' and {CES_GRUPO_ATIVIDADE.CODGRUPO} = 'G1'", sPag)
@@ -96,100 +40,95 @@ Public Class CadastrosTests
             ' classes of the group
             f.grGrade.Row = 1
             Chama(f, "grGrade_Click")
-            Dim c As PelmeRa.f76GrupoClasses = PelmeRa.My.MyProject.Forms.f76GrupoClasses
-            VBLibrary.VB6Methods.Load6(c)
-            c.CR_CodGrupo = "G1" : c.CR_NomeGrupo = "Grupo Alterado" : c.CR_Exibe() : c.Show()
-            c.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
-            c.txCodClasse.Text = "C1" : c.txNroPtsInf.Text = "10" : c.txNroPtsSup.Text = "20"
-            c.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            ComModal(Of PelmeRa.f76GrupoClasses)(Sub(c)
+                                                    Botao(c.CRTBAR1, "INCLUI")
+                                                    c.txCodClasse.Text = "C1" : c.txNroPtsInf.Text = "10" : c.txNroPtsSup.Text = "20"
+                                                    Botao(c.CRTBAR1, "SALVA")
+                                                End Sub, Sub() Clica(f.cmdClasses))
             Assert.Equal("20", CStr(Valor("SELECT PontosSuperior FROM CES_CLASSE WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodClasse='C1'")))
-            c.Close()
 
             ' a position linked to the class
-            fConsulta("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) VALUES ('A01', 'K1', 'Cargo Um', 0)")
-            Dim g As PelmeRa.f76GrupoCargos = PelmeRa.My.MyProject.Forms.f76GrupoCargos
-            VBLibrary.VB6Methods.Load6(g)
-            g.CR_CodGrupo = "G1" : g.CR_NomeGrupo = "Grupo Alterado" : g.CR_Exibe() : g.Show()
-            g.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
-            g.cbClasses.SelectedIndex = 0
-            g.lblCargo.Caption = "K1"
-            g.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Executa("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) VALUES ('A01', 'K1', 'Cargo Um', 0)")
+            ComModal(Of PelmeRa.f76GrupoCargos)(Sub(g)
+                                                   Botao(g.CRTBAR1, "INCLUI")
+                                                   g.cbClasses.SelectedIndex = 0
+                                                   g.lblCargo.Caption = "K1"
+                                                   Botao(g.CRTBAR1, "SALVA")
+                                               End Sub, Sub() Clica(f.cmdCargos))
             Assert.Equal("C1", CStr(Valor("SELECT CodClasse FROM CES_CLASSE_CARGO WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodCargo='K1'")))
-            g.Close()
 
             ' refused while classes use the group
             f.grGrade.Row = 1
             Chama(f, "grGrade_Click")
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.NotNull(Valor("SELECT CodGrupo FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa='A01' AND CodGrupo='G1'"))
-            fConsulta("DELETE FROM CES_CLASSE_CARGO WHERE CodEmpresa = 'A01'")
-            fConsulta("DELETE FROM CES_CLASSE WHERE CodEmpresa = 'A01'")
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
+            Executa("DELETE FROM CES_CLASSE_CARGO WHERE CodEmpresa = 'A01'")
+            Executa("DELETE FROM CES_CLASSE WHERE CodEmpresa = 'A01'")
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Null(Valor("SELECT CodGrupo FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa='A01' AND CodGrupo='G1'"))
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
+    ' The row of Job Id 7101 clicked in the list.
+    Private Shared Sub LinhaJobId(ByVal f As PelmeRa.f77CadJobId)
+        f.grFilial.Row = Enumerable.Range(1, f.grFilial.Rows - 1).First(Function(i) f.grFilial.TextMatrix(i, 0) = "7101")
+        Chama(f, "grFilial_Click")
+    End Sub
+
     <Fact>
     Public Sub J16_JobId_Lista_Inclui_Edita_Exclui()
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
-        fConsulta("DELETE FROM CES_JOBID WHERE CodigoJobId = ?", 7101)
+        Executa("DELETE FROM CES_JOBID WHERE CodigoJobId = ?", 7101)
         Try
-            Dim f = Menu(Of PelmeRa.f77CadJobId)(mdi, 8)
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            Dim f = Menu(Of PelmeRa.f77CadJobId)(mdi.mnuCadOpc(8))
+            Botao(f.CRTBAR1, "INCLUI")
             f.txCodigoJobId.Text = "7101"
             f.txDenominacao.Text = "Analista"
             f.txDescricao.Text = New String("a"c, 260) & "Faz analises"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(f.CRTBAR1, "SALVA")
             Assert.True("Analista" = CStr(Valor("SELECT Denominacao FROM CES_JOBID WHERE CodigoJobId = 7101")), String.Join("|", Avisos))
-            f.txCodigoJobId.Text = "7101"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EDITA)
+            LinhaJobId(f)
+            Botao(f.CRTBAR1, "EDITA")
             Assert.Equal(New String("a"c, 260) & "Faz analises", f.txDescricao.Text)
             f.txDenominacao.Text = "Analista Sr"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(f.CRTBAR1, "SALVA")
             Assert.Equal("Analista Sr", Valor("SELECT Denominacao FROM CES_JOBID WHERE CodigoJobId = 7101"))
-            f.txCodigoJobId.Text = "7101"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
+            LinhaJobId(f)
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Null(Valor("SELECT Denominacao FROM CES_JOBID WHERE CodigoJobId = 7101"))
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
-    ' The report stand-in's page that a print opened; closes it and returns its text.
-    Private Shared Function Pagina() As String
-        Application.DoEvents()
-        Dim p = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().Single()
-        Pagina = p.txPagina.Text
-        p.Close()
-    End Function
 
     <Fact>
     Public Sub J12_Cargos_Lista_Inclui_Edita_Imprime_Exclui()
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
-        fConsulta("DELETE FROM CES_CARGO WHERE CodEmpresa = ?", "A01")
-        fConsulta("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) VALUES ('A01', 'K0', 'Cargo Antigo', 0)")
+        Executa("DELETE FROM CES_CARGO WHERE CodEmpresa = ?", "A01")
+        Executa("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) VALUES ('A01', 'K0', 'Cargo Antigo', 0)")
         Try
-            Dim f = Menu(Of PelmeRa.f76CargoCadastro)(mdi, 1)
+            Dim f = Menu(Of PelmeRa.f76CargoCadastro)(mdi.mnuCadOpc(1))
             Assert.True("K0" = f.grGrade.TextMatrix(1, 0), String.Join("|", Avisos))
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            Botao(f.CRTBAR1, "INCLUI")
             f.txCodCargo.Text = "K2"
             f.txDenom.Text = "Cargo Dois"
             f.txCodCBO.Text = "12345"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(f.CRTBAR1, "SALVA")
             Assert.True("Cargo Dois" = CStr(Valor("SELECT Denominacao FROM CES_CARGO WHERE CodEmpresa='A01' AND CodCargo='K2'")), String.Join("|", Avisos))
             Assert.Equal("K2", f.grGrade.TextMatrix(2, 0))
             f.grGrade.Row = 2
             Chama(f, "grGrade_DblClick")
             Assert.Equal("Cargo Dois", f.txDenom.Text)
             f.txDenom.Text = "Cargo Dois Sr"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(f.CRTBAR1, "SALVA")
             Assert.Equal("Cargo Dois Sr", Valor("SELECT Denominacao FROM CES_CARGO WHERE CodEmpresa='A01' AND CodCargo='K2'"))
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim sPag As String = Pagina()
             Assert.Contains("rccarg", sPag)
             Assert.Contains("{CES_CARGO.CodEmpresa} = 'A01'", sPag)
             ' only enabled positions when the box is ticked
-            fConsulta("UPDATE CES_CARGO SET Habilitado = 1 WHERE CodEmpresa = 'A01' AND CodCargo = 'K0'")
+            Executa("UPDATE CES_CARGO SET Habilitado = 1 WHERE CodEmpresa = 'A01' AND CodCargo = 'K0'")
             f.chkCargosAtivos.Value = 1
             Chama(f, "chkCargosAtivos_Click")
             Assert.Equal("K2", f.grGrade.TextMatrix(1, 0))
@@ -199,82 +138,84 @@ Public Class CadastrosTests
 
             f.grGrade.Row = 2
             Chama(f, "grGrade_Click")
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Null(Valor("SELECT Denominacao FROM CES_CARGO WHERE CodEmpresa='A01' AND CodCargo='K2'"))
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
-    ' Runs pAcao on the modal window of type T as soon as it is shown, then closes it.
-    Private Shared Function NoModal(Of T As Form)(ByVal pAcao As Action(Of T)) As Timer
-        Dim tm As New Timer With {.Interval = 200}
-        Dim n As Integer = 0
-        AddHandler tm.Tick, Sub()
-                                n += 1
-                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
-                                If f Is Nothing Then
-                                    ' never shown: after 20 s any modal window is closed so the test ends
-                                    If n < 100 Then Exit Sub
-                                    tm.Stop()
-                                    Avisos.Add("janela " & GetType(T).Name & " não apareceu")
-                                    For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        If fm.Modal Then fm.Close()
-                                    Next
-                                    Exit Sub
-                                End If
-                                tm.Stop()
-                                Try
-                                    pAcao(f)
-                                    f.Close()
-                                Catch ex As Exception
-                                    Avisos.Add(ex.ToString())
-                                    f.Dispose()
-                                End Try
-                            End Sub
-        tm.Start()
-        Return tm
-    End Function
+
+    ' A public career (K1), then a public position (K2) of that career with the eSocial frames
+    ' filled; both opened again show what was saved.
+    <Fact>
+    Public Sub J12_Cargos_ESocial_SalvaEMostraDeNovo()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Executa("DELETE FROM CES_CARGO WHERE CodEmpresa = ?", "A01")
+        Try
+            Dim f = Menu(Of PelmeRa.f76CargoCadastro)(mdi.mnuCadOpc(1))
+            Botao(f.CRTBAR1, "INCLUI")
+            f.txCodCargo.Text = "K1" : f.txDenom.Text = "Carreira Fiscal"
+            f.chkESindCarreiraPublica.Value = 1
+            Botao(f.CRTBAR1, "SALVA")
+            Botao(f.CRTBAR1, "INCLUI")
+            f.txCodCargo.Text = "K2" : f.txDenom.Text = "Fiscal"
+            f.chkESindCargoPublico.Value = 1 : f.chkNIntegraESocial.Value = 1
+            f.SSTab1.Tab = 1
+            ' the career from the lookup; OK ends the dialog only once the timer's tick returns, so it
+            ' is hidden at once (ComModal cancels a dialog still shown)
+            ComModal(Of CRPLst80.fPickList)(Sub(p)
+                                                Clica(p.cmdOK)
+                                                p.Hide()
+                                            End Sub, Sub() Clica(f.cmdPLst(2)))
+            f.txNrLei.Text = "123/2020" : f.txeESDtLei.Text = "15/03/2020"
+            f.opSitCargo(1).Value = True : f.opContagemEsp(2).Value = True
+            f.opDedicExcl(0).Value = True : f.opAcumCargo(3).Value = True
+            Botao(f.CRTBAR1, "SALVA")
+
+            f.grGrade.Row = 1
+            Chama(f, "grGrade_DblClick")
+            Assert.Equal({1, 0}, {f.chkESindCarreiraPublica.Value, f.chkESindCargoPublico.Value})
+            f.grGrade.Row = 2
+            Chama(f, "grGrade_DblClick")
+            Assert.Equal({0, 1, 1}, {f.chkESindCarreiraPublica.Value, f.chkESindCargoPublico.Value, f.chkNIntegraESocial.Value})
+            Assert.Equal({"K1", "Carreira Fiscal", "123/2020", "15/03/2020"}, {f.txCarreira.Text, f.lblCarreira.Caption, f.txNrLei.Text, f.txeESDtLei.FormattedText})
+            Assert.True(f.opSitCargo(1).Value And f.opContagemEsp(2).Value And f.opDedicExcl(0).Value And f.opAcumCargo(3).Value)
+        Finally
+            Fecha()
+        End Try
+    End Sub
 
     <Fact>
     Public Sub J15_FuncoesGratificadas_Tabela_Valores_Imprime_Exclui()
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
-        fConsulta("DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = ?", "A01")
-        fConsulta("DELETE FROM GRATIF_VALOR WHERE gvlCodEmpresa = ?", "A01")
-        fConsulta("DELETE FROM GRATIF_PESSOA WHERE gpsCodTabela = ?", "GA")
+        Executa("DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = ?", "A01")
+        Executa("DELETE FROM GRATIF_VALOR WHERE gvlCodEmpresa = ?", "A01")
+        Executa("DELETE FROM GRATIF_PESSOA WHERE gpsCodTabela = ?", "GA")
         Try
-            Dim f = Menu(Of PelmeRa.f76TabGratificacao)(mdi, 6)
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            Dim f = Menu(Of PelmeRa.f76TabGratificacao)(mdi.mnuCadOpc(6))
+            Botao(f.CRTBAR1, "INCLUI")
             f.txCodTabela.Text = "GA"
             f.txDenominacao.Text = "Chefias"
             f.txeDataVigencia.Text = "01/03/2026"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(f.CRTBAR1, "SALVA")
             Assert.True("Chefias" = CStr(Valor("SELECT gtfDenominacao FROM GRATIFICACAO WHERE gtfCodEmpresa='A01' AND gtfCodTabela='GA' AND gtfDataVigencia='2026-03-01'")), String.Join("|", Avisos))
             f.grCot.Row = 1
             Chama(f, "grCot_Click")
             Assert.True(f.cmdGratificacoes.Enabled)
 
-            Dim sErro As String = ""
-            Dim tm = NoModal(Of PelmeRa.f76TabGratificacaoValores)(
-                Sub(v)
-                    Try
-                        v.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
-                        v.txCodGratificacao.Text = "F1"
-                        v.txDenominacao.Text = "Chefe de setor"
-                        v.txValor.Text = "150"
-                        v.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
-                    Catch ex As Exception
-                        sErro = ex.ToString()
-                    End Try
-                End Sub)
-            Chama(f, "cmdGratificacoes_Click")
-            tm.Dispose()
-            Assert.Equal("", sErro)
+            ComModal(Of PelmeRa.f76TabGratificacaoValores)(Sub(v)
+                                                              Botao(v.CRTBAR1, "INCLUI")
+                                                              v.txCodGratificacao.Text = "F1"
+                                                              v.txDenominacao.Text = "Chefe de setor"
+                                                              v.txValor.Text = "150"
+                                                              Botao(v.CRTBAR1, "SALVA")
+                                                          End Sub, Sub() Clica(f.cmdGratificacoes))
             Assert.True(150 = CDec(If(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa='A01' AND gvlCodTabela='GA' AND gvlCodGratificacao='F1'"), -1)), String.Join("|", Avisos))
 
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim imp = Application.OpenForms.OfType(Of PelmeRa.f76TabGratificacaoImp)().Single()
             imp.optOpc(1).Value = True
-            imp.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Botao(imp.CRTBAR1, "IMPRIME")
             Dim sPag As String = Pagina()
             imp.Close()
             Assert.Contains("rctabg", sPag)
@@ -282,28 +223,48 @@ Public Class CadastrosTests
             Assert.Contains("'GA'", sPag)
 
             ' refused while a person has a function of the table
-            fConsulta("INSERT INTO GRATIF_PESSOA (gpsCodPessoa, gpsCodTabela, gpsDataVigencia, gpsCodGratificacao) VALUES (?, 'GA', '2026-03-01', 'F1')", 990101)
+            Executa("INSERT INTO GRATIF_PESSOA (gpsCodPessoa, gpsCodTabela, gpsDataVigencia, gpsCodGratificacao) VALUES (?, 'GA', '2026-03-01', 'F1')", 990101)
             f.grCot.Row = 1
             Chama(f, "grCot_Click")
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.NotNull(Valor("SELECT gtfCodTabela FROM GRATIFICACAO WHERE gtfCodEmpresa='A01' AND gtfCodTabela='GA'"))
-            fConsulta("DELETE FROM GRATIF_PESSOA WHERE gpsCodTabela = ?", "GA")
+            Executa("DELETE FROM GRATIF_PESSOA WHERE gpsCodTabela = ?", "GA")
             f.grCot.Row = 1
             Chama(f, "grCot_Click")
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Null(Valor("SELECT gtfCodTabela FROM GRATIFICACAO WHERE gtfCodEmpresa='A01' AND gtfCodTabela='GA'"))
             Assert.Null(Valor("SELECT gvlCodTabela FROM GRATIF_VALOR WHERE gvlCodEmpresa='A01' AND gvlCodTabela='GA'"))
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
+
+    ' A table just added is shown for edit: its new name is saved over it.
+    <Fact>
+    Public Sub J15_FuncoesGratificadas_NomeEditadoDepoisDaInclusao_Salva()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Executa("DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = ?", "A01")
+        Try
+            Dim f = Menu(Of PelmeRa.f76TabGratificacao)(mdi.mnuCadOpc(6))
+            Botao(f.CRTBAR1, "INCLUI")
+            f.txCodTabela.Text = "GB" : f.txDenominacao.Text = "Chefias" : f.txeDataVigencia.Text = "01/03/2026"
+            Botao(f.CRTBAR1, "SALVA")
+            f.txDenominacao.Text = "Diretorias"
+            Botao(f.CRTBAR1, "SALVA")
+            Assert.Equal("Diretorias", Valor("SELECT gtfDenominacao FROM GRATIFICACAO WHERE gtfCodEmpresa='A01' AND gtfCodTabela='GB'"))
+            SemAvisos()
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     ' Group G1 of company A01 with class C1.
     Private Shared Sub GrupoComClasse()
         For Each t In {"CES_CLASSE_CARGO", "CES_CLASSE", "CES_GRUPO_ATIVIDADE"}
-            fConsulta("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
+            Executa("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
         Next
-        fConsulta("INSERT INTO CES_GRUPO_ATIVIDADE (CodEmpresa, CodGrupo, Denominacao) VALUES ('A01', 'G1', 'Grupo Um')")
-        fConsulta("INSERT INTO CES_CLASSE (CodEmpresa, CodGrupo, CodClasse, PontosInferior, PontosSuperior) VALUES ('A01', 'G1', 'C1', 0, '10')")
+        Executa("INSERT INTO CES_GRUPO_ATIVIDADE (CodEmpresa, CodGrupo, Denominacao) VALUES ('A01', 'G1', 'Grupo Um')")
+        Executa("INSERT INTO CES_CLASSE (CodEmpresa, CodGrupo, CodClasse, PontosInferior, PontosSuperior) VALUES ('A01', 'G1', 'C1', 0, '10')")
     End Sub
 
     <Fact>
@@ -311,36 +272,37 @@ Public Class CadastrosTests
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
         GrupoComClasse()
         For Each t In {"CES_TABSAL_NIVEL", "CES_TABSAL_VIGENCIA", "CES_TABSAL_HEADER"}
-            fConsulta("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
+            Executa("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
         Next
         Try
-            Dim f = Menu(Of PelmeRa.f76TabelaSalarial)(mdi, 3)
+            Dim f = Menu(Of PelmeRa.f76TabelaSalarial)(mdi.mnuCadOpc(3))
             f.cbGrupos.ListIndex = 1
             Chama(f, "cbGrupos_Click")
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            Botao(f.CRTBAR1, "INCLUI")
             f.txCodTabela.Text = "TS1"
             f.txDenominacao.Text = "Tabela Um"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(f.CRTBAR1, "SALVA")
             Assert.True("Tabela Um" = CStr(Valor("SELECT Denominacao FROM CES_TABSAL_HEADER WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodTabela='TS1'")), String.Join("|", Avisos))
 
-            ' a date for the table, then activate it
+            ' a date for the table, then activate it (the date box stays disabled on a table's node, a
+            ' fault outside issue 18: it is enabled here as before)
             Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1"))
             f.txeDtVigencia.Enabled = True
             f.txeDtVigencia.Text = "01/02/2026"
-            Chama(f, "cmdIncluiVigencia_Click")
+            Clica(f.cmdIncluiVigencia)
             Assert.True(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TS1' AND DataVigencia='2026-02-01'") IsNot Nothing, String.Join("|", Avisos))
             Dim nData = f.tvTabSal.Nodes("TABTS1").Child
             Chama(f, "tvTabSal_NodeClick", nData)
-            Chama(f, "cmdAtiva_Click")
+            Clica(f.cmdAtiva)
             Assert.Equal(1, CInt(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TS1' AND DataVigencia='2026-02-01'")))
             Assert.Contains("ATIVA", f.tvTabSal.Nodes("TABTS1").Child.Text)
 
             ' print of the current table and date
             Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1").Child)
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim imp = Application.OpenForms.OfType(Of PelmeRa.f76TabelaSalarialImp)().Single()
             imp.optOpc(1).Value = True
-            imp.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Botao(imp.CRTBAR1, "IMPRIME")
             Dim sPag As String = Pagina()
             imp.Close()
             Assert.Contains("rctabs", sPag)
@@ -350,36 +312,35 @@ Public Class CadastrosTests
 
             ' levels generated from 1000 with a fixed step of 100
             Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1").Child)
-            Chama(f, "cmdNiveis_Click")
+            Clica(f.cmdNiveis)
             Dim n = Application.OpenForms.OfType(Of PelmeRa.f76TabSalNiveis)().Single()
+            Botao(n.CRTBAR1, "INCLUI")
             n.cbClasses.ListIndex = 0
             Chama(n, "cbClasses_Click")
             n.txNivel.Text = "1" : n.txValorInicial.Text = "1000" : n.txNroNiveis.Text = "3" : n.txDelta.Text = "100"
             n.optDelta(0).Value = True
-            Chama(n, "cmdGera_Click")
+            Clica(n.cmdGera)
             Assert.True(1200 = CDbl(If(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TS1' AND CodClasse='C1' AND NroNivel=3"), 0)), String.Join("|", Avisos))
 
             ' a level typed alone
-            n.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            Botao(n.CRTBAR1, "INCLUI")
             n.cbClasses.ListIndex = 0
             Chama(n, "cbClasses_Click")
             n.txNivel.Text = "4" : n.txValor.Text = "1500"
-            n.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(n.CRTBAR1, "SALVA")
             Assert.True(1500 = CDbl(If(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TS1' AND CodClasse='C1' AND NroNivel=4"), 0)), String.Join("|", Avisos))
 
             ' a percentage step of 5,5% with rounding to whole units (rounding screen, option 1)
-            Dim tm0 = NoModal(Of PelmeRa.f76Arredondamento)(Sub(r)
-                                                               r.optArredon(1).Value = True
-                                                               Chama(r, "optArredon_Click", CShort(1))
-                                                               Chama(r, "cmdOK_Click")
-                                                           End Sub)
-            Chama(n, "cmdOpcArred_Click")
-            tm0.Dispose()
+            Botao(n.CRTBAR1, "INCLUI")
+            ComModal(Of PelmeRa.f76Arredondamento)(Sub(r)
+                                                      r.optArredon(1).Value = True
+                                                      Clica(r.cmdOK)
+                                                  End Sub, Sub() Clica(n.cmdOpcArred))
             n.cbClasses.ListIndex = 0
             Chama(n, "cbClasses_Click")
             n.txNivel.Text = "1" : n.txValorInicial.Text = "1000" : n.txNroNiveis.Text = "3" : n.txDelta.Text = CStr(0.055)
             n.optDelta(1).Value = True
-            Chama(n, "cmdGera_Click")
+            Clica(n.cmdGera)
             Assert.True(1113 = CDbl(If(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TS1' AND CodClasse='C1' AND NroNivel=3"), 0)), String.Join("|", Avisos))
             Assert.Null(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TS1' AND CodClasse='C1' AND NroNivel=4"))
             n.Close()
@@ -388,40 +349,60 @@ Public Class CadastrosTests
             Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1"))
             f.txeDtVigencia.Enabled = True
             f.txeDtVigencia.Text = "01/06/2026"
-            Chama(f, "cmdIncluiVigencia_Click")
+            Clica(f.cmdIncluiVigencia)
             Dim nova As VBLibrary.VB6Node = Nothing
             For Each nd As VBLibrary.VB6Node In f.tvTabSal.Nodes("TABTS1").Nodes
                 If Not nd.Text.Contains("ATIVA") Then nova = nd
             Next
             Chama(f, "tvTabSal_NodeClick", nova)
-            Dim tm = NoModal(Of PelmeRa.f76TabSalExclui)(Sub(x)
-                                                            x.optExclusao(1).Value = True
-                                                            Chama(x, "cmdExclui_Click")
-                                                        End Sub)
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
-            tm.Dispose()
+            ComModal(Of PelmeRa.f76TabSalExclui)(Sub(x)
+                                                    x.optExclusao(1).Value = True
+                                                    Clica(x.cmdExclui)
+                                                End Sub, Sub() Botao(f.CRTBAR1, "EXCLUI"))
             Assert.Null(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TS1' AND DataVigencia='2026-06-01'"))
             Assert.NotNull(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TS1' AND DataVigencia='2026-02-01'"))
         Finally
             CR77Lib.I_ModoArredonda = 0
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
+
+    ' The tables' page carries the company name and the kind of step, each in its own formula.
+    <Fact>
+    Public Sub J13_TabelaSalarial_Imprime_NomeDaEmpresaETipoDeStep()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Try
+            GrupoComClasse()
+            Dim f = Menu(Of PelmeRa.f76TabelaSalarial)(mdi.mnuCadOpc(3))
+            f.cbGrupos.ListIndex = 1
+            Chama(f, "cbGrupos_Click")
+            Botao(f.CRTBAR1, "IMPRIME")
+            Botao(Application.OpenForms.OfType(Of PelmeRa.f76TabelaSalarialImp)().Single().CRTBAR1, "IMPRIME")
+            Dim sPag As String = Pagina()
+            Assert.Contains("NomEmpr= 'Empresa Cadastros'", sPag)
+            Assert.Contains("TipoStep= 'Fixo'", sPag)
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J14_TabReferencia_Tabela_Vigencia_Ativa_Niveis_Exclui()
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
         GrupoComClasse()
         For Each t In {"CES_TABREF_NIVEL", "CES_TABREF_VIGENCIA", "CES_TABREF_HEADER", "CES_TABREF_PARAMETRO"}
-            fConsulta("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
+            Executa("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
         Next
         Try
-            Dim f = Menu(Of PelmeRa.f76TabReferencia)(mdi, 4)
+            Dim f = Menu(Of PelmeRa.f76TabReferencia)(mdi.mnuCadOpc(4))
             f.cbGrupos.ListIndex = 1
             Chama(f, "cbGrupos_Click")
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            Botao(f.CRTBAR1, "INCLUI")
             f.txCodTabela.Text = "TR1"
             f.txDenominacao.Text = "Referencia Um"
-            ' the number of levels per class must be odd
+            ' the number of levels per class must be odd; typing a name or a number turns Salvar off
+            ' on this screen (txDenominacao_Change, txNroNiveis_Change: a J14 fault outside issue 18),
+            ' so Salvar is pressed as before
             f.txNroNiveis.Text = "4"
             f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
             Assert.Null(Valor("SELECT Denominacao FROM CES_TABREF_HEADER WHERE CodEmpresa='A01' AND CodTabela='TR1'"))
@@ -429,20 +410,21 @@ Public Class CadastrosTests
             f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
             Assert.True(3 = CInt(If(Valor("SELECT NroNiveisPorClasse FROM CES_TABREF_HEADER WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodTabela='TR1'"), 0)), String.Join("|", Avisos))
 
+            ' the date box stays disabled on a table's node (as in J13): enabled here as before
             Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1"))
             f.txeDtVigencia.Enabled = True
             f.txeDtVigencia.Text = "01/02/2026"
-            Chama(f, "cmdIncluiVigencia_Click")
+            Clica(f.cmdIncluiVigencia)
             Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1").Child)
-            Chama(f, "cmdAtiva_Click")
+            Clica(f.cmdAtiva)
             Assert.True(1 = CInt(If(Valor("SELECT Ativa FROM CES_TABREF_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TR1' AND DataVigencia='2026-02-01'"), 0)), String.Join("|", Avisos))
 
             ' print of the current table and date
             Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1").Child)
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim imp = Application.OpenForms.OfType(Of PelmeRa.f76TabReferenciaImp)().Single()
             imp.optOpc(1).Value = True
-            imp.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.IMPRIME)
+            Botao(imp.CRTBAR1, "IMPRIME")
             Dim sPag As String = Pagina()
             imp.Close()
             Assert.Contains("rctbrf", sPag)
@@ -450,108 +432,164 @@ Public Class CadastrosTests
             Assert.Contains("'TR1'", sPag)
             Assert.Contains("Date(2026,2,1)", sPag.Replace(" ", ""))
 
-            ' a level typed for class C1
+            ' a level typed for class C1; RTG parameters: defaults made for the 3 levels, the first one changed
             Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1").Child)
-            Dim sErro As String = ""
-            Dim tm = NoModal(Of PelmeRa.f76TabRefNiveisNv)(
+            ComModal(Of PelmeRa.f76TabRefNiveisNv)(
                 Sub(n)
-                    Try
-                        n.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
-                        n.cbClasses.ListIndex = 0
-                        Chama(n, "cbClasses_Click")
-                        n.txNivel.Text = "1" : n.txValor.Text = "2500" : n.txDelta.Text = "0"
-                        n.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
-                        ' RTG parameters: defaults made for the 3 levels, the first one changed
-                        Dim tp = NoModal(Of PelmeRa.f76TabRefParametros)(
-                            Sub(pr)
-                                pr.grCot.Row = 1
-                                Chama(pr, "grCot_Click")
-                                pr.txValor.Text = "10"
-                                pr.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
-                            End Sub)
-                        Chama(n, "cmdParametros_Click")
-                        tp.Dispose()
-                    Catch ex As Exception
-                        sErro = ex.ToString()
-                    End Try
-                End Sub)
-            Chama(f, "cmdNiveis_Click")
-            tm.Dispose()
-            Assert.Equal("", sErro)
+                    Botao(n.CRTBAR1, "INCLUI")
+                    n.cbClasses.ListIndex = 0
+                    Chama(n, "cbClasses_Click")
+                    n.txNivel.Text = "1" : n.txValor.Text = "2500" : n.txDelta.Text = "0"
+                    Botao(n.CRTBAR1, "SALVA")
+                    ComModal(Of PelmeRa.f76TabRefParametros)(
+                        Sub(pr)
+                            pr.grCot.Row = 1
+                            Chama(pr, "grCot_Click")
+                            pr.txValor.Text = "10"
+                            Botao(pr.CRTBAR1, "SALVA")
+                        End Sub, Sub() Clica(n.cmdParametros))
+                End Sub, Sub() Clica(f.cmdNiveis))
             Assert.True(2500 = CDbl(If(Valor("SELECT ValorNivel FROM CES_TABREF_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TR1' AND CodClasse='C1' AND NroNivel=1"), 0)), String.Join("|", Avisos))
             Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM CES_TABREF_PARAMETRO WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodTabela='TR1'")))
             Assert.True(10 = CDbl(If(Valor("SELECT Percentual FROM CES_TABREF_PARAMETRO WHERE CodEmpresa='A01' AND CodTabela='TR1' AND nroParametro=1"), 0)), String.Join("|", Avisos))
 
             ' the whole table goes
             Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1"))
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Null(Valor("SELECT CodTabela FROM CES_TABREF_HEADER WHERE CodEmpresa='A01' AND CodTabela='TR1'"))
             Assert.Null(Valor("SELECT CodTabela FROM CES_TABREF_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TR1'"))
             Assert.Null(Valor("SELECT CodTabela FROM CES_TABREF_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TR1'"))
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
+
+    ' Requester 990171 and employee 990172 in position pCargo, the only position of company A01.
+    Private Shared Sub Pessoas(ByVal pCargo As String)
+        Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado IN (990171, 990172)")
+        Executa("DELETE FROM CES_CARGO WHERE CodEmpresa = ?", "A01")
+        Executa("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) VALUES ('A01', ?, 'Analista', 0)", pCargo)
+        For Each t In {"MATRICULA_EXTERNA WHERE mteCodPessoa", "PESSOA_PESS WHERE pesCodPessoa", "PESSOA_FIS_FUNC WHERE pffCodPessoa"}
+            Executa("DELETE FROM " & t & " IN (990171, 990172)")
+        Next
+        Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario) VALUES (990172, ?, 0, 3000)", pCargo)
+        For Each c In {990171, 990172}
+            Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteCandidato, mteNroMatrExterno, mteNroFilial, mteNomeExtenso) VALUES (?, 'A01', 0, ?, 1, ?)", c, c - 990000, "Pessoa " & c)
+            Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesMatrExterna) VALUES (?, ?, ?)", c, "Pessoa " & c, c - 990000)
+        Next
+    End Sub
+
     <Fact>
     Public Sub J17_SolicAltSalarial_Inclui_Filtra_Edita_Exclui()
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
-        fConsulta("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado IN (990171, 990172)")
-        fConsulta("DELETE FROM MATRICULA_EXTERNA WHERE mteCodPessoa IN (990171, 990172)")
-        fConsulta("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990172")
-        fConsulta("DELETE FROM CES_CARGO WHERE CodEmpresa = ?", "A01")
-        fConsulta("DELETE FROM CES_CLASSE_CARGO WHERE CodEmpresa = ?", "A01")
-        fConsulta("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) VALUES ('A01', 'K7', 'Analista', 0)")
-        fConsulta("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario) VALUES (990172, 'K7', 0, 3000)")
-        For Each c In {990171, 990172}
-            fConsulta("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteCandidato, mteNroMatrExterno, mteNroFilial, mteNomeExtenso) VALUES (?, 'A01', 0, ?, 1, ?)", c, c - 990000, "Pessoa " & c)
-        Next
+        Executa("DELETE FROM CES_CLASSE_CARGO WHERE CodEmpresa = ?", "A01")
+        Pessoas("K7")
         Try
-            Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi, 9)
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.INCLUI)
+            Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi.mnuCadOpc(9))
+            Botao(f.CRTBAR1, "INCLUI")
             f.CRMATR1.CR_SetPessoa(990171)
             f.CRMATR2.CR_SetPessoa(990172)
             Assert.True("K7" = f.txCargo.Text, String.Join("|", Avisos))
             Assert.True(f.txSalario.Visible)
             f.txSalario.Text = "3500"
             f.txObservacao.Text = "Promocao"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(f.CRTBAR1, "SALVA")
             Assert.True(3500 = CDbl(If(Valor("SELECT sasSalario FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitante = 990171 AND sasCodRequisitado = 990172 AND sasSituacao = 0"), 0)), String.Join("|", Avisos))
 
             ' open requests listed; a start date after the end date is refused
             f.cbSelSituacao.ListIndex = 0
-            Chama(f, "cmdBusca_Click")
+            Clica(f.cmdBusca)
             Assert.Equal("990171", f.grGrid.TextMatrix(1, 5))
             f.mskDataIni(0).Text = "01/02/2026" : f.mskDataFim(0).Text = "01/01/2026"
             Avisos.Clear()
-            Chama(f, "cmdBusca_Click")
+            Clica(f.cmdBusca)
             Assert.Single(Avisos)
             f.mskDataIni(0).Text = "" : f.mskDataFim(0).Text = ""
 
+            ' the salary typed with the note changed (the note's change turns Save on)
             f.grGrid.Row = 1 : f.grGrid.RowSel = 1
             Chama(f, "grGrid_Click")
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EDITA)
+            Botao(f.CRTBAR1, "EDITA")
             f.txSalario.Text = "3600"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            f.txObservacao.Text = "Promocao revista"
+            Botao(f.CRTBAR1, "SALVA")
             Assert.True(3600 = CDbl(If(Valor("SELECT sasSalario FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitante = 990171 AND sasCodRequisitado = 990172"), 0)), String.Join("|", Avisos))
 
-            Chama(f, "cmdBusca_Click")
+            Clica(f.cmdBusca)
             f.grGrid.Row = 1 : f.grGrid.RowSel = 1
             Chama(f, "grGrid_Click")
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.EXCLUI)
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Null(Valor("SELECT sasSalario FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitante = 990171 AND sasCodRequisitado = 990172"))
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
+
+    ' The employee's position K8 is in class C1 of group G1, whose active table has levels 1 (2000,00)
+    ' and 5 (2600,00): the level picked is saved, at insert and at edit, with its value.
+    <Fact>
+    Public Sub J17_SolicAltSalarial_NivelEscolhido_SalvoNaInclusaoENaEdicao()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        GrupoComClasse()
+        For Each t In {"CES_TABSAL_NIVEL", "CES_TABSAL_VIGENCIA", "CES_TABSAL_HEADER"}
+            Executa("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
+        Next
+        Executa("INSERT INTO CES_CLASSE_CARGO (CodEmpresa, CodGrupo, CodClasse, CodCargo) VALUES ('A01', 'G1', 'C1', 'K8')")
+        Executa("INSERT INTO CES_TABSAL_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao) VALUES ('A01', 'G1', 'TS8', 'Tabela')")
+        Executa("INSERT INTO CES_TABSAL_VIGENCIA (CodEmpresa, CodGrupo, CodTabela, DataVigencia, Ativa) VALUES ('A01', 'G1', 'TS8', '2020-01-01', 1)")
+        Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES ('A01', 'G1', 'TS8', '2020-01-01', 'C1', 1, 2000), ('A01', 'G1', 'TS8', '2020-01-01', 'C1', 5, 2600)")
+        Pessoas("K8")
+        Try
+            Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi.mnuCadOpc(9))
+            Botao(f.CRTBAR1, "INCLUI")
+            f.CRMATR1.CR_SetPessoa(990171)
+            f.CRMATR2.CR_SetPessoa(990172)
+            f.cbNiveis.ListIndex = 2
+            Botao(f.CRTBAR1, "SALVA")
+            Dim sSql As String = "SELECT CONCAT(sasNroNivel, '-', sasSalario) FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990172"
+            Assert.Equal("5-2600.00", Valor(sSql))
+
+            Clica(f.cmdBusca)
+            f.grGrid.Row = 1 : f.grGrid.RowSel = 1
+            Chama(f, "grGrid_Click")
+            Botao(f.CRTBAR1, "EDITA")
+            f.cbNiveis.ListIndex = 1
+            f.txObservacao.Text = "Nivel 1"
+            Botao(f.CRTBAR1, "SALVA")
+            Assert.Equal("1-2000.00", Valor(sSql))
+        Finally
+            Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990172")
+            Fecha()
+        End Try
+    End Sub
+
+    ' The filter's end date typed, then typed again, stays in the box: the box puts its mask on at
+    ' each change.
+    <Fact>
+    Public Sub J17_SolicAltSalarial_DataFimDigitada_Fica()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Try
+            Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi.mnuCadOpc(9))
+            f.mskDataIni(0).Text = "01/01/2026"
+            f.mskDataFim(0).Text = "31/12/2025"
+            f.mskDataFim(0).Text = "31/12/2026"
+            Assert.Equal("31/12/2026", f.mskDataFim(0).FormattedText)
+            Clica(f.cmdBusca)
+            SemAvisos()
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J17_EscolhaDaEmpresa_OferecePedidosAbertos()
         Assert.True(CR_f77BuscaConfiguracao())
         Assert.True(CR_f77AbreConexao(0))
-        fConsulta("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990173")
-        fConsulta("INSERT INTO SOLIC_ALTERACAO_SALARIO (sasCodRequisitante, sasCodRequisitado, sasDataRequisicao, sasSituacao, sasSalario) VALUES (990171, 990173, '2026-12-01', 0, 10)")
-        Dim mdi As PelmeRa.MDICSB = Nothing
+        Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990173")
+        Executa("INSERT INTO SOLIC_ALTERACAO_SALARIO (sasCodRequisitante, sasCodRequisitado, sasDataRequisicao, sasSituacao, sasSalario) VALUES (990171, 990173, '2026-12-01', 0, 10)")
         Try
-            mdi = Inicia(MsgBoxResult.Yes)
+            ' the company picked again, as at the start (whose messages Inicia clears)
+            Chama(Inicia(MsgBoxResult.Yes), "cbEmpresa_Click")
             Assert.Contains(Avisos, Function(a) a.StartsWith("Existem solicitações de alteração salarial!"))
             Dim f = Application.OpenForms.OfType(Of PelmeRa.f77CadSolicAltSalarial)().Single()
             Dim achou As Boolean = False
@@ -560,8 +598,8 @@ Public Class CadastrosTests
             Next
             Assert.True(achou)
         Finally
-            fConsulta("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990173")
-            If mdi IsNot Nothing Then Fecha(mdi)
+            Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990173")
+            Fecha()
         End Try
     End Sub
 End Class

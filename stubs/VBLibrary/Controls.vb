@@ -833,6 +833,22 @@ Namespace Global.VBLibrary
                 MyBase.Text = If(value, "")
             End Set
         End Property
+        ''' <summary>
+        ''' As on .NET (Mono's box empties the text on each Mask set): the mask the box already has
+        ''' keeps the text, and a mask put on a box without one takes the text typed so far.
+        ''' </summary>
+        Public Shadows Property Mask() As String
+            Get
+                Return MyBase.Mask
+            End Get
+            Set(ByVal value As String)
+                If value = MyBase.Mask Then Exit Property
+                Dim s As String = If(MyBase.Mask = "", MyBase.Text, "")
+                Dim i As Integer = Me.SelectionStart
+                MyBase.Mask = value
+                If s <> "" Then MyBase.Text = s : Me.SelectionStart = i
+            End Set
+        End Property
         ''' <summary>Whether cut/copy include the mask's literals.</summary>
         Public Property ClipMode() As MSMask.ClipModeConstants
             Get
