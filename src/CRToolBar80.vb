@@ -84,6 +84,7 @@ Namespace Global.CRToolBar80
         TBENABLED = 1
         TB_VISIBLEHABILITADO = 1
         crBotaoAtivo = 1
+        crTBBotaoStatusDESLIGADO = 1
         crHabilitado = 1
         crTBBotaoEnabled = 1
         crTBEnabled = 1
@@ -96,7 +97,6 @@ Namespace Global.CRToolBar80
         TBDISABLED = 2
         crDesabilitado = 2
         crTBBotaoDisabled = 2
-        crTBBotaoStatusDESLIGADO = 2
         crTBDesabilita = 2
     End Enum
 

@@ -400,14 +400,12 @@ Public Class CadastrosTests
             Botao(f.CRTBAR1, "INCLUI")
             f.txCodTabela.Text = "TR1"
             f.txDenominacao.Text = "Referencia Um"
-            ' the number of levels per class must be odd; typing a name or a number turns Salvar off
-            ' on this screen (txDenominacao_Change, txNroNiveis_Change: a J14 fault outside issue 18),
-            ' so Salvar is pressed as before
+            ' the number of levels per class must be odd
             f.txNroNiveis.Text = "4"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(f.CRTBAR1, "SALVA")
             Assert.Null(Valor("SELECT Denominacao FROM CES_TABREF_HEADER WHERE CodEmpresa='A01' AND CodTabela='TR1'"))
             f.txNroNiveis.Text = "3"
-            f.CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.SALVA)
+            Botao(f.CRTBAR1, "SALVA")
             Assert.True(3 = CInt(If(Valor("SELECT NroNiveisPorClasse FROM CES_TABREF_HEADER WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodTabela='TR1'"), 0)), String.Join("|", Avisos))
 
             ' the date box stays disabled on a table's node (as in J13): enabled here as before
