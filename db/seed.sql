@@ -15,7 +15,7 @@ INSERT IGNORE INTO CR_USUARIO (usrCodigo, usrNome, usrNivel, usrNomeNivel, usrPr
 -- messages (crlib)
 INSERT IGNORE INTO CR_MENSAGEM (numero, texto) VALUES
 (1,'Os dados alterados ainda não foram gravados. Deseja gravá-los antes de sair?'),
-(12,'Confirma a exclusão do registro?'),
+(12,'Confirma a operação?'),
 (13,'Código não informado.'),
 (14,'Tabela de destino não informada.'),
 (15,'Registro já cadastrado.'),

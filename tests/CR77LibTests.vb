@@ -72,9 +72,9 @@ Public Class CR77LibTests
         Dim anterior = CR77Lib.oErr.CRL_Caixa
         CR77Lib.oErr.CRL_Caixa = CapturaCaixa(mostradas, MsgBoxResult.Yes)
         Try
-            HSIS.BDConexao.Execute("REPLACE INTO CR_MENSAGEM (numero, texto) VALUES (12, 'Confirma a exclusão do registro?')")
+            HSIS.BDConexao.Execute("REPLACE INTO CR_MENSAGEM (numero, texto) VALUES (12, 'Confirma a operação?')")
             Assert.Equal(MsgBoxResult.Yes, CR77Lib.oErr.CR_Msg(12, 292, "Exclusão"))
-            Assert.Equal("Exclusão|Confirma a exclusão do registro?", mostradas(0))
+            Assert.Equal("Exclusão|Confirma a operação?", mostradas(0))
             ' a run-time error shows its number and description
             CR77Lib.oErr.CR_ExibeErros(13, "Type mismatch", 16, "Operação", 0)
             Assert.Equal("Operação|Erro 13: Type mismatch", mostradas(1))

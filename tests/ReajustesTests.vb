@@ -1,125 +1,64 @@
 ' Reajustes (J24-J27): the screens of Salários > Reajustes opened from the main window's menu.
 Public Class ReajustesTests
 
-    Private Shared ReadOnly Avisos As New List(Of String)
     Private Shared Escolha As String = ""
-    Private Shared CaixaAnterior As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult)
+    Private Shared Prompts As Timer
 
-    Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
-        CR77LibLogin.fConsulta(sSql, v)
-    End Sub
-
-    Private Shared Function Valor(ByVal sSql As String, ByVal ParamArray v() As Object) As Object
-        Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta(sSql, v)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
+    ' Company C01 behind the licence check, message boxes answered pResposta; a timer fills the
+    ' history prompt (its date, reason 02) and picks the row starting with Escolha in a pick list.
+    Private Shared Function Abre(ByVal pResposta As MsgBoxResult) As PelmeRa.MDICSB
+        Abre = Inicia("C01", "Empresa Reajuste", "REAJ", pResposta)
+        Prompts = New Timer With {.Interval = 150}
+        AddHandler Prompts.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                         If TypeOf f Is CRHstSal80.fDadosHistorico Then
+                                             f.Controls.OfType(Of TextBox)().ToList()(1).Text = "02"
+                                             CType(f.AcceptButton, Button).PerformClick()
+                                         ElseIf TypeOf f Is CRPLst80.fPickList Then
+                                             Dim pl As CRPLst80.fPickList = CType(f, CRPLst80.fPickList)
+                                             pl.txLocaliza.Text = Escolha
+                                             pl.cmdOK.PerformClick()
+                                         End If
+                                     Next
+                                 End Sub
+        Prompts.Start()
     End Function
 
-    ' Behind the licence check: settings, connection, company C01 and a user, login, boot-up, the
-    ' main window with C01 picked.
-    Private Shared Function AbreMDI() As PelmeRa.MDICSB
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
-        Executa("REPLACE INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES (?, ?)", "C01", "Empresa Reajuste")
-        Executa("REPLACE INTO CR_USUARIO (usrCodigo, usrNome, usrNivel, usrNomeNivel, usrPrivilegioNivel) VALUES (?, ?, ?, ?, ?)",
-                "REAJ", "REAJ", 0, "Nivel 0", "")
-        Executa("REPLACE INTO CR_USUARIO_EMPRESA (usrCodigo, empCodigo) VALUES (?, ?)", "REAJ", "C01")
-        HConexLoginAtivo.UserID = "REAJ"
-        HConexLoginAtivo.UsrNivel = 0
-        HSIS.NroModulo = 3
-        Assert.True(CR_f77Login(False, False, ""))
-        Assert.True(CR_f77BootUp())
-        Dim f As New PelmeRa.MDICSB
-        VBLibrary.VB6Methods.Load6(f)
-        For i As Integer = 0 To f.cbEmpresa.Items.Count - 1
-            If CStr(f.cbEmpresa.Items(i)) = "C01 - Empresa Reajuste" Then f.cbEmpresa.SelectedIndex = i
-        Next
-        If HSIS.CodEmpresa <> "C01" Then
-            GetType(PelmeRa.MDICSB).GetMethod("cbEmpresa_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
-        End If
-        Assert.Equal("C01", HSIS.CodEmpresa)
-        Return f
-    End Function
-
-    ' Opens Reajustes > item pIndex as the menu click does and returns the screen shown.
-    Private Shared Function AbreTela(Of T As Form)(ByVal mdi As PelmeRa.MDICSB, ByVal pIndex As Short) As T
-        GetType(PelmeRa.MDICSB).GetMethod("mnuReajOpc_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mdi, New Object() {pIndex})
-        Application.DoEvents()
-        Return Application.OpenForms.OfType(Of T)().Single()
-    End Function
-
-    ' Answers every message (catalogued ones and message boxes) with pResposta, noting the texts;
-    ' fills the history prompt (its date, reason 02) and picks the row starting with Escolha in a
-    ' pick list.
-    Private Shared Function Responde(ByVal pResposta As MsgBoxResult) As Timer
-        Avisos.Clear()
-        CR77Lib.oErr.CRL_Caixa = Function(sTexto As String, e As MsgBoxStyle, sTitulo As String)
-                                     Avisos.Add(sTexto)
-                                     Return pResposta
-                                 End Function
-        CaixaAnterior = VBLibrary.VB6Methods.MsgBoxHandler
-        VBLibrary.VB6Methods.MsgBoxHandler = Function(p As Object, b As MsgBoxStyle, c As Object)
-                                                 Avisos.Add(CStr(p))
-                                                 Return If((b And MsgBoxStyle.YesNo) = MsgBoxStyle.YesNo, pResposta, MsgBoxResult.Ok)
-                                             End Function
-        Dim t As New Timer With {.Interval = 150}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If TypeOf f Is CRHstSal80.fDadosHistorico Then
-                                       f.Controls.OfType(Of TextBox)().ToList()(1).Text = "02"
-                                       CType(f.AcceptButton, Button).PerformClick()
-                                   ElseIf TypeOf f Is CRPLst80.fPickList Then
-                                       Dim pl As CRPLst80.fPickList = CType(f, CRPLst80.fPickList)
-                                       pl.txLocaliza.Text = Escolha
-                                       pl.cmdOK.PerformClick()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
-    Private Shared Sub Fecha(ByVal t As Timer, ByVal ParamArray forms() As Form)
-        t.Dispose()
-        CR77Lib.oErr.CRL_Caixa = Function(x As String, e As MsgBoxStyle, c As String) CType(VBLibrary.VB6Methods.MsgBox6(x, e, c), MsgBoxResult)
-        VBLibrary.VB6Methods.MsgBoxHandler = CaixaAnterior
-        For Each f As Form In forms
-            If f IsNot Nothing Then f.Dispose()
-        Next
+    Private Shared Sub Sai()
+        Prompts.Dispose()
+        Fecha()
     End Sub
 
     ' J27: bonus table GA of 01/01/2026 raised by 1,10 into GB of 01/12/2026; raising again asks
     ' before overwriting and a "No" leaves the table as it was.
     <Fact>
     Public Sub J27_Gratificacoes_reajusta_tabela_em_nova_tabela()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.No)
         Executa("DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = ?", "C01")
         Executa("DELETE FROM GRATIF_VALOR WHERE gvlCodEmpresa = ?", "C01")
         Executa("INSERT INTO GRATIFICACAO (gtfCodEmpresa, gtfCodTabela, gtfDataVigencia, gtfDenominacao) VALUES (?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "Funções")
         Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES (?, ?, ?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "G1", "Chefia", 200.0)
         Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES (?, ?, ?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "G2", "Supervisão", 333.33)
-        Dim t As Timer = Responde(MsgBoxResult.No)
-        Dim f As PelmeRa.f76TabGratificacaoReajuste = Nothing
         Try
-            f = AbreTela(Of PelmeRa.f76TabGratificacaoReajuste)(mdi, 3)
-            f.txTabela.Text = "GA"
-            f.txVigTab.Text = "01/01/2026"
+            Dim f As PelmeRa.f76TabGratificacaoReajuste = Menu(Of PelmeRa.f76TabGratificacaoReajuste)(mdi.mnuReajOpc(3))
+            Escolha = "GA"
+            Clica(f.cmdPList(0))
             f.txCTabDest.Text = "GB"
             f.txNTabDest.Text = "Funções 2026"
             f.txDtVigTbDest.Text = "01/12/2026"
             f.txPercent.Text = (1.1).ToString()
-            f.cmdReajusta.PerformClick()
+            Clica(f.cmdReajusta)
             Assert.Equal("Funções 2026", Valor("SELECT gtfDenominacao FROM GRATIFICACAO WHERE gtfCodEmpresa = ? AND gtfCodTabela = ? AND gtfDataVigencia = ?", "C01", "GB", #12/1/2026#))
             Assert.Equal(220.0, CDbl(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa = ? AND gvlCodTabela = ? AND gvlCodGratificacao = ?", "C01", "GB", "G1")))
             Assert.Equal(366.66, CDbl(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa = ? AND gvlCodTabela = ? AND gvlCodGratificacao = ?", "C01", "GB", "G2")))
 
             f.txPercent.Text = "2"
             Avisos.Clear()
-            f.cmdReajusta.PerformClick()
+            Clica(f.cmdReajusta)
             Assert.Single(Avisos)
             Assert.Equal(220.0, CDbl(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa = ? AND gvlCodTabela = ? AND gvlCodGratificacao = ?", "C01", "GB", "G1")))
         Finally
-            Fecha(t, f, mdi)
+            Sai()
         End Try
     End Sub
 
@@ -127,7 +66,7 @@ Public Class ReajustesTests
     ' Efetiva makes R2's date the group's active one.
     <Fact>
     Public Sub J26_TabelaReferencia_reajusta_e_efetiva()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
         For Each sTab As String In {"CES_TABREF_HEADER", "CES_TABREF_VIGENCIA", "CES_TABREF_NIVEL"}
             Executa("DELETE FROM " & sTab & " WHERE CodEmpresa = ?", "C01")
         Next
@@ -135,28 +74,26 @@ Public Class ReajustesTests
         Executa("INSERT INTO CES_TABREF_VIGENCIA (CodEmpresa, CodGrupo, CodTabela, DataVigencia, Ativa) VALUES (?, ?, ?, ?, ?)", "C01", "GR", "R1", #1/1/2026#, 1)
         Executa("INSERT INTO CES_TABREF_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GR", "R1", #1/1/2026#, "A", 1, 1000.0)
         Executa("INSERT INTO CES_TABREF_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GR", "R1", #1/1/2026#, "A", 2, 1500.0)
-        Dim t As Timer = Responde(MsgBoxResult.Yes)
-        Dim f As PelmeRa.f76ReajTabReferencia = Nothing
         Try
-            f = AbreTela(Of PelmeRa.f76ReajTabReferencia)(mdi, 2)
+            Dim f As PelmeRa.f76ReajTabReferencia = Menu(Of PelmeRa.f76ReajTabReferencia)(mdi.mnuReajOpc(2))
             Escolha = "GR"
-            f.cmdPList(0).PerformClick()
+            Clica(f.cmdPList(0))
             Assert.Equal("R1", f.txTabela.Text)
             Assert.Equal("01/01/2026", f.txVigTab.Text)
             f.txCTabDest.Text = "R2"
             f.txNTabDest.Text = "Referência 2026"
             f.txDtVigTbDest.Text = "01/12/2026"
             f.txPercent.Text = (1.1).ToString()
-            f.cmdReajusta.PerformClick()
+            Clica(f.cmdReajusta)
             Assert.True(f.cmdEfetiva.Enabled, String.Join("|", Avisos))
             Assert.Equal(1100.0, CDbl(Valor("SELECT ValorNivel FROM CES_TABREF_NIVEL WHERE CodEmpresa = ? AND CodTabela = ? AND NroNivel = ?", "C01", "R2", 1)))
             Assert.Equal(1650.0, CDbl(Valor("SELECT ValorNivel FROM CES_TABREF_NIVEL WHERE CodEmpresa = ? AND CodTabela = ? AND NroNivel = ?", "C01", "R2", 2)))
 
-            f.cmdEfetiva.PerformClick()
+            Clica(f.cmdEfetiva)
             Assert.True(1 = CInt(Valor("SELECT Ativa FROM CES_TABREF_VIGENCIA WHERE CodEmpresa = ? AND CodTabela = ? AND DataVigencia = ?", "C01", "R2", #12/1/2026#)), String.Join("|", Avisos))
             Assert.Equal(0, CInt(Valor("SELECT Ativa FROM CES_TABREF_VIGENCIA WHERE CodEmpresa = ? AND CodTabela = ?", "C01", "R1")))
         Finally
-            Fecha(t, f, mdi)
+            Sai()
         End Try
     End Sub
 
@@ -187,30 +124,28 @@ Public Class ReajustesTests
     ' entries of 01/12/2026 and the log cleared.
     <Fact>
     Public Sub J24_SalariosIndependentes_calcula_e_efetiva()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
         Pessoas(2000, 3000)
-        Dim t As Timer = Responde(MsgBoxResult.Yes)
-        Dim f As PelmeRa.f76ReajIndependente = Nothing
         Try
-            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            Dim f As PelmeRa.f76ReajIndependente = Menu(Of PelmeRa.f76ReajIndependente)(mdi.mnuReajOpc(0))
             f.txCdIdent.Text = "RJ1"
             f.txDescr.Text = "Reajuste 2026"
             f.txeDataReajuste.Text = "01/12/2026"
             f.optFormaReaj(0).Value = True
             f.txPercent.Text = (1.1).ToString()
-            f.cmdReajusta.PerformClick()
+            Clica(f.cmdReajusta)
             Assert.Equal(2200.0, CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "RJ1", 770301)))
             Assert.Equal(3300.0, CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "RJ1", 770302)))
             Assert.Equal(10.0, CDbl(Valor("SELECT Variacao FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "RJ1", 770301)))
             Assert.Equal("Reajuste 2026", Valor("SELECT Descricao FROM CES_LOG_REAJUSTE_HEADER WHERE CodEmpresa = ? AND CodIdentReaj = ?", "C01", "RJ1"))
 
-            f.cmdEfetiva.PerformClick()
+            Clica(f.cmdEfetiva)
             Assert.True(2200.0 = Salario(770301), String.Join("|", Avisos))
             Assert.Equal(3300.0, Salario(770302))
             Assert.Equal(2200.0, CDbl(Valor("SELECT ValorSalario FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = ? AND DataAlteracao = ?", 770301, #12/1/2026#)))
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ?", "C01")))
         Finally
-            Fecha(t, f, mdi)
+            Sai()
         End Try
     End Sub
 
@@ -219,7 +154,7 @@ Public Class ReajustesTests
     ' Efetiva moves her to T2 level 1 with 1100 and makes T2 the group's active table.
     <Fact>
     Public Sub J25_TabelaSalarial_calcula_e_efetiva()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
         Pessoas(1000)
         Executa("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = 1, pffCodClasse = 'A', pffCodTabSalarial = 'GS' WHERE pffCodPessoa = ?", 770301)
         For Each sTab As String In {"CES_TABSAL_HEADER", "CES_TABSAL_VIGENCIA", "CES_TABSAL_NIVEL", "CES_CLASSE_CARGO"}
@@ -230,39 +165,31 @@ Public Class ReajustesTests
         Executa("INSERT INTO CES_TABSAL_VIGENCIA (CodEmpresa, CodGrupo, CodTabela, DataVigencia, Ativa) VALUES (?, ?, ?, ?, ?)", "C01", "GS", "T1", #1/1/2026#, 1)
         Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GS", "T1", #1/1/2026#, "A", 1, 1000.0)
         Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GS", "T1", #1/1/2026#, "A", 2, 2000.0)
-        Dim t As Timer = Responde(MsgBoxResult.Yes)
-        Dim f As PelmeRa.f76ReajTabSalarial = Nothing
-        Dim v As PelmeRa.f76ReajTabSalVisualiza = Nothing
         Try
-            f = AbreTela(Of PelmeRa.f76ReajTabSalarial)(mdi, 1)
+            Dim f As PelmeRa.f76ReajTabSalarial = Menu(Of PelmeRa.f76ReajTabSalarial)(mdi.mnuReajOpc(1))
             f.txCdIdent.Text = "TS1"
             f.txDescr.Text = "Tabela 2026"
             Escolha = "GS"
-            f.cmdPlist(1).PerformClick()
+            Clica(f.cmdPlist(1))
             Assert.Equal("T1", f.txCodTabOrig.Text)
             f.txCodTabDest.Text = "T2"
             f.txNomeTabDest.Text = "Tabela 2026"
             f.txeVigTabDest.Text = "01/12/2026"
             f.optFormaReaj(0).Value = True
             f.txPercent.Text = (1.1).ToString()
-            f.cmdReajusta.PerformClick()
+            Clica(f.cmdReajusta)
             Assert.True(2200.0 = CDbl(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa = ? AND CodTabela = ? AND NroNivel = ?", "C01", "T2", 2)), String.Join("|", Avisos))
             Assert.True(1100.0 = CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "TS1", 770301)), String.Join("|", Avisos))
             Assert.Equal(1, CInt(Valor("SELECT NivelAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "TS1", 770301)))
 
-            f.cmdVisualiza.PerformClick()
-            Application.DoEvents()
-            v = Application.OpenForms.OfType(Of PelmeRa.f76ReajTabSalVisualiza)().Single()
+            Clica(f.cmdVisualiza)
+            Dim v As PelmeRa.f76ReajTabSalVisualiza = Application.OpenForms.OfType(Of PelmeRa.f76ReajTabSalVisualiza)().Single()
             Botao(v.CRTBAR1, "IMPRIME")
-            Dim p As RelatoriosStandIn.FPreviaRelatorio = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().Single()
-            Try
-                Assert.Contains("rcvsds", p.txPagina.Text)
-                Assert.Contains("{CES_LOG_REAJUSTE.CodIdentReaj} ='TS1'", p.txPagina.Text)
-            Finally
-                p.Close()
-            End Try
+            Dim s As String = Pagina()
+            Assert.Contains("rcvsds", s)
+            Assert.Contains("{CES_LOG_REAJUSTE.CodIdentReaj} ='TS1'", s)
 
-            f.cmdEfetiva.PerformClick()
+            Clica(f.cmdEfetiva)
             Assert.True(1100.0 = Salario(770301), String.Join("|", Avisos))
             ' pffCodTabSalarial holds the person's activity group (the people are selected by it)
             Assert.Equal("GS", Valor("SELECT pffCodTabSalarial FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = ?", 770301))
@@ -271,15 +198,8 @@ Public Class ReajustesTests
             Assert.Equal(0, CInt(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa = ? AND CodTabela = ?", "C01", "T1")))
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ?", "C01")))
         Finally
-            Fecha(t, v, f, mdi)
+            Sai()
         End Try
-    End Sub
-
-    Private Shared Sub Botao(ByVal tb As CRToolBar80.CRTBAR, ByVal sChave As String)
-        Dim b As ToolStripItem = CType(tb.Controls(0), ToolStrip).Items(sChave)
-        Assert.True(b.Enabled, sChave & " desabilitado")
-        b.PerformClick()
-        Application.DoEvents()
     End Sub
 
     Private Shared Function Celula(ByVal g As VBLibrary.VB6MSFlexGrid, ByVal iLin As Integer, ByVal iCol As Integer) As String
@@ -292,29 +212,24 @@ Public Class ReajustesTests
     ' and saved (value and % in the log), another person excluded, and the print's page.
     <Fact>
     Public Sub J24_Visualiza_ajusta_exclui_e_imprime()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
         Pessoas(2000, 3000)
-        Dim t As Timer = Responde(MsgBoxResult.Yes)
-        Dim f As PelmeRa.f76ReajIndependente = Nothing
-        Dim v As PelmeRa.f76ReajIndepVisualiza = Nothing
         Try
-            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            Dim f As PelmeRa.f76ReajIndependente = Menu(Of PelmeRa.f76ReajIndependente)(mdi.mnuReajOpc(0))
             f.txCdIdent.Text = "RJ2"
             f.txDescr.Text = "Revisão"
             f.txeDataReajuste.Text = "01/12/2026"
             f.txPercent.Text = (1.1).ToString()
-            f.cmdReajusta.PerformClick()
-            f.cmdVisualiza.PerformClick()
-            Application.DoEvents()
-            v = Application.OpenForms.OfType(Of PelmeRa.f76ReajIndepVisualiza)().Single()
+            Clica(f.cmdReajusta)
+            Clica(f.cmdVisualiza)
+            Dim v As PelmeRa.f76ReajIndepVisualiza = Application.OpenForms.OfType(Of PelmeRa.f76ReajIndepVisualiza)().Single()
             Assert.Equal("301", Celula(v.grDiss, 1, 0))
             Assert.Equal("Pessoa 301", Celula(v.grDiss, 1, 1))
             Assert.Equal((2200.0).ToString("#,##0.00"), Celula(v.grDiss, 1, 4))
             Assert.Equal("302", Celula(v.grDiss, 2, 0))
 
-            Dim clica As Reflection.MethodInfo = GetType(PelmeRa.f76ReajIndepVisualiza).GetMethod("grDiss_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             v.grDiss.Row = 1
-            clica.Invoke(v, Nothing)
+            Chama(v, "grDiss_Click")
             Assert.Equal("301", v.txMatric.Text)
             v.txValor.Text = (2500.0).ToString("#,##0.00")
             v.txVariacao.Text = (25.0).ToString("#,##0.00")
@@ -324,22 +239,18 @@ Public Class ReajustesTests
             Assert.Equal((2500.0).ToString("#,##0.00"), Celula(v.grDiss, 1, 4))
 
             v.grDiss.Row = 2
-            clica.Invoke(v, Nothing)
+            Chama(v, "grDiss_Click")
             Botao(v.CRTBAR1, "EXCLUI")
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "RJ2", 770302)))
             Assert.Equal("", Celula(v.grDiss, 2, 0))
 
             Botao(v.CRTBAR1, "IMPRIME")
-            Dim p As RelatoriosStandIn.FPreviaRelatorio = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().Single()
-            Try
-                Assert.Contains("rcvsds", p.txPagina.Text)
-                Assert.Contains("{CES_LOG_REAJUSTE.CodIdentReaj} ='RJ2'", p.txPagina.Text)
-                Assert.Contains("RJ2-Revisão", p.txPagina.Text)
-            Finally
-                p.Close()
-            End Try
+            Dim s As String = Pagina()
+            Assert.Contains("rcvsds", s)
+            Assert.Contains("{CES_LOG_REAJUSTE.CodIdentReaj} ='RJ2'", s)
+            Assert.Contains("RJ2-Revisão", s)
         Finally
-            Fecha(t, v, f, mdi)
+            Sai()
         End Try
     End Sub
 
@@ -348,46 +259,38 @@ Public Class ReajustesTests
     ' multiple of 50.
     <Fact>
     Public Sub Arredondamento_intervalo_sobe_ao_multiplo_seguinte()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
         Executa("DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = ?", "C01")
         Executa("DELETE FROM GRATIF_VALOR WHERE gvlCodEmpresa = ?", "C01")
         Executa("INSERT INTO GRATIFICACAO (gtfCodEmpresa, gtfCodTabela, gtfDataVigencia, gtfDenominacao) VALUES (?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "Funções")
         Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES (?, ?, ?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "G1", "Chefia", 200.0)
         Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES (?, ?, ?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "G2", "Supervisão", 333.33)
-        Dim t As Timer = Responde(MsgBoxResult.Yes)
-        Dim f As PelmeRa.f76TabGratificacaoReajuste = Nothing
         Dim bAindaAberto As Boolean
         Try
-            f = AbreTela(Of PelmeRa.f76TabGratificacaoReajuste)(mdi, 3)
-            Dim escolhe As Action(Of Form) = Sub(d As Form)
-                            Dim a As PelmeRa.f76Arredondamento = CType(d, PelmeRa.f76Arredondamento)
-                            a.optArredon(5).Value = True
-                            a.txVlrIntervalo.Text = "1"
-                            a.cmdOK.PerformClick()
-                            bAindaAberto = a.Visible
-                            a.txVlrIntervalo.Text = "50"
-                            a.cmdOK.PerformClick()
-                        End Sub
-            ' the dialog that cmdOpcArredon shows (here not modal: a modal one driven from a timer
-            ' brings the test host down under Mono)
-            Dim dlg As New PelmeRa.f76Arredondamento
-            dlg.Show()
-            escolhe(dlg)
+            Dim f As PelmeRa.f76TabGratificacaoReajuste = Menu(Of PelmeRa.f76TabGratificacaoReajuste)(mdi.mnuReajOpc(3))
+            ComModal(Of PelmeRa.f76Arredondamento)(Sub(a)
+                                                       a.optArredon(5).Value = True
+                                                       a.txVlrIntervalo.Text = "1"
+                                                       Clica(a.cmdOK)
+                                                       bAindaAberto = a.Visible
+                                                       a.txVlrIntervalo.Text = "50"
+                                                       Clica(a.cmdOK)
+                                                   End Sub, Sub() Clica(f.cmdOpcArredon))
             Assert.True(bAindaAberto)
             Assert.Equal(1, Avisos.Count)
             Assert.Equal(CShort(5), CShort(CR77Lib.I_ModoArredonda))
-            f.txTabela.Text = "GA"
-            f.txVigTab.Text = "01/01/2026"
+            Escolha = "GA"
+            Clica(f.cmdPList(0))
             f.txCTabDest.Text = "GC"
             f.txNTabDest.Text = "Funções arredondadas"
             f.txDtVigTbDest.Text = "01/12/2026"
             f.txPercent.Text = (1.1).ToString()
-            f.cmdReajusta.PerformClick()
+            Clica(f.cmdReajusta)
             Assert.Equal(250.0, CDbl(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa = ? AND gvlCodTabela = ? AND gvlCodGratificacao = ?", "C01", "GC", "G1")))
             Assert.Equal(400.0, CDbl(Valor("SELECT gvlValorGratificacao FROM GRATIF_VALOR WHERE gvlCodEmpresa = ? AND gvlCodTabela = ? AND gvlCodGratificacao = ?", "C01", "GC", "G2")))
         Finally
             CR77Lib.I_ModoArredonda = 0
-            Fecha(t, f, mdi)
+            Sai()
         End Try
     End Sub
 
@@ -395,34 +298,32 @@ Public Class ReajustesTests
     ' every Salários Independentes calculation (type 1) and leaves the table raises (type 2).
     <Fact>
     Public Sub J24_descarta_um_calculo_e_depois_todos()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
         Pessoas(2000)
         Executa("INSERT INTO CES_LOG_REAJUSTE_HEADER (CodEmpresa, CodIdentReaj, Descricao, TipoReajuste) VALUES (?, ?, ?, ?)", "C01", "TS9", "Tabela", 2)
-        Dim t As Timer = Responde(MsgBoxResult.Yes)
-        Dim f As PelmeRa.f76ReajIndependente = Nothing
         Try
-            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            Dim f As PelmeRa.f76ReajIndependente = Menu(Of PelmeRa.f76ReajIndependente)(mdi.mnuReajOpc(0))
             f.txeDataReajuste.Text = "01/12/2026"
             f.txPercent.Text = (1.1).ToString()
             For Each sIdent As String In {"RJ3", "RJ4"}
                 f.txCdIdent.Text = sIdent
                 f.txDescr.Text = "Cálculo " & sIdent
-                f.cmdReajusta.PerformClick()
+                Clica(f.cmdReajusta)
             Next
             Escolha = "RJ3"
-            f.cmdPlist(4).PerformClick()
+            Clica(f.cmdPlist(4))
             Assert.True("Cálculo RJ3" = f.txDescr.Text, String.Join("|", Avisos))
             Assert.True(f.cmdExcluiReajSelec.Enabled)
-            f.cmdExcluiReajSelec.PerformClick()
+            Clica(f.cmdExcluiReajSelec)
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ?", "C01", "RJ3")))
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE_HEADER WHERE CodEmpresa = ? AND CodIdentReaj = ?", "C01", "RJ3")))
             Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ?", "C01", "RJ4")))
 
-            f.Command1.PerformClick()
+            Clica(f.Command1)
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ?", "C01")))
             Assert.Equal("TS9", Valor("SELECT CodIdentReaj FROM CES_LOG_REAJUSTE_HEADER WHERE CodEmpresa = ?", "C01"))
         Finally
-            Fecha(t, f, mdi)
+            Sai()
         End Try
     End Sub
 
@@ -430,13 +331,11 @@ Public Class ReajustesTests
     ' 01/12/2025); a person without that entry is raised from the current salary.
     <Fact>
     Public Sub J24_Dissidio_parte_do_salario_do_dissidio_anterior()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
         Pessoas(2000, 3000)
         Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, DataAlteracao, CodMotivo, ValorSalario) VALUES (?, ?, ?, ?)", 770301, #12/1/2025#, "05", 1800.0)
-        Dim t As Timer = Responde(MsgBoxResult.Yes)
-        Dim f As PelmeRa.f76ReajIndependente = Nothing
         Try
-            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            Dim f As PelmeRa.f76ReajIndependente = Menu(Of PelmeRa.f76ReajIndependente)(mdi.mnuReajOpc(0))
             f.txCdIdent.Text = "DS1"
             f.txDescr.Text = "Dissídio 2026"
             f.txeDataReajuste.Text = "01/12/2026"
@@ -445,12 +344,12 @@ Public Class ReajustesTests
             Assert.True(f.opHistR615(0).Value)
             f.txHistDissidio.Text = "05"
             f.txeDtDissidio.Text = "01/12/2025"
-            f.cmdReajusta.PerformClick()
+            Clica(f.cmdReajusta)
             Assert.True(1980.0 = CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "DS1", 770301)), String.Join("|", Avisos))
             Assert.Equal(2000.0, CDbl(Valor("SELECT ValorAnterior FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "DS1", 770301)))
             Assert.Equal(3300.0, CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "DS1", 770302)))
         Finally
-            Fecha(t, f, mdi)
+            Sai()
         End Try
     End Sub
 
@@ -458,39 +357,34 @@ Public Class ReajustesTests
     ' above: 5%) raises 2000 to 2200 and 3000 to 3150.
     <Fact>
     Public Sub J24_Faixas_percentual_pela_faixa_do_salario()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
         Pessoas(2000, 3000)
         Executa("DELETE FROM TABELA_HEADER WHERE tabCodEmpresa = ?", "C01")
         Executa("DELETE FROM TABELA_FAIXA WHERE tbfCodEmpresa = ?", "C01")
         Executa("INSERT INTO TABELA_HEADER (tabCodEmpresa, tabCodTabela, tabDenominacao) VALUES (?, ?, ?)", "C01", "FX", "Faixas 2026")
         Executa("INSERT INTO TABELA_FAIXA (tbfCodEmpresa, tbfCodTabela, tbfDtInicVigencia, tbfDtFimVigencia, tbfValorFaixa, tbfPercentual) VALUES (?, ?, ?, ?, ?, ?)", "C01", "FX", #1/1/2026#, #12/31/2026#, 2500.0, 10.0)
         Executa("INSERT INTO TABELA_FAIXA (tbfCodEmpresa, tbfCodTabela, tbfDtInicVigencia, tbfDtFimVigencia, tbfValorFaixa, tbfPercentual) VALUES (?, ?, ?, ?, ?, ?)", "C01", "FX", #1/1/2026#, #12/31/2026#, 99999.0, 5.0)
-        Dim t As Timer = Responde(MsgBoxResult.Yes)
-        Dim f As PelmeRa.f76ReajIndependente = Nothing
-        Dim fx As PelmeRa.f76SelecaoTabFaixa = Nothing
         Try
-            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            Dim f As PelmeRa.f76ReajIndependente = Menu(Of PelmeRa.f76ReajIndependente)(mdi.mnuReajOpc(0))
             f.txCdIdent.Text = "FX1"
             f.txDescr.Text = "Por faixas"
             f.txeDataReajuste.Text = "01/12/2026"
             f.optFormaReaj(1).Value = True
-            ' the dialog cmdTabFx shows (not modal here, see the rounding test)
-            fx = New PelmeRa.f76SelecaoTabFaixa
-            fx.Show()
-            fx.optModo(1).Value = True
-            Escolha = "FX"
-            fx.cmdPList(0).PerformClick()
-            Escolha = ""
-            fx.cmdPList(1).PerformClick()
-            Assert.True(fx.cmdContinua.Enabled, String.Join("|", Avisos))
-            fx.cmdContinua.PerformClick()
-            Assert.Equal("FX", CR77Lib.I_sCodTbFaixas)
-            f.cmdReajusta.PerformClick()
+            ComModal(Of PelmeRa.f76SelecaoTabFaixa)(Sub(fx)
+                                                        fx.optModo(1).Value = True
+                                                        Escolha = "FX"
+                                                        Clica(fx.cmdPList(0))
+                                                        Escolha = ""
+                                                        Clica(fx.cmdPList(1))
+                                                        Clica(fx.cmdContinua)
+                                                    End Sub, Sub() Clica(f.cmdTabFx))
+            Assert.True("FX" = CR77Lib.I_sCodTbFaixas, String.Join("|", Avisos))
+            Clica(f.cmdReajusta)
             Assert.True(2200.0 = CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "FX1", 770301)), String.Join("|", Avisos))
             Assert.Equal(3150.0, CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "FX1", 770302)))
         Finally
             CR77Lib.I_sCodTbFaixas = ""
-            Fecha(t, fx, f, mdi)
+            Sai()
         End Try
     End Sub
 
@@ -498,7 +392,7 @@ Public Class ReajustesTests
     ' gets a bonus history entry with the new value and its variation.
     <Fact>
     Public Sub J27_Efetiva_move_as_pessoas_para_a_nova_tabela()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
         Pessoas(2000)
         Executa("DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = ?", "C01")
         Executa("DELETE FROM GRATIF_VALOR WHERE gvlCodEmpresa = ?", "C01")
@@ -507,24 +401,22 @@ Public Class ReajustesTests
         Executa("INSERT INTO GRATIFICACAO (gtfCodEmpresa, gtfCodTabela, gtfDataVigencia, gtfDenominacao) VALUES (?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "Funções")
         Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES (?, ?, ?, ?, ?, ?)", "C01", "GA", #1/1/2026#, "G1", "Chefia", 200.0)
         Executa("INSERT INTO GRATIF_PESSOA (gpsCodPessoa, gpsCodTabela, gpsDataVigencia, gpsCodGratificacao, gpsCodRubrica) VALUES (?, ?, ?, ?, ?)", 770301, "GA", #1/1/2026#, "G1", 10)
-        Dim t As Timer = Responde(MsgBoxResult.Yes)
-        Dim f As PelmeRa.f76TabGratificacaoReajuste = Nothing
         Try
-            f = AbreTela(Of PelmeRa.f76TabGratificacaoReajuste)(mdi, 3)
-            f.txTabela.Text = "GA"
-            f.txVigTab.Text = "01/01/2026"
+            Dim f As PelmeRa.f76TabGratificacaoReajuste = Menu(Of PelmeRa.f76TabGratificacaoReajuste)(mdi.mnuReajOpc(3))
+            Escolha = "GA"
+            Clica(f.cmdPList(0))
             f.txCTabDest.Text = "GB"
             f.txNTabDest.Text = "Funções 2026"
             f.txDtVigTbDest.Text = "01/12/2026"
             f.txPercent.Text = (1.1).ToString()
-            f.cmdReajusta.PerformClick()
-            f.cmdEfetiva.PerformClick()
+            Clica(f.cmdReajusta)
+            Clica(f.cmdEfetiva)
             Assert.True("GB" = Valor("SELECT gpsCodTabela FROM GRATIF_PESSOA WHERE gpsCodPessoa = ?", 770301), String.Join("|", Avisos))
             Assert.Equal(#12/1/2026#, CDate(Valor("SELECT gpsDataVigencia FROM GRATIF_PESSOA WHERE gpsCodPessoa = ?", 770301)))
             Assert.Equal(220.0, CDbl(Valor("SELECT ValorGratificacao FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = ? AND CodTabela = ?", 770301, "GB")))
             Assert.Equal(10.0, CDbl(Valor("SELECT VariacaoPercentual FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = ? AND CodTabela = ?", 770301, "GB")))
         Finally
-            Fecha(t, f, mdi)
+            Sai()
         End Try
     End Sub
 
@@ -532,13 +424,11 @@ Public Class ReajustesTests
     ' 01/12/2026: 7 of 12, 2000 + 200 / 12 * 7 cut to cents); one admitted long before gets it all.
     <Fact>
     Public Sub J24_Dissidio_proporcional_pelos_avos()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
         Pessoas(2000, 3000)
         Executa("UPDATE PESSOA_FUNC SET pfuDtInicioContrato = ? WHERE pfuCodPessoa = ?", #6/1/2026#, 770301)
-        Dim t As Timer = Responde(MsgBoxResult.Yes)
-        Dim f As PelmeRa.f76ReajIndependente = Nothing
         Try
-            f = AbreTela(Of PelmeRa.f76ReajIndependente)(mdi, 0)
+            Dim f As PelmeRa.f76ReajIndependente = Menu(Of PelmeRa.f76ReajIndependente)(mdi.mnuReajOpc(0))
             f.txCdIdent.Text = "DP1"
             f.txDescr.Text = "Dissídio proporcional"
             f.txeDataReajuste.Text = "01/12/2026"
@@ -547,11 +437,11 @@ Public Class ReajustesTests
             f.txHistDissidio.Text = "05"
             f.txeDtDissidio.Text = "01/12/2025"
             f.chkDissProp.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
-            f.cmdReajusta.PerformClick()
+            Clica(f.cmdReajusta)
             Assert.True(2116.66 = CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "DP1", 770301)), String.Join("|", Avisos))
             Assert.Equal(3300.0, CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "DP1", 770302)))
         Finally
-            Fecha(t, f, mdi)
+            Sai()
         End Try
     End Sub
 
@@ -561,7 +451,7 @@ Public Class ReajustesTests
     ' Salários Independentes ones (type 1).
     <Fact>
     Public Sub J25_TabelaSalarial_dissidio_e_descarta_todos()
-        Dim mdi As PelmeRa.MDICSB = AbreMDI()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
         Pessoas(1000, 1500)
         Executa("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = 1, pffCodClasse = 'A', pffCodTabSalarial = 'GS' WHERE pffCodPessoa = ?", 770301)
         Executa("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = 3, pffCodClasse = 'A', pffCodTabSalarial = 'GS' WHERE pffCodPessoa = ?", 770302)
@@ -579,35 +469,51 @@ Public Class ReajustesTests
             Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GS", "TA", #1/1/2025#, "A", i, 500.0 * (i + 1))
         Next
         Executa("INSERT INTO CES_LOG_REAJUSTE_HEADER (CodEmpresa, CodIdentReaj, Descricao, TipoReajuste) VALUES (?, ?, ?, ?)", "C01", "RI9", "Independente", 1)
-        Dim t As Timer = Responde(MsgBoxResult.Yes)
-        Dim f As PelmeRa.f76ReajTabSalarial = Nothing
         Try
-            f = AbreTela(Of PelmeRa.f76ReajTabSalarial)(mdi, 1)
+            Dim f As PelmeRa.f76ReajTabSalarial = Menu(Of PelmeRa.f76ReajTabSalarial)(mdi.mnuReajOpc(1))
             f.txCdIdent.Text = "TD1"
             f.txDescr.Text = "Dissídio tabela"
             f.chkDissidio.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
             Escolha = "GS"
-            f.cmdPlist(1).PerformClick()
+            Clica(f.cmdPlist(1))
             f.txCodTabDest.Text = "T2"
             f.txNomeTabDest.Text = "Tabela 2026"
             f.txeVigTabDest.Text = "01/12/2026"
             Escolha = "TA"
-            f.cmdPlist(3).PerformClick()
+            Clica(f.cmdPlist(3))
             Assert.True("TA" = f.txCodTabAtual.Text, String.Join("|", Avisos))
             f.optFormaReaj(0).Value = True
             f.txPercent.Text = (1.1).ToString()
-            f.cmdReajusta.PerformClick()
+            Clica(f.cmdReajusta)
             Assert.True(2200.0 = CDbl(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa = ? AND CodTabela = ? AND NroNivel = ?", "C01", "T2", 2)), String.Join("|", Avisos))
             Assert.True(1100.0 = CDbl(Valor("SELECT ValorAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "TD1", 770301)), String.Join("|", Avisos))
             Assert.Equal(1, CInt(Valor("SELECT NivelAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ?", "C01", "TD1", 770301)))
             Dim iNivel As Integer = CInt(Valor("SELECT NivelAtual FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ? AND CodIdentReaj = ? AND CodPessoa = ? AND ValorAtual = ?", "C01", "TD1", 770302, 2000.0))
             Assert.Equal(2000.0, CDbl(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa = ? AND CodTabela = ? AND NroNivel = ?", "C01", "T2", iNivel)))
 
-            f.Command1.PerformClick()
+            Clica(f.Command1)
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ?", "C01")))
             Assert.Equal("RI9", Valor("SELECT CodIdentReaj FROM CES_LOG_REAJUSTE_HEADER WHERE CodEmpresa = ?", "C01"))
         Finally
-            Fecha(t, f, mdi)
+            Sai()
+        End Try
+    End Sub
+
+    ' Issue 20 step 3: the raise's confirmation (message 12) asks about the operation, not about
+    ' deleting a record.
+    <Fact>
+    Public Sub Confirmacao_do_reajuste_nao_fala_de_exclusao()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.No)
+        Try
+            Dim f As PelmeRa.f76ReajIndependente = Menu(Of PelmeRa.f76ReajIndependente)(mdi.mnuReajOpc(0))
+            f.txCdIdent.Text = "RJ9"
+            f.txDescr.Text = "Reajuste 2026"
+            f.txeDataReajuste.Text = "01/12/2026"
+            f.txPercent.Text = (1.1).ToString()
+            Clica(f.cmdReajusta)
+            Assert.Equal({"Confirma a operação?"}, Avisos.ToArray())
+        Finally
+            Sai()
         End Try
     End Sub
 

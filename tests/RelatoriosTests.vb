@@ -1,69 +1,6 @@
 ' Relatórios jobs (J34-J41): each screen opened from the main window's Relatórios menu.
 Public Class RelatoriosTests
 
-    Private Shared ReadOnly Avisos As New List(Of String)
-    Private Shared Anterior As Func(Of String, MsgBoxStyle, String, MsgBoxResult)
-
-    Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
-        CR77LibLogin.fConsulta(sSql, v)
-    End Sub
-
-    ' Behind the licence check: company E01, user ADMREL, the main window with E01 picked; message
-    ' boxes (through oErr's hook) are collected in Avisos and answered Yes.
-    Private Shared Function Inicia() As PelmeRa.MDICSB
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
-        Executa("REPLACE INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES (?, ?)", "E01", "Empresa Rel")
-        Executa("REPLACE INTO CR_USUARIO (usrCodigo, usrNome, usrNivel, usrNomeNivel, usrPrivilegioNivel) VALUES (?, ?, ?, ?, ?)",
-                "ADMREL", "ADMREL", 0, "Nivel 0", "")
-        Executa("REPLACE INTO CR_USUARIO_EMPRESA (usrCodigo, empCodigo) VALUES (?, ?)", "ADMREL", "E01")
-        HConexLoginAtivo.UserID = "ADMREL"
-        HConexLoginAtivo.UsrNivel = 0
-        HSIS.NroModulo = 3
-        Assert.True(CR_f77Login(False, False, ""))
-        Assert.True(CR_f77BootUp())
-        Avisos.Clear()
-        Anterior = CR77Lib.oErr.CRL_Caixa
-        CR77Lib.oErr.CRL_Caixa = Function(t As String, e As MsgBoxStyle, c As String)
-                                     Avisos.Add(t)
-                                     Return MsgBoxResult.Yes
-                                 End Function
-        Dim f As New PelmeRa.MDICSB
-        VBLibrary.VB6Methods.Load6(f)
-        For i As Integer = 0 To f.cbEmpresa.Items.Count - 1
-            If CStr(f.cbEmpresa.Items(i)) = "E01 - Empresa Rel" Then f.cbEmpresa.SelectedIndex = i
-        Next
-        If HSIS.CodEmpresa <> "E01" Then
-            GetType(PelmeRa.MDICSB).GetMethod("cbEmpresa_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
-        End If
-        Assert.Equal("E01", HSIS.CodEmpresa)
-        Return f
-    End Function
-
-    ' Opens the screen as the Relatórios menu item does.
-    Private Shared Function Abre(Of T As Form)(ByVal mdi As PelmeRa.MDICSB, ByVal iIndex As Short) As T
-        GetType(PelmeRa.MDICSB).GetMethod("mnuRelOpc_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mdi, New Object() {iIndex})
-        Application.DoEvents()
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
-    ' The page the report stand-in shows, closed after reading ("" when nothing was printed).
-    Private Shared Function Pagina() As String
-        Application.DoEvents()
-        Dim p As RelatoriosStandIn.FPreviaRelatorio = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().LastOrDefault()
-        If p Is Nothing Then Return ""
-        Pagina = p.Text & vbCrLf & p.txPagina.Text
-        p.Close()
-    End Function
-
-    Private Shared Sub Fecha(ByVal mdi As PelmeRa.MDICSB)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f IsNot mdi Then f.Close()
-        Next
-        mdi.Dispose()
-        CR77Lib.oErr.CRL_Caixa = Anterior
-    End Sub
-
     ' Person types E1/E2 (group AE), positions EC1/EC2 and branch 1 of company E01.
     Private Shared Sub Cadastros()
         Executa("DELETE FROM TIPO_PESSOA WHERE tppCodTipoPessoa IN ('E1', 'E2')")
@@ -98,84 +35,84 @@ Public Class RelatoriosTests
     ' J34: the chosen person type and position become the report's selection.
     <Fact>
     Public Sub J34_RelacaoCargosSalarios_Imprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
             Cadastros()
-            Dim f As PelmeRa.f76RelCargoSalarios = Abre(Of PelmeRa.f76RelCargoSalarios)(mdi, 0)
+            Dim f As PelmeRa.f76RelCargoSalarios = Menu(Of PelmeRa.f76RelCargoSalarios)(mdi.mnuRelOpc(0))
             Marca(f.lstTpPes, "E1-")
             Marca(f.LstCargo, "(E01)  EC2 ")
             Escolhe(f.cbFilial, "0001 - Matriz")
-            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim s As String = Pagina()
             Assert.Contains("rcrsal", s)
             Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} = 'E01' AND {MATRICULA_EXTERNA.mteUltSituacao} <> '3' AND {MATRICULA_EXTERNA.mteCandidato} = 0 AND {PESSOA_PESS.pesTipoPessoa} in ['E1'] and {MATRICULA_EXTERNA.mteNroFilial} = 1 AND (({PESSOA_FIS_FUNC.pffCodCargo} ='EC2' AND {CES_CARGO.CodEmpresa} = 'E01'))", s)
             Assert.Contains("QbrLot= 1", s)
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 
     ' J36: twelve months back from the competence.
     <Fact>
     Public Sub J36_EvolucaoSalarial_Imprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
             Cadastros()
-            Dim f As PelmeRa.f76EvolucaoSalarial = Abre(Of PelmeRa.f76EvolucaoSalarial)(mdi, 2)
+            Dim f As PelmeRa.f76EvolucaoSalarial = Menu(Of PelmeRa.f76EvolucaoSalarial)(mdi.mnuRelOpc(2))
             Competencia(f.txeCompet, "202603")
             Marca(f.lstTpPes, "E1-", "E2-")
             Escolhe(f.cbFilial, "0001 - Matriz")
-            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim s As String = Pagina()
             Assert.Contains("rcevsl", s)
             Assert.Contains("{MATRICULA_EXTERNA.mteNroFilial} = 1 AND {PESSOA_PESS.pesTipoPessoa} in ['E1', 'E2']", s)
             Assert.Contains("{FICHAFINANC_HEADER.fihDataCompet}>= 202504", s)
             Assert.Contains("DtAntes11= 202504", s)
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 
     ' J39: the competence and the month before it; one person type limits to its group.
     <Fact>
     Public Sub J39_ControleAumentoSalarial_Imprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
             Cadastros()
-            Dim f As PelmeRa.f76CtrlSalarial = Abre(Of PelmeRa.f76CtrlSalarial)(mdi, 5)
+            Dim f As PelmeRa.f76CtrlSalarial = Menu(Of PelmeRa.f76CtrlSalarial)(mdi.mnuRelOpc(5))
             Competencia(f.mskCompet, "202601")
             Escolhe(f.cbTpPess, "E1-Efetivo E")
-            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim s As String = Pagina()
             Assert.Contains("rcctas", s)
             Assert.Contains("{FICHAFINANC_HEADER.fihCodEmpresa} = 'E01' AND ({FICHAFINANC_HEADER.fihDataCompet} = 202601 OR {FICHAFINANC_HEADER.fihDataCompet} = 202512) AND {MATRICULA_EXTERNA.mteCodAgrupMatr} = 'AE'", s)
             Assert.Contains("CompetAnt=202512", s)
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 
     ' J40: each group's person types and encargos go into the report's formulas.
     <Fact>
     Public Sub J40_ResumoCargosSalarios_Imprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
             Cadastros()
-            Dim f As PelmeRa.f76ResumoCargoSalario = Abre(Of PelmeRa.f76ResumoCargoSalario)(mdi, 6)
+            Dim f As PelmeRa.f76ResumoCargoSalario = Menu(Of PelmeRa.f76ResumoCargoSalario)(mdi.mnuRelOpc(6))
             Marca(f.LstTpPessEfet, "E1 ")
             Marca(f.LstTpPessTemp, "E1 ")
             Marca(f.LstTpPessEstag, "E2 ")
             f.txPercEfetivos.Text = "80,5"
             f.txPercTemp.Text = "10"
             f.txPercEstag.Text = "0"
-            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim s As String = Pagina()
             Assert.Contains("rcrcs", s)
             Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} = 'E01' AND  {PESSOA_PESS.pesTipoPessoa} in ['E1','E2','E1']", s)
             Assert.Contains("PercEfetivos= 80.5/100", s)
             Assert.Contains("QtdEstagiarios= IF {PESSOA_PESS.pesTipoPessoa} in ['E2'] then 1 else 0;", s)
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 
@@ -183,7 +120,7 @@ Public Class RelatoriosTests
     ' (payroll 0101).
     <Fact>
     Public Sub J37_ResumoSalarial_CalculaEImprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
             Executa("DELETE FROM TIPO_FOLHA WHERE tpfCodEmpresa = 'E01'")
             Executa("INSERT INTO TIPO_FOLHA (tpfCodEmpresa, tpfCodFolha, tpfDenominacao) VALUES ('E01', '0101', 'Mensal')")
@@ -200,14 +137,14 @@ Public Class RelatoriosTests
             Executa("INSERT INTO FICHAFINANC_HEADER (fihCodEmpresa, fihNroFilial, fihCodLotacao, fihCodPessoa, fihDataCompet, fihDataPagto, fihSalario, fihHorasFisicas, fihTipoSalario, fihTipoFolhaSecund) VALUES ('E01', 1, 'L1', 990371, 202612, '2026-12-05', 3300, 220, 2, 101)")
             Executa("DELETE FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990371")
             Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, DataAlteracao, CodMotivo) VALUES (990371, '2026-12-01', '02')")
-            Dim f As PelmeRa.f76ResumoSalarial = Abre(Of PelmeRa.f76ResumoSalarial)(mdi, 3)
+            Dim f As PelmeRa.f76ResumoSalarial = Menu(Of PelmeRa.f76ResumoSalarial)(mdi.mnuRelOpc(3))
             Competencia(f.mskCompet, "202612")
             Marca(f.LstFolhas, "01-01 ")
             Marca(f.lstPromocoes, "02 ")
             Marca(f.lstAltSalarial, "02 ")
             f.opEstrLot(1).Value = True
             f.opTpRel(0).Value = True
-            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim s As String = Pagina()
             Assert.Contains("rcrssa", s)
             Assert.Contains("{RESUMO_SALARIAL.crsCodEmpresa} = 'E01'", s)
@@ -220,7 +157,7 @@ Public Class RelatoriosTests
             Loop
             Assert.Equal({"990371 1 1 3000 0 0 1 300", "990372 1 0 0 1 1800 0 0"}, l.ToArray())
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 
@@ -242,14 +179,14 @@ Public Class RelatoriosTests
     ' J38: 990381 works since 2020, 990382 was admitted in December 2026, 990383 left in November.
     <Fact>
     Public Sub J38_HeadCount_CalculaEImprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
             Pessoas()
-            Dim f As PelmeRa.f77HeadcountNv = Abre(Of PelmeRa.f77HeadcountNv)(mdi, 4)
+            Dim f As PelmeRa.f77HeadcountNv = Menu(Of PelmeRa.f77HeadcountNv)(mdi.mnuRelOpc(4))
             f.opSelPeriodo(0).Value = True
             Competencia(f.mskCompet, "202612")
             Marca(f.LstTpPess, "E1")
-            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim s As String = Pagina()
             Assert.Contains("rchdct", s)
             Assert.Contains("NomEmpr= 'Empresa Rel'", s)
@@ -261,75 +198,74 @@ Public Class RelatoriosTests
             Loop
             Assert.Equal({"990381 1 0 0", "990382 1 1 0"}, l.ToArray())
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 
     ' J38: a monthly range stores each competence in HEADCOUNTCOMP; "Gráficos e Históricos" prints them.
     <Fact>
     Public Sub J38_HeadCountPeriodo_GraficoDoHistorico()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
             Pessoas()
-            Dim f As PelmeRa.f77HeadcountNv = Abre(Of PelmeRa.f77HeadcountNv)(mdi, 4)
+            Dim f As PelmeRa.f77HeadcountNv = Menu(Of PelmeRa.f77HeadcountNv)(mdi.mnuRelOpc(4))
             f.opSelPeriodo(0).Value = True
             Competencia(f.mskCompet, "202611")
             Competencia(f.mskCompetFinal, "202612")
             Marca(f.LstTpPess, "E1")
-            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim s As String = Pagina()
             Assert.Contains("rchdcy", s)
             Assert.Contains("{HEADCOUNTCOMP.Competencia} >= 202611 AND {HEADCOUNTCOMP.Competencia} <= 202612", s)
-            Assert.Equal(3, CInt(CR77LibLogin.fConsulta("SELECT SUM(QtdAtivos) FROM HEADCOUNTCOMP WHERE CodEmpresa = 'E01'").Fields(0).Value))
+            Assert.Equal(3, CInt(Valor("SELECT SUM(QtdAtivos) FROM HEADCOUNTCOMP WHERE CodEmpresa = 'E01'")))
 
-            f.cmdGrafico.PerformClick()
-            Application.DoEvents()
+            Clica(f.cmdGrafico)
             Dim h As PelmeRa.f77HeadCountNvHist = Application.OpenForms.OfType(Of PelmeRa.f77HeadCountNvHist)().Last()
             Competencia(h.txeCompet(0), "202611")
             Competencia(h.txeCompet(1), "202612")
-            h.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Botao(h.CRTBAR1, "IMPRIME")
             s = Pagina()
             Assert.Contains("rchdc", s)
             Assert.Contains("{HEADCOUNTCOMP.Competencia} >= 202611 AND {HEADCOUNTCOMP.Competencia} <= 202612 AND {HEADCOUNTCOMP.CodEmpresa} = 'E01'", s)
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 
     ' J41: the special report picked in the list is printed with the company's name.
     <Fact>
     Public Sub J41_RelatoriosEspeciais_Imprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
             Executa("REPLACE INTO RELATORIO_ESPECIAL (rlsNroModulo, rlsCodRelatorio, rlsTitulo, rlsArquivo) VALUES (3, 'E01', 'Especial E01', 'rcesp1')")
-            Dim f As PelmeRa.f77DlgRelatEspecial = Abre(Of PelmeRa.f77DlgRelatEspecial)(mdi, 8)
+            Dim f As PelmeRa.f77DlgRelatEspecial = Menu(Of PelmeRa.f77DlgRelatEspecial)(mdi.mnuRelOpc(8))
             For i As Integer = 0 To f.lstRelat.ListCount - 1
                 If f.lstRelat.List(i) = "Especial E01" Then f.lstRelat.ListIndex = i
             Next
-            f.cmdImprime.PerformClick()
+            Clica(f.cmdImprime)
             Dim s As String = Pagina()
             Assert.StartsWith("Especial E01", s)
             Assert.Contains("rcesp1.rpt", s)
             Assert.Contains("Fonte de dados: pelmera", s)
             Assert.Contains("NomEmpr= 'Empresa Rel'", s)
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 
     ' J35: from the menu, the print builds the salary-range table and its report.
     <Fact>
     Public Sub J35_ColabFaixaReferencia_AbrePeloMenuEImprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
-            Dim f As PelmeRa.f76ColabFaxSalImpNv = Abre(Of PelmeRa.f76ColabFaxSalImpNv)(mdi, 1)
+            Dim f As PelmeRa.f76ColabFaxSalImpNv = Menu(Of PelmeRa.f76ColabFaxSalImpNv)(mdi.mnuRelOpc(1))
             Competencia(f.mskCompet, "202612")
             f.opTpRel(0).Value = True
-            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim s As String = Pagina()
             Assert.Contains("rcfxrf", s)
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 
@@ -337,47 +273,43 @@ Public Class RelatoriosTests
     ' in the save dialog (default <company>_TurnOver.csv).
     <Fact>
     Public Sub J38_HeadCountPeriodo_ExportaArquivo()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
-        Dim t As New Timer With {.Interval = 300}
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
             Pessoas()
             Dim sArq As String = IO.Path.Combine(HSIS.DiretorioTemp, "E01_TurnOver.csv")
             If IO.File.Exists(sArq) Then IO.File.Delete(sArq)
-            Dim f As PelmeRa.f77HeadcountNv = Abre(Of PelmeRa.f77HeadcountNv)(mdi, 4)
+            Dim f As PelmeRa.f77HeadcountNv = Menu(Of PelmeRa.f77HeadcountNv)(mdi.mnuRelOpc(4))
             f.opSelPeriodo(0).Value = True
             Competencia(f.mskCompet, "202611")
             Competencia(f.mskCompetFinal, "202612")
             Marca(f.LstTpPess, "E1")
             f.chkGerArquivo.Value = 1
-            AddHandler t.Tick, Sub()
-                                   For Each d As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If d.Modal AndAlso d.AcceptButton IsNot Nothing Then t.Stop() : CType(d.AcceptButton, Button).PerformClick()
-                                   Next
-                               End Sub
-            t.Start()
-            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            ' the save dialog: its default file name accepted, the dialog hidden so that ComModal keeps the OK
+            ComModal(Of Form)(Sub(d)
+                                  CType(d.AcceptButton, Button).PerformClick()
+                                  d.Hide()
+                              End Sub, Sub() Botao(f.CRTBAR1, "IMPRIME"))
             Assert.True(IO.File.Exists(sArq), String.Join("|", Avisos) & " " & sArq)
             Dim s As String = IO.File.ReadAllText(sArq)
             Assert.Contains("rchdcz", s)
             Assert.Contains("""Fórmula de seleção"";""{HEADCOUNT.cghCodEmpresa} = 'E01' AND {HEADCOUNTCOMP.Competencia} >= 202611", s)
         Finally
-            t.Dispose()
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 
     ' J38 "Posição Acumulada": the people of the whole range, with the number of competences.
     <Fact>
     Public Sub J38_HeadCountAcumulado_Imprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
             Pessoas()
-            Dim f As PelmeRa.f77HeadcountNv = Abre(Of PelmeRa.f77HeadcountNv)(mdi, 4)
+            Dim f As PelmeRa.f77HeadcountNv = Menu(Of PelmeRa.f77HeadcountNv)(mdi.mnuRelOpc(4))
             f.opSelPeriodo(1).Value = True
             Competencia(f.txeCompet(0), "202611")
             Competencia(f.txeCompet(1), "202612")
             Marca(f.LstTpPess, "E1")
-            f.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim s As String = Pagina()
             Assert.Contains("rchdca", s)
             Assert.Contains("NrComp=2", s)
@@ -391,34 +323,34 @@ Public Class RelatoriosTests
             ' ativos count the months each person worked in the range
             Assert.Equal("990381 2 0 0", l(0))
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 
     ' The screens' checks: each refusal shows its message and prints nothing.
     <Fact>
     Public Sub Criticas_RecusamSemImprimir()
-        Dim mdi As PelmeRa.MDICSB = Inicia()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
         Try
             Cadastros()
             Dim Recusa = Sub(tb As CRToolBar80.CRTBAR, sAviso As String)
                              Avisos.Clear()
-                             tb.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.IMPRIME)
+                             Botao(tb, "IMPRIME")
                              Assert.Equal("", Pagina())
                              Assert.Equal({sAviso}, Avisos.ToArray())
                          End Sub
 
-            Dim c As PelmeRa.f76CtrlSalarial = Abre(Of PelmeRa.f76CtrlSalarial)(mdi, 5)
+            Dim c As PelmeRa.f76CtrlSalarial = Menu(Of PelmeRa.f76CtrlSalarial)(mdi.mnuRelOpc(5))
             Competencia(c.mskCompet, "202613")
             Recusa(c.CRTBAR1, CR77Lib.oErr.CRL_TextoMensagem(21))
             c.Close()
 
-            Dim ev As PelmeRa.f76EvolucaoSalarial = Abre(Of PelmeRa.f76EvolucaoSalarial)(mdi, 2)
+            Dim ev As PelmeRa.f76EvolucaoSalarial = Menu(Of PelmeRa.f76EvolucaoSalarial)(mdi.mnuRelOpc(2))
             Competencia(ev.txeCompet, "202603")
             Recusa(ev.CRTBAR1, CR77Lib.oErr.CRL_TextoMensagem(264))
             ev.Close()
 
-            Dim h As PelmeRa.f77HeadcountNv = Abre(Of PelmeRa.f77HeadcountNv)(mdi, 4)
+            Dim h As PelmeRa.f77HeadcountNv = Menu(Of PelmeRa.f77HeadcountNv)(mdi.mnuRelOpc(4))
             h.opSelPeriodo(0).Value = True
             Competencia(h.mskCompet, "202612")
             Competencia(h.mskCompetFinal, "202611")
@@ -432,14 +364,14 @@ Public Class RelatoriosTests
 
             Executa("DELETE FROM RESUMO_SALARIAL WHERE crsCodEmpresa = 'E01'")
             Executa("INSERT INTO RESUMO_SALARIAL (crsCodEmpresa, crsNroFilial, crsCodLotacao, crsCodPessoa) VALUES ('E01', 1, 'L1', 990379)")
-            Dim r As PelmeRa.f76ResumoSalarial = Abre(Of PelmeRa.f76ResumoSalarial)(mdi, 3)
+            Dim r As PelmeRa.f76ResumoSalarial = Menu(Of PelmeRa.f76ResumoSalarial)(mdi.mnuRelOpc(3))
             Competencia(r.mskCompet, "202612")
             Recusa(r.CRTBAR1, "Selecione uma Folha de Pagamento!")
             ' the last summary is kept
-            Assert.Equal(1, CInt(CR77LibLogin.fConsulta("SELECT COUNT(*) FROM RESUMO_SALARIAL WHERE crsCodEmpresa = 'E01'").Fields(0).Value))
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM RESUMO_SALARIAL WHERE crsCodEmpresa = 'E01'")))
             r.Close()
 
-            Dim rc As PelmeRa.f76ResumoCargoSalario = Abre(Of PelmeRa.f76ResumoCargoSalario)(mdi, 6)
+            Dim rc As PelmeRa.f76ResumoCargoSalario = Menu(Of PelmeRa.f76ResumoCargoSalario)(mdi.mnuRelOpc(6))
             Marca(rc.LstTpPessEfet, "E1 ")
             Marca(rc.LstTpPessTemp, "E1 ")
             Marca(rc.LstTpPessEstag, "E2 ")
@@ -447,7 +379,7 @@ Public Class RelatoriosTests
             Recusa(rc.CRTBAR1, CR77Lib.oErr.CRL_TextoMensagem(24))
             rc.Close()
         Finally
-            Fecha(mdi)
+            Fecha()
         End Try
     End Sub
 

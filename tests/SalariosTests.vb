@@ -497,7 +497,7 @@ Public Class SalariosTests
             Invoca(f, "grCot_DblClick")
             Clica(f.CRTBAR1, "CANCELA")
             Clica(f.CRTBAR1, "EXCLUI")
-            Assert.Equal({"Confirma a exclusão do registro?"}, Avisos)
+            Assert.Equal({"Confirma a operação?"}, Avisos)
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181")))
             Assert.Equal(0.0, CDbl(Valor("SELECT ValorGratificacao FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181 AND CodGratificacao = 'GR1'")))
             Assert.Equal("", f.grCot.TextMatrix(1, 0))
