@@ -195,9 +195,10 @@ Namespace Global.CR77Lib
             mCodErro = pCod : mMsgErro = pMsg : mOndeOcorreu = pOnde : mTipoErro = pTipo
         End Sub
 
-        ' Reads system option pOpcao of group pGrupo into pValor. False (pValor untouched) when it is not set.
+        ' Reads system option pOpcao of group pGrupo into pValor. False (pValor "") when it is not set.
         Public Function CR_fGetOpcaoModulo(ByVal pGrupo As Integer, ByVal pOpcao As Integer, ByRef pValor As Object) As Boolean
             Dim v As Object = CRL_Valor("SELECT valor FROM CR_OPCAO_SISTEMA WHERE grupo = ? AND opcao = ?", pGrupo, pOpcao)
+            pValor = ""
             If v Is Nothing Then Return False
             pValor = If(IsDBNull(v), "", CStr(v))
             Return True

@@ -145,6 +145,11 @@ Namespace Global.CRPLst80
                 RaiseEvent Change(Indice, True)
             Catch ex As Exception
                 RaiseEvent TrapError(1, If(Err.Number <> 0, Err.Number, 5), ex.Message, "PL.Ativa")
+            Finally
+                ' The next search runs with only what its caller sets for it.
+                Titulo = "" : Sql = "" : SqlOrdCod = "" : SqlOrdAlfa = "" : Parametros = {}
+                Campo1 = "" : Campo2 = "" : Campo3 = "" : Campo4 = ""
+                TituloCol1 = "" : TituloCol2 = "" : TituloCol3 = "" : TituloCol4 = ""
             End Try
         End Sub
 

@@ -336,8 +336,6 @@ L1:
         '**Nova opcao de sistema FAD que define como calcula os decimais do reajuste de salario
         '
         iRetorno = oFAD.CR_fGetOpcaoModulo(3, 6, vValor)
-        ' vValor is not cleared before each module option read. If the call fails or leaves it
-        ' unset, the previous option's value decides this flag.
         If vValor = "" Or vValor = "0" Then
             C_Opcoes.RtgDecimal = False
         Else

@@ -395,9 +395,9 @@ Partial Friend Class f76ManutSalarialIndiv
                             .CR_aHSNroNivel = CShort(Val(lblNivel.Caption))
                             .CR_aHSValorSalario = txValor.Text
                             If oSalPes.ValorSalario = 0 Then
-                                .CR_aHGVariacaoPercentual = 0
+                                .CR_aVariacaoPercentual = 0
                             Else
-                                .CR_aHGVariacaoPercentual = Format6(txValor.Text * 100 / oSalPes.ValorSalario - 100, "#,##0.00")
+                                .CR_aVariacaoPercentual = Format6(txValor.Text * 100 / oSalPes.ValorSalario - 100, "#,##0.00")
                             End If
                             .CR_aCodEmpresa = HSIS.CodEmpresa
                             .CR_aNroFilial = iNroFilial

@@ -105,8 +105,7 @@ Partial Friend Class f76ManutSalarialIndiv
                     .SqlOrdCod = "ORDER BY  sinCodSindicato ASC"
                     .SqlOrdAlfa = "ORDER BY sinNomeSindicato ASC"
 
-                ' Index 4 sets no query. The picklist is still activated with PL1's current
-                ' settings.
+                ' Index 4 sets no query.
                 Case 4  'Tabela Salarial
 			End Select
 			.Ativa()

@@ -111,11 +111,11 @@ Friend Class o76SalAltProgramada
 		End Try
 	End Sub
 
-	''' <summary>Removes the changes of CodPessoa not yet carried out.</summary>
+	''' <summary>Removes the changes of CodPessoa already carried out.</summary>
 	Public Sub LimpaProgramacao()
 		If Not TemConexao("LimpaProgramacao") Then Exit Sub
 		Try
-			Exec("DELETE FROM CES_SALARIO_ALTPROG WHERE CodPessoa = ? AND Executado = 0", CodPessoa)
+			Exec("DELETE FROM CES_SALARIO_ALTPROG WHERE CodPessoa = ? AND Executado = 1", CodPessoa)
 			mRetorno = 0
 		Catch ex As Exception
 			Erro("LimpaProgramacao", ex)

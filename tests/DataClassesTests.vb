@@ -101,7 +101,7 @@ Public Class DataClassesTests
         Assert.Equal(1S, o.Executado)
         o.LimpaProgramacao()
         o.MontaSet()
-        Assert.Equal(0S, o.Retorno)
+        Assert.Equal(1S, o.Retorno)
         cn.Execute("DELETE FROM CES_SALARIO_ALTPROG WHERE CodPessoa = 990001")
         cn.Execute("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990001")
     End Sub

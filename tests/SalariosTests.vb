@@ -1,77 +1,6 @@
 ' Salários menu (J18–J23): each screen opened from the main window's menu, behind the licence check.
 Public Class SalariosTests
 
-    Private Shared Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
-        CR77LibLogin.fConsulta(sSql, v)
-    End Sub
-
-    Private Shared Function Valor(ByVal sSql As String, ByVal ParamArray v() As Object) As Object
-        Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta(sSql, v)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
-    Private Shared ReadOnly Avisos As New List(Of String)
-    Private Shared mdiAtual As PelmeRa.MDICSB
-
-    Private Shared Sub Fecha()
-        For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            fm.Dispose()
-        Next
-    End Sub
-
-    ' Company B01 and user ADMSAL in the main window; message boxes are noted and answered pResposta.
-    Private Shared Function Inicia(ByVal pResposta As MsgBoxResult) As PelmeRa.MDICSB
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
-        Executa("REPLACE INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES (?, ?)", "B01", "Empresa Salarios")
-        Executa("REPLACE INTO CR_USUARIO (usrCodigo, usrNome, usrNivel, usrNomeNivel, usrPrivilegioNivel) VALUES (?, ?, ?, ?, ?)",
-                "ADMSAL", "ADMSAL", 0, "Nivel 0", "")
-        Executa("REPLACE INTO CR_USUARIO_EMPRESA (usrCodigo, empCodigo) VALUES (?, ?)", "ADMSAL", "B01")
-        HConexLoginAtivo.UserID = "ADMSAL"
-        HConexLoginAtivo.UsrNivel = 0
-        HSIS.NroModulo = 3
-        Assert.True(CR_f77Login(False, False, ""))
-        Assert.True(CR_f77BootUp())
-        Avisos.Clear()
-        CR77Lib.oErr.CRL_Caixa = Function(t As String, e As MsgBoxStyle, c As String)
-                                     Avisos.Add(t)
-                                     Return pResposta
-                                 End Function
-        Dim f As New PelmeRa.MDICSB
-        VBLibrary.VB6Methods.Load6(f)
-        For i As Integer = 0 To f.cbEmpresa.Items.Count - 1
-            If CStr(f.cbEmpresa.Items(i)) = "B01 - Empresa Salarios" Then f.cbEmpresa.SelectedIndex = i
-        Next
-        If HSIS.CodEmpresa <> "B01" Then
-            GetType(PelmeRa.MDICSB).GetMethod("cbEmpresa_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
-        End If
-        Assert.Equal("B01", CR77Lib.P_EmpCargo)
-        ' The session stays; the screens open as plain windows (MDI children hang under Mono here).
-        f.Dispose()
-        mdiAtual = f
-        Return f
-    End Function
-
-    ' Clicks Salários > item iIndex, as the menu does, and returns the screen it opened.
-    Private Shared Function AbreMenu(Of T As Form)(ByVal mdi As PelmeRa.MDICSB, ByVal iIndex As Short) As T
-        GetType(PelmeRa.MDICSB).GetMethod("mnuSalOpc_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mdi, New Object() {iIndex})
-        Return Application.OpenForms.OfType(Of T)().Single()
-    End Function
-
-    Private Shared Function Pagina() As String
-        Application.DoEvents()
-        Dim p As RelatoriosStandIn.FPreviaRelatorio = Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)().LastOrDefault()
-        If p Is Nothing Then Return ""
-        Pagina = p.Text & vbLf & p.txPagina.Text
-        p.Close()
-    End Function
-
-    Private Shared Sub Clica(ByVal tb As CRToolBar80.CRTBAR, ByVal sBotao As String)
-        CType(tb.Controls(0), ToolStrip).Items(sBotao).PerformClick()
-        Application.DoEvents()
-    End Sub
-
     ' Group G1 of B01 with table TB1 active since 2026-01-01: class CL1 (cargos CG1 and CG2) at
     ' 1000/1100/1200, class CL2 (cargo CG3) at 2000/2200.
     Private Shared Sub Tabela()
@@ -93,11 +22,23 @@ Public Class SalariosTests
     ' J18: the bands of each class and cargo of the group's active table; print.
     <Fact>
     Public Sub J18_FaixasSalariais_MostraFaixasEImprime()
-        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Ok)
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Ok)
         Try
             Tabela()
-            Dim f As PelmeRa.f76FaixasSalariais = AbreMenu(Of PelmeRa.f76FaixasSalariais)(mdi, 0)
+            ' A screen that grows by itself never lets the click return: a watch closes it when its size changes.
+            Dim tam As Drawing.Size
+            Dim vigia As New Timer With {.Interval = 200}
+            AddHandler vigia.Tick, Sub()
+                                       For Each x As Form In Application.OpenForms.OfType(Of PelmeRa.f76FaixasSalariais)().ToList()
+                                           If Not tam.IsEmpty AndAlso x.Size <> tam Then x.Dispose()
+                                           tam = x.Size
+                                       Next
+                                   End Sub
+            vigia.Start()
+            Dim f As PelmeRa.f76FaixasSalariais = Menu(Of PelmeRa.f76FaixasSalariais)(mdi.mnuSalOpc(0))
             f.cbGrupos.ListIndex = 1
+            vigia.Dispose()
+            Assert.False(f.IsDisposed)
             Dim g = f.grGrade
             Dim linhas As New List(Of String)
             For r As Integer = 1 To g.Rows - 1
@@ -110,15 +51,13 @@ Public Class SalariosTests
             ' The class row carries the bands; the class's other cargos follow it by name.
             Assert.Equal({"CL1|Assistente|1.000,00|1.100,00|1.200,00|", "|Auxiliar||||", "CL2|Analista|2.000,00|2.200,00||"}, linhas)
             Assert.Empty(Avisos)
-            Clica(f.CRTBAR1, "IMPRIME")
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim s2 As String = Pagina()
             Assert.Contains("rcfscc", s2)
             Assert.Contains("{CES_TABSAL_NIVEL.CodEmpresa} = 'B01' AND {CES_TABSAL_NIVEL.CodGrupo} = 'G1'", s2)
             f.Close()
         Finally
-            For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                fm.Dispose()
-            Next
+            Fecha()
         End Try
     End Sub
 
@@ -144,29 +83,29 @@ Public Class SalariosTests
     ' J21: a month's scheduled changes are carried out; other months stay pending; print.
     <Fact>
     Public Sub J21_ProgramadasProcessaMesEImprime()
-        Inicia(MsgBoxResult.Ok)
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Ok)
         Try
             Pessoas()
             Executa("INSERT INTO CES_SALARIO_ALTPROG (CodEmpresa, CodPessoa, Competencia, CodServico, FormaDoReajuste, PercOuValorReajuste, Executado) VALUES ('B01', 990181, 202612, 3, 0, 10, 0)")
             Executa("INSERT INTO CES_SALARIO_ALTPROG (CodEmpresa, CodPessoa, Competencia, CodServico, SalarioProposto, Executado) VALUES ('B01', 990182, 202612, 2, 3500, 0)")
             Executa("INSERT INTO CES_SALARIO_ALTPROG (CodEmpresa, CodPessoa, Competencia, CodServico, SalarioProposto, Executado) VALUES ('B01', 990182, 202701, 2, 9999, 0)")
-            Dim f As PelmeRa.f76SalarioProgProcessa = AbreMenu(Of PelmeRa.f76SalarioProgProcessa)(mdiAtual, 5)
+            Dim f As PelmeRa.f76SalarioProgProcessa = Menu(Of PelmeRa.f76SalarioProgProcessa)(mdi.mnuSalOpc(5))
             f.txeCompet.Text = "2026/12"
             Assert.True(f.cmdProcessa.Enabled)
-            f.cmdProcessa.PerformClick()
+            Clica(f.cmdProcessa)
             Assert.Empty(Avisos)
             Assert.Equal(2200.0, Salario(990181))
             Assert.Equal(3500.0, Salario(990182))
             Assert.Equal(0, CInt(Valor("SELECT Executado FROM CES_SALARIO_ALTPROG WHERE CodPessoa = 990182 AND Competencia = 202701")))
             Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM CES_SALARIO_ALTPROG WHERE CodEmpresa = 'B01' AND Executado = 1")))
 
-            Clica(f.CRTBAR1, "IMPRIME")
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim r As PelmeRa.f76RelSalProgramado = Application.OpenForms.OfType(Of PelmeRa.f76RelSalProgramado)().Single()
             r.optOpc(1).Value = True
             r.txeCompet(0).Text = "2026/12"
             r.txeCompet(1).Text = "2026/12"
             r.opAltProc(1).Value = True
-            Clica(r.CRTBAR1, "IMPRIME")
+            Botao(r.CRTBAR1, "IMPRIME")
             Dim s As String = Pagina()
             Assert.Contains("rcprsl", s)
             Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} = 'B01'", s)
@@ -174,21 +113,17 @@ Public Class SalariosTests
             Assert.Contains("{CES_SALARIO_ALTPROG.Executado} = 1", s)
             ' a month that does not exist is refused
             f.txeCompet.Text = "2026/13"
-            f.cmdProcessa.PerformClick()
+            Clica(f.cmdProcessa)
             Assert.Single(Avisos)
         Finally
             Fecha()
         End Try
     End Sub
 
-    Private Shared Sub Invoca(ByVal o As Object, ByVal sMetodo As String)
-        o.GetType().GetMethod(sMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o, Nothing)
-    End Sub
-
     ' J20: pending changes listed; the marked one applied (salary and history), the other rejected.
     <Fact>
     Public Sub J20_Aprovacoes_EfetivaERejeita()
-        Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
         Try
             Tabela()
             Pessoas()
@@ -197,7 +132,7 @@ Public Class SalariosTests
                 Executa("INSERT INTO RGL_LOG_APROVACAO (CodPessoa, CodEmpresa, CodEmpresaCargo, NroFilial, NroMatricula, NroRegistro, DATAALTERACAO, CodMotivo, CodCargo, Denominacao, ValorSalario, VariacaoPercentual, CodGrupo, CodClasse, NroNivel) " &
                         "VALUES (?, 'B01', 'B01', 1, ?, 1, '2026-12-01', '02', 'CG2', 'Assistente', ?, 10, 'G1', 'CL1', 2)", p(0), p(0), p(1))
             Next
-            Dim f As PelmeRa.f76AprovSalarialIndiv = AbreMenu(Of PelmeRa.f76AprovSalarialIndiv)(mdiAtual, 2)
+            Dim f As PelmeRa.f76AprovSalarialIndiv = Menu(Of PelmeRa.f76AprovSalarialIndiv)(mdi.mnuSalOpc(2))
             Dim g = f.grCot
             Dim l As Integer = If(g.TextMatrix(1, 11) = "990181", 1, 2)
             Assert.Equal("990181", g.TextMatrix(l, 2))
@@ -205,9 +140,9 @@ Public Class SalariosTests
             Assert.Equal("02-Promoção", g.TextMatrix(l, 6))
             Assert.Equal("990182", g.TextMatrix(3 - l, 11))
             g.Row = l : g.Col = 0
-            Invoca(f, "grCot_Click")
+            Chama(f, "grCot_Click")
             Assert.True(f.cmdEfetiva.Enabled)
-            f.cmdEfetiva.PerformClick()
+            Clica(f.cmdEfetiva)
             Assert.Empty(Avisos)
             Assert.Equal(2500.0, Salario(990181))
             Assert.Equal("CG2", CStr(Valor("SELECT pffCodCargo FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990181")))
@@ -217,8 +152,8 @@ Public Class SalariosTests
             Assert.Equal("990182", g.TextMatrix(1, 11))
             Assert.Equal("", g.TextMatrix(2, 11))
             g.Row = 1 : g.Col = 0
-            Invoca(f, "grCot_Click")
-            Clica(f.CRTBAR1, "EXCLUI")
+            Chama(f, "grCot_Click")
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_LOG_APROVACAO WHERE CodPessoa = 990182")))
             Assert.Equal(3000.0, Salario(990182))
             Assert.Equal("", g.TextMatrix(1, 11))
@@ -231,23 +166,14 @@ Public Class SalariosTests
     ' gets level and class, the other goes to the summary.
     <Fact>
     Public Sub J23_Enquadramento_EnquadraEResumeNaoEnquadrados()
-        Inicia(MsgBoxResult.Ok)
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Ok)
         Dim sResumo As String = Nothing
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If fm.Modal AndAlso fm.Text.StartsWith("Relação de colaboradores") Then
-                                       sResumo = fm.Controls.OfType(Of TextBox)().Single().Text
-                                       fm.Close()
-                                   End If
-                               Next
-                           End Sub
         Try
             Tabela()
             Pessoas()
             Executa("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = 0, pffCodClasse = NULL, pffValorSalario = 1100 WHERE pffCodPessoa = 990181")
             Executa("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = 0, pffCodClasse = NULL WHERE pffCodPessoa = 990182")
-            Dim f As PelmeRa.f77EnquadramentoSalarial = AbreMenu(Of PelmeRa.f77EnquadramentoSalarial)(mdiAtual, 8)
+            Dim f As PelmeRa.f77EnquadramentoSalarial = Menu(Of PelmeRa.f77EnquadramentoSalarial)(mdi.mnuSalOpc(8))
             f.cbGrupos.ListIndex = 1
             Dim g = f.grGrade
             Dim lista As New List(Of String)
@@ -255,13 +181,12 @@ Public Class SalariosTests
                 If g.TextMatrix(r, 1).Trim() = "" Then Exit For
                 lista.Add(g.TextMatrix(r, 5))
                 g.Row = r : g.Col = 0
-                Invoca(f, "grGrade_Click")
+                Chama(f, "grGrade_Click")
             Next
             Assert.Equal({"990181", "990182"}, lista.OrderBy(Function(x) x))
             f.SSTab1.Tab = 6
-            t.Start()
-            f.cmdEnquadrarTabela.PerformClick()
-            t.Stop()
+            ComModal(Of Form)(Sub(fm) sResumo = fm.Text & fm.Controls.OfType(Of TextBox)().Single().Text, Sub() Clica(f.cmdEnquadrarTabela))
+            Assert.StartsWith("Relação de colaboradores", sResumo)
             Assert.Equal(2, CInt(Valor("SELECT pffNivelSalarial FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990181")))
             Assert.Equal("CL1", CStr(Valor("SELECT pffCodClasse FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990181")))
             Assert.Equal(0, CInt(Valor("SELECT pffNivelSalarial FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990182")))
@@ -271,7 +196,6 @@ Public Class SalariosTests
             Assert.Equal("990182", g.TextMatrix(1, 5))
             Assert.Equal("", g.TextMatrix(2, 1).Trim())
         Finally
-            t.Dispose()
             Fecha()
         End Try
     End Sub
@@ -279,14 +203,14 @@ Public Class SalariosTests
     ' J22: a salary history entry added through the screen is written, printed and deleted.
     <Fact>
     Public Sub J22_Historico_IncluiImprimeExclui()
-        Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
         Try
             Pessoas()
             Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
-            Dim f As PelmeRa.f77HistoricoSalarial = AbreMenu(Of PelmeRa.f77HistoricoSalarial)(mdiAtual, 7)
+            Dim f As PelmeRa.f77HistoricoSalarial = Menu(Of PelmeRa.f77HistoricoSalarial)(mdi.mnuSalOpc(7))
             f.CRMATR1.CR_SetPessoa(990181)
             Assert.True(f.SSTab1.Enabled)
-            Clica(f.CRTBAR1, "INCLUI")
+            Botao(f.CRTBAR1, "INCLUI")
             f.txeData.Text = "01122026"
             f.txMotivoAlter.Text = "02"
             f.txCodCargo.Text = "CG2"
@@ -297,17 +221,17 @@ Public Class SalariosTests
             f.txNroFilial.Text = "1"
             f.txNroMatric.Text = "990181"
             f.txNroRegistro.Text = "1"
-            Clica(f.CRTBAR1, "SALVA")
+            Botao(f.CRTBAR1, "SALVA")
             ' saved once; the edit frame closes ("edição concluída")
             Assert.Empty(Avisos)
             Assert.False(f.frEdicaoHS.Visible)
             Assert.Equal(2500.0, CDbl(Valor("SELECT ValorSalario FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181 AND CodMotivo = '02'")))
             Assert.Equal("CG2", CStr(Valor("SELECT CodCargo FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181")))
             ' print: the salary history report of this employee
-            Clica(f.CRTBAR1, "IMPRIME")
+            Botao(f.CRTBAR1, "IMPRIME")
             Dim imp As PelmeRa.f77HistoricoSalImprime = Application.OpenForms.OfType(Of PelmeRa.f77HistoricoSalImprime)().Single()
             imp.opRel(0).Value = True
-            Clica(imp.CRTBAR1, "IMPRIME")
+            Botao(imp.CRTBAR1, "IMPRIME")
             Dim sPagina As String = Pagina()
             Assert.Contains("rahssl", sPagina)
             Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} = 'B01'", sPagina)
@@ -316,8 +240,8 @@ Public Class SalariosTests
             ' the entry, picked in the grid, is deleted
             Assert.Equal("01/12/2026", f.grCot.TextMatrix(1, 0))
             f.grCot.Row = 1 : f.grCot.Col = 0
-            Invoca(f, "grCot_Click")
-            Clica(f.CRTBAR1, "EXCLUI")
+            Chama(f, "grCot_Click")
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181")))
             Assert.Equal("", f.grCot.TextMatrix(1, 0).Trim())
         Finally
@@ -329,180 +253,175 @@ Public Class SalariosTests
     ' and the person's salary.
     <Fact>
     Public Sub J19_ManutencaoIndividual_AlteraSalario()
-        AlteraSalario(0)
-        Assert.Equal(1200.0, Salario(990181))
-        Assert.Equal(3, CInt(Valor("SELECT pffNivelSalarial FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990181")))
-        Assert.Equal(1200.0, CDbl(Valor("SELECT ValorSalario FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181 AND CodMotivo = '02'")))
-    End Sub
-
-    ' With approval required the change waits in the approval log (picked up by J20); the salary stays.
-    <Fact>
-    Public Sub J19_ComAprovacao_VaiParaOLog()
-        AlteraSalario(1)
-        Assert.Equal(1000.0, Salario(990181))
-        Assert.Equal(1200.0, CDbl(Valor("SELECT ValorSalario FROM RGL_LOG_APROVACAO WHERE CodPessoa = 990181 AND CodMotivo = '02'")))
-        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181")))
-    End Sub
-
-    Private Sub AlteraSalario(ByVal iAprov As Short)
-        Inicia(MsgBoxResult.Yes)
-        PelmeRa.C_CES.C_Opcoes.AprovReajuste = iAprov
-        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
-        Dim f As PelmeRa.f76ManutSalarialIndiv = Nothing
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim aFormas As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
-                               If Form.ActiveForm IsNot Nothing Then aFormas.Insert(0, Form.ActiveForm)
-                               For Each fm As Form In aFormas
-                                   If TypeOf fm Is CRHstSal80.fDadosHistorico Then
-                                       Dim tx As List(Of TextBox) = fm.Controls.OfType(Of TextBox)().ToList()
-                                       tx(0).Text = "01/12/2026"
-                                       tx(1).Text = "02"
-                                       CType(fm.AcceptButton, Button).PerformClick()
-                                       If fm.Visible Then fm.Close()
-                                   ElseIf fm.Modal Then
-                                       Avisos.Add("janela: " & fm.Text)
-                                       fm.Close()
-                                   End If
-                               Next
-                           End Sub
         Try
-            Tabela()
-            Pessoas()
-            Executa("UPDATE PESSOA_FIS_FUNC SET pffValorSalario = 1000 WHERE pffCodPessoa = 990181")
-            f = AbreMenu(Of PelmeRa.f76ManutSalarialIndiv)(mdiAtual, 1)
-            f.CRMATR1.CR_SetPessoa(990181)
-            Assert.Equal("CG1", f.txCargo.Text)
-            Assert.Equal("1.000,00", f.txValor.Text)
-            Assert.Equal(1, f.cbNiveis.ListIndex)
-            ' level 3 of class CL1
-            f.cbNiveis.ListIndex = 3
-            Assert.Equal("1200,00", f.txValor.Text)
-            t.Start()
-            Clica(f.CRTBAR1, "SALVA")
-            t.Stop()
-            Assert.Empty(Avisos)
+            AlteraSalario(False)
+            Assert.Equal(1200.0, Salario(990181))
+            Assert.Equal(3, CInt(Valor("SELECT pffNivelSalarial FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990181")))
+            Assert.Equal(1200.0, CDbl(Valor("SELECT ValorSalario FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181 AND CodMotivo = '02'")))
+            ' 1000 to 1200: the history row carries the salary's change
+            Assert.Equal(20.0, CDbl(Valor("SELECT VariacaoPercentual FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181 AND CodMotivo = '02'")))
         Finally
-            PelmeRa.C_CES.C_Opcoes.AprovReajuste = 0
-            t.Dispose()
             Fecha()
         End Try
+    End Sub
+
+    ' With approval switched on in Opções the change waits in the approval log (picked up by J20); the salary stays.
+    <Fact>
+    Public Sub J19_ComAprovacao_VaiParaOLog()
+        Try
+            AlteraSalario(True)
+            Assert.Equal(1000.0, Salario(990181))
+            Assert.Equal(1200.0, CDbl(Valor("SELECT ValorSalario FROM RGL_LOG_APROVACAO WHERE CodPessoa = 990181 AND CodMotivo = '02'")))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990181")))
+        Finally
+            Executa("UPDATE CR_OPCAO_MODULO SET valor = '' WHERE modulo = 3 AND opcao = 5")
+            Fecha()
+        End Try
+    End Sub
+
+    ' Opened from the menu (inside the caller's Try): employee 990181 at 1000 moved to level 3 and saved.
+    Private Sub AlteraSalario(ByVal bAprov As Boolean)
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
+        If bAprov Then ComModal(Of Form)(AddressOf Aprovacao, Sub() Clica(mdi.mnuOpcoes))
+        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
+        Tabela()
+        Pessoas()
+        Executa("UPDATE PESSOA_FIS_FUNC SET pffValorSalario = 1000 WHERE pffCodPessoa = 990181")
+        Dim f As PelmeRa.f76ManutSalarialIndiv = Menu(Of PelmeRa.f76ManutSalarialIndiv)(mdi.mnuSalOpc(1))
+        f.CRMATR1.CR_SetPessoa(990181)
+        Assert.Equal("CG1", f.txCargo.Text)
+        Assert.Equal("1.000,00", f.txValor.Text)
+        Assert.Equal(1, f.cbNiveis.ListIndex)
+        ' level 3 of class CL1
+        f.cbNiveis.ListIndex = 3
+        Assert.Equal("1200,00", f.txValor.Text)
+        ComModal(Of CRHstSal80.fDadosHistorico)(AddressOf Historico, Sub() Botao(f.CRTBAR1, "SALVA"))
+        Assert.Empty(Avisos)
+    End Sub
+
+    ' Opções: option 5 (approval of salary changes) set to 1 and saved.
+    Private Shared Sub Aprovacao(ByVal d As Form)
+        Dim g As DataGridView = d.Controls.OfType(Of DataGridView)().Single()
+        g.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = 5).Cells(2).Value = "1"
+        Confirma(d, CType(d.Controls.Find("cmdOK", True)(0), Button))
     End Sub
 
     ' J19 scheduled change: INCLUI on the Programação tab opens f76SalarioProgramacao; a direct
     ' change (service 2) for 2027/01 is written to CES_SALARIO_ALTPROG for J21 to carry out.
     <Fact>
     Public Sub J19_Programacao_IncluiAlteracaoDireta()
-        Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
         Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
-        Dim sErro As String = ""
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If TypeOf fm Is PelmeRa.f76SalarioProgramacao Then
-                                       t.Stop()
-                                       Try
-                                           Dim p As PelmeRa.f76SalarioProgramacao = CType(fm, PelmeRa.f76SalarioProgramacao)
-                                           p.SSTab1.Tab = 2
-                                           p.txeCompet.Text = "2027/01"
-                                           p.txCodMotivo.Text = "02"
-                                           p.txASSalarioProp.Text = "1500"
-                                           Clica(p.CRTBAR1, "SALVA")
-                                       Catch ex As Exception
-                                           sErro = ex.ToString()
-                                       End Try
-                                       If fm.Visible Then fm.Close()
-                                   End If
-                               Next
-                           End Sub
         Try
             Tabela()
             Pessoas()
-            Dim f As PelmeRa.f76ManutSalarialIndiv = AbreMenu(Of PelmeRa.f76ManutSalarialIndiv)(mdiAtual, 1)
+            Dim f As PelmeRa.f76ManutSalarialIndiv = Menu(Of PelmeRa.f76ManutSalarialIndiv)(mdi.mnuSalOpc(1))
             f.CRMATR1.CR_SetPessoa(990181)
             f.SSTab1.Tab = 3
-            t.Start()
-            Clica(f.CRTBAR1, "INCLUI")
-            t.Stop()
-            Assert.Equal("", sErro)
+            ComModal(Of PelmeRa.f76SalarioProgramacao)(Sub(p)
+                                                           p.SSTab1.Tab = 2
+                                                           p.txeCompet.Text = "2027/01"
+                                                           p.txCodMotivo.Text = "02"
+                                                           p.txASSalarioProp.Text = "1500"
+                                                           Botao(p.CRTBAR1, "SALVA")
+                                                       End Sub, Sub() Botao(f.CRTBAR1, "INCLUI"))
             Assert.Empty(Avisos)
             Assert.Equal(1500.0, CDbl(Valor("SELECT SalarioProposto FROM CES_SALARIO_ALTPROG WHERE CodPessoa = 990181 AND Competencia = 202701 AND CodServico = 2 AND Executado = 0")))
         Finally
-            t.Dispose()
             Fecha()
         End Try
     End Sub
 
-    ' Answers the history dialog (date, motive 02) whenever it shows; other modal windows are noted and closed.
-    Private Shared Function RespondeHistorico() As Timer
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If TypeOf fm Is CRHstSal80.fDadosHistorico Then
-                                       Dim tx As List(Of TextBox) = fm.Controls.OfType(Of TextBox)().ToList()
-                                       tx(0).Text = "01/12/2026"
-                                       tx(1).Text = "02"
-                                       CType(fm.AcceptButton, Button).PerformClick()
-                                       If fm.Visible Then fm.Close()
-                                   ElseIf fm.Modal Then
-                                       Avisos.Add("janela: " & fm.Text)
-                                       fm.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
+    ' The history dialog answered: change date 01/12/2026, motive 02, OK.
+    Private Shared Sub Historico(ByVal d As CRHstSal80.fDadosHistorico)
+        Dim tx As List(Of TextBox) = d.Controls.OfType(Of TextBox)().ToList()
+        tx(0).Text = "01/12/2026"
+        tx(1).Text = "02"
+        Clica(CType(d.AcceptButton, Button))
+    End Sub
+
+    ' The picker's row that starts with sTexto, chosen.
+    Private Shared Sub Escolhe(ByVal pl As CRPLst80.fPickList, ByVal sTexto As String)
+        pl.txLocaliza.Text = sTexto
+        Confirma(pl, pl.cmdOK)
+    End Sub
+
+    ' A dialog's button that sets its answer; the dialog is hidden so that ComModal keeps that answer.
+    Private Shared Sub Confirma(ByVal d As Form, ByVal b As Button)
+        Clica(b)
+        d.Hide()
+    End Sub
 
     ' J19 bonuses: one added on the Gratificações tab (bonus row and its history), its rubric edited, then deleted.
     <Fact>
     Public Sub J19_Gratificacoes_IncluiEditaExclui()
-        Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
         Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
-        Dim t As Timer = Nothing
         Try
             Tabela()
             Pessoas()
-            For Each s As String In {"DELETE FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181", "DELETE FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181", "DELETE FROM GRATIF_VALOR WHERE gvlCodEmpresa = 'B01'"}
+            For Each s As String In {"DELETE FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181", "DELETE FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181", "DELETE FROM GRATIF_VALOR WHERE gvlCodEmpresa = 'B01'", "DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = 'B01'"}
                 Executa(s)
             Next
+            Executa("INSERT INTO GRATIFICACAO (gtfCodEmpresa, gtfCodTabela, gtfDataVigencia, gtfDenominacao) VALUES ('B01', 'TG1', '2026-01-01', 'Funções')")
             Executa("INSERT INTO GRATIF_VALOR (gvlCodEmpresa, gvlCodTabela, gvlDataVigencia, gvlCodGratificacao, gvlDenominacao, gvlValorGratificacao) VALUES ('B01', 'TG1', '2026-01-01', 'GR1', 'Chefia', 300)")
-            Dim f As PelmeRa.f76ManutSalarialIndiv = AbreMenu(Of PelmeRa.f76ManutSalarialIndiv)(mdiAtual, 1)
+            Executa("DELETE FROM RUBRICA WHERE rubCodEmpresa = 'B01'")
+            Executa("INSERT INTO RUBRICA (rubCodEmpresa, rubCodigoRubrica, rubDenominacao, rubTipo) VALUES ('B01', '10', 'Gratificação', 'P'), ('B01', '20', 'Função', 'P')")
+            Dim f As PelmeRa.f76ManutSalarialIndiv = Menu(Of PelmeRa.f76ManutSalarialIndiv)(mdi.mnuSalOpc(1))
             f.CRMATR1.CR_SetPessoa(990181)
             f.SSTab1.Tab = 2
-            Clica(f.CRTBAR1, "INCLUI")
+            Botao(f.CRTBAR1, "INCLUI")
             Assert.True(f.frEdicaoGrat.Visible)
-            f.txCodTab.Text = "TG1" : f.txDtVig.Text = "01/01/2026" : f.txCodGratif.Text = "GR1"
-            f.txDenom.Text = "Chefia" : f.txValorGratif.Text = "300,00" : f.txCodRub.Text = "10"
-            t = RespondeHistorico()
-            Clica(f.CRTBAR1, "SALVA")
+            ' table, value and rubric, each from its own list on the one picker
+            ComModal(Of CRPLst80.fPickList)(Sub(pl) Escolhe(pl, "TG1"), Sub() Clica(f.cmdPList(1)))
+            ComModal(Of CRPLst80.fPickList)(Sub(pl) Escolhe(pl, "GR1"), Sub() Clica(f.cmdPList(2)))
+            ComModal(Of CRPLst80.fPickList)(Sub(pl) Escolhe(pl, "10"), Sub() Clica(f.cmdPList(3)))
+            ComModal(Of CRHstSal80.fDadosHistorico)(AddressOf Historico, Sub() Botao(f.CRTBAR1, "SALVA"))
             Assert.Empty(Avisos)
             Assert.False(f.frEdicaoGrat.Visible)
             Assert.Equal(10, CInt(Valor("SELECT gpsCodRubrica FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181 AND gpsCodGratificacao = 'GR1'")))
             Assert.Equal(300.0, CDbl(Valor("SELECT ValorGratificacao FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181 AND CodGratificacao = 'GR1'")))
             Assert.Equal("GR1", f.grCot.TextMatrix(1, 0))
             Assert.Equal("300,00", f.grCot.TextMatrix(1, 1))
-            ' edit: the row double-clicked opens it; a new rubric is saved
+            ' edit: the row double-clicked opens it; a new rubric is picked and confirmed
             f.grCot.Row = 1 : f.grCot.Col = 0
-            Invoca(f, "grCot_DblClick")
+            Chama(f, "grCot_DblClick")
             Assert.True(f.frEdicaoGrat.Visible)
             Assert.Equal("Chefia", f.txDenom.Text)
-            f.txCodRub.Text = "20"
-            Clica(f.CRTBAR1, "SALVA")
-            Assert.Empty(Avisos)
+            ComModal(Of CRPLst80.fPickList)(Sub(pl) Escolhe(pl, "20"), Sub() Clica(f.cmdPList(3)))
+            Assert.Equal({"Confirma a alteração da rubrica?"}, Avisos)
+            Avisos.Clear()
             Assert.Equal(20, CInt(Valor("SELECT gpsCodRubrica FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181 AND gpsCodGratificacao = 'GR1'")))
             Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181")))
             ' delete: the history keeps a zero-value entry
             f.grCot.Row = 1 : f.grCot.Col = 0
-            Invoca(f, "grCot_DblClick")
-            Clica(f.CRTBAR1, "CANCELA")
-            Clica(f.CRTBAR1, "EXCLUI")
+            Chama(f, "grCot_DblClick")
+            ComModal(Of CRHstSal80.fDadosHistorico)(AddressOf Historico, Sub() Botao(f.CRTBAR1, "EXCLUI"))
             Assert.Equal({"Confirma a exclusão do registro?"}, Avisos)
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM GRATIF_PESSOA WHERE gpsCodPessoa = 990181")))
             Assert.Equal(0.0, CDbl(Valor("SELECT ValorGratificacao FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181 AND CodGratificacao = 'GR1'")))
             Assert.Equal("", f.grCot.TextMatrix(1, 0))
         Finally
-            If t IsNot Nothing Then t.Dispose()
+            Fecha()
+        End Try
+    End Sub
+
+    ' J19 "Limpa programação passada": the changes already carried out are cleared; the pending one stays.
+    <Fact>
+    Public Sub J19_Programacao_LimpaAsExecutadas()
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
+        Try
+            Tabela()
+            Pessoas()
+            Executa("INSERT INTO CES_SALARIO_ALTPROG (CodEmpresa, CodPessoa, Competencia, CodServico, SalarioProposto, Executado) VALUES ('B01', 990181, 202601, 2, 1500, 1), ('B01', 990181, 202701, 2, 1600, 0)")
+            Dim f As PelmeRa.f76ManutSalarialIndiv = Menu(Of PelmeRa.f76ManutSalarialIndiv)(mdi.mnuSalOpc(1))
+            f.CRMATR1.CR_SetPessoa(990181)
+            f.SSTab1.Tab = 3
+            Clica(f.cmdLimpa)
+            SemAvisos()
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM CES_SALARIO_ALTPROG WHERE CodPessoa = 990181")))
+            Assert.Equal(202701, CInt(Valor("SELECT Competencia FROM CES_SALARIO_ALTPROG WHERE CodPessoa = 990181")))
+        Finally
             Fecha()
         End Try
     End Sub
@@ -510,15 +429,15 @@ Public Class SalariosTests
     ' J22 bonus history: an entry added on the Gratificações tab is written, shown and deleted.
     <Fact>
     Public Sub J22_HistoricoGratificacao_IncluiExclui()
-        Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
         Try
             Pessoas()
             Executa("DELETE FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181")
             Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
-            Dim f As PelmeRa.f77HistoricoSalarial = AbreMenu(Of PelmeRa.f77HistoricoSalarial)(mdiAtual, 7)
+            Dim f As PelmeRa.f77HistoricoSalarial = Menu(Of PelmeRa.f77HistoricoSalarial)(mdi.mnuSalOpc(7))
             f.CRMATR1.CR_SetPessoa(990181)
             f.SSTab1.Tab = 1
-            Clica(f.CRTBAR1, "INCLUI")
+            Botao(f.CRTBAR1, "INCLUI")
             f.txeHGData.Text = "01122026"
             f.txHGCodMotivo.Text = "02"
             f.txHGCodTab.Text = "TG1"
@@ -527,14 +446,14 @@ Public Class SalariosTests
             f.txHGDenomGratif.Text = "Chefia"
             f.txHGValor.Text = "300"
             f.txHGVarPercentual.Text = "0"
-            Clica(f.CRTBAR1, "SALVA")
+            Botao(f.CRTBAR1, "SALVA")
             Assert.Empty(Avisos)
             Assert.False(f.frEdicaoHG.Visible)
             Assert.Equal(300.0, CDbl(Valor("SELECT ValorGratificacao FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181 AND CodTabela = 'TG1' AND CodGratificacao = 'GR1'")))
             Assert.Equal("01/12/2026", f.grGrat.TextMatrix(1, 0))
             f.grGrat.Row = 1 : f.grGrat.Col = 0
-            Invoca(f, "grGrat_Click")
-            Clica(f.CRTBAR1, "EXCLUI")
+            Chama(f, "grGrat_Click")
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM RGL_HISTORICO_GRATIFICACAO WHERE CodPessoa = 990181")))
             Assert.Equal("", f.grGrat.TextMatrix(1, 0).Trim())
         Finally
@@ -542,31 +461,14 @@ Public Class SalariosTests
         End Try
     End Sub
 
-    ' Drives the modal editor of type T when it shows: fills it, saves, and closes it.
-    Private Shared Function EditaModal(Of T As Form)(ByVal pPreenche As Action(Of T), ByVal pBarra As Func(Of T, CRToolBar80.CRTBAR)) As Timer
-        Dim tm As New Timer With {.Interval = 200}
-        AddHandler tm.Tick, Sub()
-                                For Each fm As T In Application.OpenForms.OfType(Of T)().ToList()
-                                    If Not fm.Visible Then Continue For
-                                    tm.Stop()
-                                    pPreenche(fm)
-                                    pBarra(fm).CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBBotoesSALVA)
-                                    pBarra(fm).CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.tbbCancela)
-                                    If fm.Visible Then Avisos.Add("aberta: " & fm.Text) : fm.Dispose()
-                                Next
-                            End Sub
-        tm.Start()
-        Return tm
-    End Function
-
     ' The complementary pay and grade tabs are shown for CST0007 only.
     Private Shared Function AbreHistoricoCST0007() As PelmeRa.f77HistoricoSalarial
-        Inicia(MsgBoxResult.Yes)
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
         Pessoas()
         Executa("DELETE FROM HIST_SALARIO_COMPL WHERE hscCodPessoa = 990181")
         Executa("DELETE FROM HIST_SALARIO_GRADE WHERE hsgCodPessoa = 990181")
         HSIS.CustomID = "CST0007"
-        Dim f As PelmeRa.f77HistoricoSalarial = AbreMenu(Of PelmeRa.f77HistoricoSalarial)(mdiAtual, 7)
+        Dim f As PelmeRa.f77HistoricoSalarial = Menu(Of PelmeRa.f77HistoricoSalarial)(mdi.mnuSalOpc(7))
         f.CRMATR1.CR_SetPessoa(990181)
         Return f
     End Function
@@ -575,32 +477,31 @@ Public Class SalariosTests
     <Fact>
     Public Sub J22_RemuneracaoComplementar_IncluiEditaExclui()
         Dim sCustom As String = HSIS.CustomID
-        Dim t As Timer = Nothing
         Try
             Dim f As PelmeRa.f77HistoricoSalarial = AbreHistoricoCST0007()
             f.SSTab1.Tab = 2
-            t = EditaModal(Of PelmeRa.f76HistSalRemCompEdita)(Sub(e)
-                                                                 e.txeData.Text = "01/12/2026"
-                                                                 e.txMotivoAlter.Text = "02"
-                                                                 e.txDenom.Text = "Anuênio"
-                                                                 e.txValor.Text = "150"
-                                                             End Sub, Function(e) e.CRTBAR1)
-            Clica(f.CRTBAR1, "INCLUI")
+            ComModal(Of PelmeRa.f76HistSalRemCompEdita)(Sub(e)
+                                                            e.txeData.Text = "01/12/2026"
+                                                            e.txMotivoAlter.Text = "02"
+                                                            e.txDenom.Text = "Anuênio"
+                                                            e.txValor.Text = "150"
+                                                            Botao(e.CRTBAR1, "SALVA")
+                                                        End Sub, Sub() Botao(f.CRTBAR1, "INCLUI"))
             Assert.Empty(Avisos)
             Assert.Equal(150.0, CDbl(Valor("SELECT hscValor FROM HIST_SALARIO_COMPL WHERE hscCodPessoa = 990181 AND hscTipoAlteracao = '02' AND hscDataAlteracao = '2026-12-01'")))
             Assert.Equal("01/12/2026", f.grRem.TextMatrix(1, 0))
-            t.Dispose()
-            t = EditaModal(Of PelmeRa.f76HistSalRemCompEdita)(Sub(e) e.txValor.Text = "175", Function(e) e.CRTBAR1)
             f.grRem.Row = 1 : f.grRem.Col = 0
-            Invoca(f, "grRem_DblClick")
+            ComModal(Of PelmeRa.f76HistSalRemCompEdita)(Sub(e)
+                                                            e.txValor.Text = "175"
+                                                            Botao(e.CRTBAR1, "SALVA")
+                                                        End Sub, Sub() Chama(f, "grRem_DblClick"))
             Assert.Empty(Avisos)
             Assert.Equal(175.0, CDbl(Valor("SELECT hscValor FROM HIST_SALARIO_COMPL WHERE hscCodPessoa = 990181")))
             f.grRem.Row = 1 : f.grRem.Col = 0
-            Invoca(f, "grRem_Click")
-            Clica(f.CRTBAR1, "EXCLUI")
+            Chama(f, "grRem_Click")
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM HIST_SALARIO_COMPL WHERE hscCodPessoa = 990181")))
         Finally
-            If t IsNot Nothing Then t.Dispose()
             HSIS.CustomID = sCustom
             Fecha()
         End Try
@@ -610,31 +511,30 @@ Public Class SalariosTests
     <Fact>
     Public Sub J22_Grade_IncluiEditaExclui()
         Dim sCustom As String = HSIS.CustomID
-        Dim t As Timer = Nothing
         Try
             Dim f As PelmeRa.f77HistoricoSalarial = AbreHistoricoCST0007()
             f.SSTab1.Tab = 3
-            t = EditaModal(Of PelmeRa.f76HistSalGradeEdita)(Sub(e)
-                                                               e.txeData.Text = "01/12/2026"
-                                                               e.txMotivoAlter.Text = "11"
-                                                               e.txCondicao.Text = "C1"
-                                                           End Sub, Function(e) e.CRTBAR1)
-            Clica(f.CRTBAR1, "INCLUI")
+            ComModal(Of PelmeRa.f76HistSalGradeEdita)(Sub(e)
+                                                          e.txeData.Text = "01/12/2026"
+                                                          e.txMotivoAlter.Text = "11"
+                                                          e.txCondicao.Text = "C1"
+                                                          Botao(e.CRTBAR1, "SALVA")
+                                                      End Sub, Sub() Botao(f.CRTBAR1, "INCLUI"))
             Assert.Empty(Avisos)
             Assert.Equal("C1", CStr(Valor("SELECT hsgCondicao FROM HIST_SALARIO_GRADE WHERE hsgCodPessoa = 990181 AND hsgTipoAlteracao = '11' AND hsgDataAlteracao = '2026-12-01'")))
             Assert.Equal("01/12/2026", f.grGrade.TextMatrix(1, 0))
-            t.Dispose()
-            t = EditaModal(Of PelmeRa.f76HistSalGradeEdita)(Sub(e) e.txCondicao.Text = "C2", Function(e) e.CRTBAR1)
             f.grGrade.Row = 1 : f.grGrade.Col = 0
-            Invoca(f, "grGrade_DblClick")
+            ComModal(Of PelmeRa.f76HistSalGradeEdita)(Sub(e)
+                                                          e.txCondicao.Text = "C2"
+                                                          Botao(e.CRTBAR1, "SALVA")
+                                                      End Sub, Sub() Chama(f, "grGrade_DblClick"))
             Assert.Empty(Avisos)
             Assert.Equal("C2", CStr(Valor("SELECT hsgCondicao FROM HIST_SALARIO_GRADE WHERE hsgCodPessoa = 990181")))
             f.grGrade.Row = 1 : f.grGrade.Col = 0
-            Invoca(f, "grGrade_Click")
-            Clica(f.CRTBAR1, "EXCLUI")
+            Chama(f, "grGrade_Click")
+            Botao(f.CRTBAR1, "EXCLUI")
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM HIST_SALARIO_GRADE WHERE hsgCodPessoa = 990181")))
         Finally
-            If t IsNot Nothing Then t.Dispose()
             HSIS.CustomID = sCustom
             Fecha()
         End Try
