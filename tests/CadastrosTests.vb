@@ -78,6 +78,8 @@ Public Class CadastrosTests
 
     <Fact>
     Public Sub J16_JobId_Lista_Inclui_Edita_Exclui()
+        ' the Job Id item is offered to customer CST0003 only
+        HSIS.CustomID = "CST0003"
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
         Executa("DELETE FROM CES_JOBID WHERE CodigoJobId = ?", 7101)
         Try
@@ -98,6 +100,7 @@ Public Class CadastrosTests
             Botao(f.CRTBAR1, "EXCLUI")
             Assert.Null(Valor("SELECT Denominacao FROM CES_JOBID WHERE CodigoJobId = 7101"))
         Finally
+            HSIS.CustomID = ""
             Fecha()
         End Try
     End Sub

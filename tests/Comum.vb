@@ -86,9 +86,9 @@ Friend Module Comum
         o.GetType().GetMethod(sNome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(o, If(a.Length = 0, Nothing, a))
     End Sub
 
-    ' A menu item or button clicked as its user clicks it: only when it is enabled.
+    ' A menu item or button clicked as its user clicks it: only when it is shown and enabled.
     Public Sub Clica(ByVal pItem As ToolStripItem)
-        Assert.True(pItem.Enabled, pItem.Name & " desabilitado")
+        Assert.True(pItem.Available AndAlso pItem.Enabled, pItem.Name & " oculto ou desabilitado")
         pItem.PerformClick()
         Application.DoEvents()
     End Sub

@@ -123,7 +123,10 @@ Public Class SalariosTests
     ' J20: pending changes listed; the marked one applied (salary and history), the other rejected.
     <Fact>
     Public Sub J20_Aprovacoes_EfetivaERejeita()
-        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
+        ' the Aprovações item is offered when the module's option 5 (approval of changes) is on at the start
+        Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
+        Executa("REPLACE INTO CR_OPCAO_MODULO (modulo, opcao, valor) VALUES (3, 5, '1')")
+        Dim mdi As PelmeRa.MDICSB = Entra("B01", "ADMSAL", MsgBoxResult.Yes)
         Try
             Tabela()
             Pessoas()
@@ -158,6 +161,7 @@ Public Class SalariosTests
             Assert.Equal(3000.0, Salario(990182))
             Assert.Equal("", g.TextMatrix(1, 11))
         Finally
+            Executa("UPDATE CR_OPCAO_MODULO SET valor = '' WHERE modulo = 3 AND opcao = 5")
             Fecha()
         End Try
     End Sub
