@@ -133,7 +133,8 @@ Namespace Global.CR77LibLogin
 
         ''' <summary>
         ''' Signs the user in through the sign-in service: the user and level given on the command line,
-        ''' or typed in its dialog. Fills the session's user fields.
+        ''' or typed in its dialog. Fills the session's user fields, the user's record's settings too
+        ''' (toolbar titles, audit trail, idle limit, time restriction).
         ''' </summary>
         Public Function CR_f77Login(ByVal pSilencioso As Boolean, ByVal pTroca As Boolean, ByVal pUsuario As String) As Boolean
             Dim oPerfil As CRLgnMgr80.CRPerfil
@@ -153,6 +154,14 @@ Namespace Global.CR77LibLogin
             HSIS.UsrPrivilegioNivel = oPerfil.CR_UserPrivilegioNivel
             HSIS.NroEstacao = HConexLoginAtivo.NroEstacao
             HSIS.NomeEstacao = Environment.MachineName
+            Dim rs As ADODB.Recordset = fConsulta("SELECT usrMostraTitulo, usrGeraTrilha, usrTempoInatividade, usrRestricaoHorario FROM CR_USUARIO WHERE usrCodigo = ?", UCase(HSIS.UsrNome))
+            If Not rs.EOF Then
+                HSIS.MostraTituloTBar = (Val(rs.Fields("usrMostraTitulo").Value & "") <> 0)
+                HSIS.GeraTrilha = (Val(rs.Fields("usrGeraTrilha").Value & "") <> 0)
+                CR77Lib.I_TempoMaxInatividade = Val(rs.Fields("usrTempoInatividade").Value & "")
+                CR77Lib.I_RestricaoHorario = Val(rs.Fields("usrRestricaoHorario").Value & "")
+            End If
+            rs.Close()
             If pTroca Then oLogin.CR_TrocaSenha(HSIS.UsrNome)
             Return True
         End Function
@@ -203,8 +212,8 @@ Namespace Global.CR77LibLogin
         End Function
 
         ''' <summary>
-        ''' Module start: refuses a second instance, reads the user's session settings (toolbar titles,
-        ''' audit trail, idle limit, time restriction) and starts the idle/time lock timer.
+        ''' Module start: refuses a second instance and starts the idle/time lock timer for the user's
+        ''' settings read at sign-in.
         ''' </summary>
         Public Function CR_f77Inicializa(ByVal pPrevInstance As Short, ByVal pComando As String, ByVal pNroModulo As Short) As Boolean
             If pPrevInstance <> 0 Then
@@ -213,14 +222,6 @@ Namespace Global.CR77LibLogin
             End If
             HSIS.NroModulo = pNroModulo
             gVersaoLicenca = HSIS.VERSAO & "." & VisualBasic6_Support.App6.Revision
-            Dim rs As ADODB.Recordset = fConsulta("SELECT usrMostraTitulo, usrGeraTrilha, usrTempoInatividade, usrRestricaoHorario FROM CR_USUARIO WHERE usrCodigo = ?", UCase(HSIS.UsrNome))
-            If Not rs.EOF Then
-                HSIS.MostraTituloTBar = (Val(rs.Fields("usrMostraTitulo").Value & "") <> 0)
-                HSIS.GeraTrilha = (Val(rs.Fields("usrGeraTrilha").Value & "") <> 0)
-                CR77Lib.I_TempoMaxInatividade = Val(rs.Fields("usrTempoInatividade").Value & "")
-                CR77Lib.I_RestricaoHorario = Val(rs.Fields("usrRestricaoHorario").Value & "")
-            End If
-            rs.Close()
             If CR77Lib.I_TempoMaxInatividade > 0 Or CR77Lib.I_RestricaoHorario = 1 Then
                 CR77LibView.FMDI.Timer1.Interval = 1000
                 CR77LibView.FMDI.Timer1.Enabled = True

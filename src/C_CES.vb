@@ -611,8 +611,6 @@ L1:
                             If Not CR_f76ChecaUsrPriv(C_Priv.Cargos, CRSegMgr80.crEnumPrivilegios.crPrivConsulta, 1) Then
                                 CR77LibView.FMDI.mnuCadOpc(1).Enabled = False
                                 CType(CR77LibView.FMDI, VBLibrary.VB6Form).Controls6("Toolbar").Buttons("CARGO").Enabled = False
-                                ' mnuCadOpc(8) is disabled here and again under SLALTSAL, so
-                                ' failing either check turns it off.
                                 CR77LibView.FMDI.mnuCadOpc(8).Enabled = False
                             End If
                         Else
@@ -650,7 +648,7 @@ L1:
 						C_Priv.SolicAltSal = C_Rec(iQtdRec).Privilegio
 						If iSalarios = 0 Then
 							If Not CR_f76ChecaUsrPriv(C_Priv.SolicAltSal, CRSegMgr80.crEnumPrivilegios.crPrivConsulta, 1) Then
-                                CR77LibView.FMDI.mnuCadOpc(8).Enabled = False
+                                CR77LibView.FMDI.mnuCadOpc(9).Enabled = False
 							End If
 						End If
 						

@@ -6,14 +6,6 @@ Public Class CR77LibTests
         Assert.True(CR_f77AbreConexao(0))
     End Sub
 
-    ' Message boxes are caught: the text and title shown, and the answer given back.
-    Private Shared Function CapturaCaixa(ByVal mostradas As List(Of String), ByVal resposta As MsgBoxResult) As Func(Of String, MsgBoxStyle, String, MsgBoxResult)
-        Return Function(t As String, e As MsgBoxStyle, c As String)
-                   mostradas.Add(c & "|" & t)
-                   Return resposta
-               End Function
-    End Function
-
     <Fact>
     Public Sub Traduz_e_FormatData_geram_SQL_que_o_MariaDB_executa()
         Conecta()
@@ -40,46 +32,42 @@ Public Class CR77LibTests
     <Fact>
     Public Sub ChecaUsrPriv_permite_e_recusa_pela_string_de_privilegios()
         Conecta()
-        Dim mostradas As New List(Of String)
-        Dim anterior = CR77Lib.oErr.CRL_Caixa
         Dim nivel As Short = HSIS.UsrNivel
-        CR77Lib.oErr.CRL_Caixa = CapturaCaixa(mostradas, MsgBoxResult.Ok)
+        Responde(MsgBoxResult.Ok)
         Try
             HSIS.UsrNivel = 1
             ' consult, include/alter and print granted; delete refused
             Assert.True(CR77Lib.CR_f76ChecaUsrPriv("1101", CRSegMgr80.crEnumPrivilegios.crPrivConsulta, 1))
             Assert.True(CR77Lib.CR_f76ChecaUsrPriv("1101", CRSegMgr80.crEnumPrivilegios.priv_Gravar, 0))
             Assert.True(CR77Lib.CR_f76ChecaUsrPriv("1101", 4, 0))
-            Assert.Empty(mostradas)
+            Assert.Empty(Avisos)
             Assert.False(CR77Lib.CR_f76ChecaUsrPriv("1101", CRSegMgr80.crEnumPrivilegios.crPrivExcluir, 1))
-            Assert.Empty(mostradas)
+            Assert.Empty(Avisos)
             Assert.False(CR77Lib.CR_f76ChecaUsrPriv("1101", CRSegMgr80.crEnumPrivilegios.crPrivExcluir, 0))
-            Assert.Single(mostradas)
+            Assert.Single(Avisos)
             ' a missing position is not granted; the administrator holds everything
             Assert.False(CR77Lib.CR_f76ChecaUsrPriv("1101", CRSegMgr80.crEnumPrivilegios.crPrivSelecionar, 1))
             HSIS.UsrNivel = 0
             Assert.True(CR77Lib.CR_f76ChecaUsrPriv("", CRSegMgr80.crEnumPrivilegios.crPrivExcluir, 0))
         Finally
             HSIS.UsrNivel = nivel
-            CR77Lib.oErr.CRL_Caixa = anterior
+            Fecha()
         End Try
     End Sub
 
     <Fact>
     Public Sub CR_Msg_mostra_a_mensagem_numerada_e_devolve_a_resposta()
         Conecta()
-        Dim mostradas As New List(Of String)
-        Dim anterior = CR77Lib.oErr.CRL_Caixa
-        CR77Lib.oErr.CRL_Caixa = CapturaCaixa(mostradas, MsgBoxResult.Yes)
+        Responde(MsgBoxResult.Yes)
         Try
             HSIS.BDConexao.Execute("REPLACE INTO CR_MENSAGEM (numero, texto) VALUES (12, 'Confirma a exclusão do registro?')")
             Assert.Equal(MsgBoxResult.Yes, CR77Lib.oErr.CR_Msg(12, 292, "Exclusão"))
-            Assert.Equal("Exclusão|Confirma a exclusão do registro?", mostradas(0))
+            Assert.Equal("Confirma a exclusão do registro?", Avisos(0))
             ' a run-time error shows its number and description
             CR77Lib.oErr.CR_ExibeErros(13, "Type mismatch", 16, "Operação", 0)
-            Assert.Equal("Operação|Erro 13: Type mismatch", mostradas(1))
+            Assert.Equal("Erro 13: Type mismatch", Avisos(1))
         Finally
-            CR77Lib.oErr.CRL_Caixa = anterior
+            Fecha()
         End Try
     End Sub
 

@@ -115,14 +115,16 @@ Friend Module Comum
     End Function
 
     ' While pAcao runs, the first modal window of type T that shows is handed to pResponde; any other
-    ' modal window is noted in Avisos. A window still open after its answer is cancelled, so that the
-    ' test never waits for a user.
+    ' new modal window is noted in Avisos (those open before, e.g. the one a nested call answers, are
+    ' left alone). A window its answer left open and unanswered is cancelled, so that the test never
+    ' waits for a user.
     Public Sub ComModal(Of T As Form)(ByVal pResponde As Action(Of T), ByVal pAcao As Action)
         Dim feito As Boolean = False
+        Dim abertas As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
         Dim tm As New Timer With {.Interval = 150}
         AddHandler tm.Tick, Sub()
                                 For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                    If Not fm.Modal OrElse Not fm.Visible Then Continue For
+                                    If Not fm.Modal OrElse Not fm.Visible OrElse abertas.Contains(fm) Then Continue For
                                     If Not feito AndAlso TypeOf fm Is T Then
                                         feito = True
                                         Try
@@ -133,7 +135,7 @@ Friend Module Comum
                                     Else
                                         Avisos.Add(fm.Text)
                                     End If
-                                    If Not fm.IsDisposed AndAlso fm.Visible Then fm.DialogResult = DialogResult.Cancel
+                                    If Not fm.IsDisposed AndAlso fm.Visible AndAlso fm.DialogResult = DialogResult.None Then fm.DialogResult = DialogResult.Cancel
                                 Next
                             End Sub
         tm.Start()
@@ -166,5 +168,14 @@ Friend Module Comum
             VBLibrary.VB6Methods.MsgBoxHandler = MsgBoxAnterior
             CaixaAnterior = Nothing
         End If
+    End Sub
+
+    ' The main window's toolbar button with that key (CALC, CARGO, ...), clicked when it is enabled:
+    ' its bar hears the click (Mono's PerformClick does not tell the bar).
+    Public Sub Barra(ByVal mdi As PelmeRa.MDICSB, ByVal sChave As String)
+        Dim b As ToolStripItem = mdi.Toolbar_Control.Items.Cast(Of ToolStripItem)().Single(Function(i) CStr(i.Tag) = "Key" & vbCr & sChave & vbLf)
+        Assert.True(b.Enabled, sChave & " desabilitado")
+        Chama(mdi.Toolbar_Control, "OnItemClicked", New ToolStripItemClickedEventArgs(b))
+        Application.DoEvents()
     End Sub
 End Module
