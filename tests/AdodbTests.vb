@@ -1,12 +1,6 @@
 ' The data classes of the program writing and reading their rows through the ADODB stand-in on MariaDB.
 Public Class AdodbTests
 
-    Private Shared Function Conecta() As ADODB.Connection
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
-        Return HSIS.BDConexao
-    End Function
-
     <Fact>
     Public Sub Grupos_inclui_le_altera_e_exclui()
         Dim cn = Conecta()

@@ -1,11 +1,6 @@
 ' The suite's library (CR77Lib, CRSql80, CRSegMgr80) on MariaDB.
 Public Class CR77LibTests
 
-    Private Shared Sub Conecta()
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
-    End Sub
-
     <Fact>
     Public Sub Traduz_e_FormatData_geram_SQL_que_o_MariaDB_executa()
         Conecta()

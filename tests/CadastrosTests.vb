@@ -584,8 +584,7 @@ Public Class CadastrosTests
 
     <Fact>
     Public Sub J17_EscolhaDaEmpresa_OferecePedidosAbertos()
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
+        Conecta()
         Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990173")
         Executa("INSERT INTO SOLIC_ALTERACAO_SALARIO (sasCodRequisitante, sasCodRequisitado, sasDataRequisicao, sasSituacao, sasSalario) VALUES (990171, 990173, '2026-12-01', 0, 10)")
         Try

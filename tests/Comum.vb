@@ -7,6 +7,13 @@ Friend Module Comum
     Private CaixaAnterior As Func(Of String, MsgBoxStyle, String, MsgBoxResult)
     Private MsgBoxAnterior As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult)
 
+    ' The settings and the connection, as Sub Main reads and opens them.
+    Public Function Conecta() As ADODB.Connection
+        Assert.True(CR_f77BuscaConfiguracao())
+        Assert.True(CR_f77AbreConexao(0))
+        Return HSIS.BDConexao
+    End Function
+
     Public Sub Executa(ByVal sSql As String, ByVal ParamArray v() As Object)
         CR77LibLogin.fConsulta(sSql, v)
     End Sub
@@ -26,8 +33,7 @@ Friend Module Comum
         For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
             fm.Dispose()
         Next
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
+        Conecta()
         Executa("REPLACE INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES (?, ?)", sEmpresa, sNomeEmpresa)
         Executa("REPLACE INTO CR_USUARIO (usrCodigo, usrNome, usrNivel, usrNomeNivel, usrPrivilegioNivel) VALUES (?, ?, ?, ?, ?)",
                 sUsuario, sUsuario, CInt(iNivel), "Nivel " & iNivel, "")

@@ -1,12 +1,6 @@
 ' The module's data classes added for issue 8, writing and reading their rows on MariaDB.
 Public Class DataClassesTests
 
-    Private Shared Function Conecta() As ADODB.Connection
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
-        Return HSIS.BDConexao
-    End Function
-
     <Fact>
     Public Sub TabelaSalarial_grava_vigencias_ativa_uma_e_le_niveis()
         Dim cn = Conecta()

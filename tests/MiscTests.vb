@@ -3,8 +3,7 @@ Public Class MiscTests
 
     <Fact>
     Public Sub TratPassAtu_prepara_tarifa_vigente_no_fim_do_periodo()
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
+        Conecta()
         Dim cn = HSIS.BDConexao
         HSIS.CodEmpresa = "TD"
         cn.Execute("DELETE FROM LINHA_PRECO WHERE lprCodLinha IN ('TDL1','TDL2')")

@@ -32,8 +32,7 @@ Public Class StartTests
     ' J02: a user of level 5 with Cadastros and Cargos but without SLALTSAL.
     <Fact>
     Public Sub J02_SemSLALTSAL_SolicitacaoDesabilitada_JobIdNao()
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
+        Conecta()
         Executa("DELETE FROM CR_RECURSO_USUARIO WHERE usrCodigo = ?", "FCAD")
         For Each sRecurso As String In {"CADASTRO", "CADCARGO"}
             Executa("INSERT INTO CR_RECURSO_USUARIO (modulo, usrCodigo, recurso, privilegio) VALUES (3, ?, ?, ?)", "FCAD", sRecurso, "1111")
@@ -49,8 +48,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub EscolhaDaEmpresa_TabelasCompartilhadas()
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
+        Conecta()
         Executa("REPLACE INTO CR_EMPRESA_COMPARTILHA (empCodEmpresa, ecpCargo, ecpTabSalar) VALUES (?, ?, ?)", "T02", "T01", "T01")
         Inicia("T02", "Filha Teste", "ADMTESTE", MsgBoxResult.Ok)
         Try
@@ -65,8 +63,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub ChavesDeLicenca_Recusadas()
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
+        Conecta()
         Assert.False(fVerificaChaveCripto())
         Assert.False(fBuscaChaveClienteNaMitadex())
     End Sub
@@ -76,8 +73,7 @@ Public Class StartTests
     ' FADM's record (toolbar titles iTitulo, audit trail, no idle or time limit), then the sign-in
     ' and the main window with company F01 picked.
     Private Shared Function AbreMDIF01(ByVal pResposta As MsgBoxResult, Optional ByVal iTitulo As Integer = 0) As PelmeRa.MDICSB
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
+        Conecta()
         Executa("REPLACE INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES (?, ?)", "F01", "Empresa F")
         Executa("REPLACE INTO CR_USUARIO (usrCodigo, usrNome, usrNivel, usrNomeNivel, usrPrivilegioNivel, usrMostraTitulo, usrGeraTrilha, usrTempoInatividade, usrRestricaoHorario)" &
                 " VALUES (?, ?, ?, ?, ?, ?, 1, 0, 0)", "FADM", "FADM", 0, "Nivel 0", "", iTitulo)
@@ -213,8 +209,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub J07_Opcoes_GravaERecarrega()
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
+        Conecta()
         Executa("REPLACE INTO CR_OPCAO_MODULO (modulo, opcao, descricao, valor) VALUES (?, ?, ?, ?)", 3, 5, "Aprovação de reajuste", "0")
         Dim f As PelmeRa.MDICSB = AbreMDIF01(MsgBoxResult.Ok)
         Try
@@ -235,8 +230,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub J08_Customizacoes_NoMenuEExecutam()
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.True(CR_f77AbreConexao(0))
+        Conecta()
         Executa("DELETE FROM CR_CUSTOMIZACAO WHERE cusCodigo LIKE ?", "F%")
         Executa("INSERT INTO CR_CUSTOMIZACAO (cusCodigo, cusModulo, cusCustomID, cusNome, cusScript) VALUES (?, ?, ?, ?, ?)", "F1", 3, "", "Exporta F", "exporta()")
         Dim f As PelmeRa.MDICSB = AbreMDIF01(MsgBoxResult.Ok)
