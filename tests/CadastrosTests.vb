@@ -164,12 +164,8 @@ Public Class CadastrosTests
             f.txCodCargo.Text = "K2" : f.txDenom.Text = "Fiscal"
             f.chkESindCargoPublico.Value = 1 : f.chkNIntegraESocial.Value = 1
             f.SSTab1.Tab = 1
-            ' the career from the lookup; OK ends the dialog only once the timer's tick returns, so it
-            ' is hidden at once (ComModal cancels a dialog still shown)
-            ComModal(Of CRPLst80.fPickList)(Sub(p)
-                                                Clica(p.cmdOK)
-                                                p.Hide()
-                                            End Sub, Sub() Clica(f.cmdPLst(2)))
+            ' the career from the lookup
+            ComModal(Of CRPLst80.fPickList)(Sub(p) Clica(p.cmdOK), Sub() Clica(f.cmdPLst(2)))
             f.txNrLei.Text = "123/2020" : f.txeESDtLei.Text = "15/03/2020"
             f.opSitCargo(1).Value = True : f.opContagemEsp(2).Value = True
             f.opDedicExcl(0).Value = True : f.opAcumCargo(3).Value = True

@@ -284,11 +284,8 @@ Public Class RelatoriosTests
             Competencia(f.mskCompetFinal, "202612")
             Marca(f.LstTpPess, "E1")
             f.chkGerArquivo.Value = 1
-            ' the save dialog: its default file name accepted, the dialog hidden so that ComModal keeps the OK
-            ComModal(Of Form)(Sub(d)
-                                  CType(d.AcceptButton, Button).PerformClick()
-                                  d.Hide()
-                              End Sub, Sub() Botao(f.CRTBAR1, "IMPRIME"))
+            ' the save dialog: its default file name accepted
+            ComModal(Of Form)(Sub(d) CType(d.AcceptButton, Button).PerformClick(), Sub() Botao(f.CRTBAR1, "IMPRIME"))
             Assert.True(IO.File.Exists(sArq), String.Join("|", Avisos) & " " & sArq)
             Dim s As String = IO.File.ReadAllText(sArq)
             Assert.Contains("rchdcz", s)

@@ -307,7 +307,7 @@ Public Class SalariosTests
     Private Shared Sub Aprovacao(ByVal d As Form)
         Dim g As DataGridView = d.Controls.OfType(Of DataGridView)().Single()
         g.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = 5).Cells(2).Value = "1"
-        Confirma(d, CType(d.Controls.Find("cmdOK", True)(0), Button))
+        Clica(CType(d.Controls.Find("cmdOK", True)(0), Button))
     End Sub
 
     ' J19 scheduled change: INCLUI on the Programação tab opens f76SalarioProgramacao; a direct
@@ -347,13 +347,7 @@ Public Class SalariosTests
     ' The picker's row that starts with sTexto, chosen.
     Private Shared Sub Escolhe(ByVal pl As CRPLst80.fPickList, ByVal sTexto As String)
         pl.txLocaliza.Text = sTexto
-        Confirma(pl, pl.cmdOK)
-    End Sub
-
-    ' A dialog's button that sets its answer; the dialog is hidden so that ComModal keeps that answer.
-    Private Shared Sub Confirma(ByVal d As Form, ByVal b As Button)
-        Clica(b)
-        d.Hide()
+        Clica(pl.cmdOK)
     End Sub
 
     ' J19 bonuses: one added on the Gratificações tab (bonus row and its history), its rubric edited, then deleted.
