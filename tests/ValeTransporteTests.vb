@@ -157,8 +157,6 @@ Public Class ValeTransporteTests
             ComModal(Of CRPLst80.fPickList)(Sub(l)
                                                 l.txLocaliza.Text = "1"
                                                 Clica(l.cmdOK)
-                                                ' Closed with its OK answer, before the helper would cancel it.
-                                                l.Close()
                                             End Sub, Sub() Clica(h.cmdPlist))
             Assert.Equal("10/12/2026", h.grCot.TextMatrix(1, 0))
             ComModal(Of PelmeRa.f76VTAquisicaoHistEdita)(Sub(d)
