@@ -115,4 +115,31 @@ Public Class ControlsTests
             Fecha()
         End Try
     End Sub
+
+    ' The group saved shows in the grid: the grid painted holds more than one colour (issue 23).
+    <Fact>
+    Public Sub Grupos_GradePintaOGrupoSalvo()
+        Dim mdi As PelmeRa.MDICSB = Inicia("T01", "Empresa Teste", "ACTRL", MsgBoxResult.Yes)
+        Executa("DELETE FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa = ? AND CodGrupo = ?", "T01", "GT7")
+        Try
+            Dim f = Menu(Of PelmeRa.f76Grupos)(mdi.mnuCadOpc(0))
+            Botao(f.CRTBAR1, "INCLUI")
+            f.txCodGrupo.Text = "GT7"
+            f.txDenom.Text = "Grupo pintado"
+            Botao(f.CRTBAR1, "SALVA")
+            Using bmp As New System.Drawing.Bitmap(f.grGrade.Size.Width, f.grGrade.Size.Height)
+                f.grGrade.DrawToBitmap(bmp, New System.Drawing.Rectangle(0, 0, bmp.Width, bmp.Height))
+                Dim cores As New HashSet(Of Integer)
+                For x As Integer = 0 To bmp.Width - 1
+                    For y As Integer = 0 To bmp.Height - 1
+                        cores.Add(bmp.GetPixel(x, y).ToArgb())
+                    Next
+                Next
+                Assert.True(cores.Count > 1, "a grade ficou de uma cor só")
+            End Using
+        Finally
+            Executa("DELETE FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa = ? AND CodGrupo = ?", "T01", "GT7")
+            Fecha()
+        End Try
+    End Sub
 End Class

@@ -349,6 +349,7 @@ Namespace Global.VBLibrary
                 Return m_Redraw
             End Get
             Set(ByVal value As Boolean)
+                If m_Init > 0 Then Return
                 m_Redraw = value
                 If value Then UpdateScroll() : Me.Invalidate()
             End Set
