@@ -578,6 +578,31 @@ Public Class CadastrosTests
         End Try
     End Sub
 
+    ' A request without approver edited after passing through the approver's empty date: it is saved.
+    <Fact>
+    Public Sub J17_SolicAltSalarial_DataDoAprovadorVaziaComFoco_Salva()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Pessoas("K7")
+        Executa("INSERT INTO SOLIC_ALTERACAO_SALARIO (sasCodRequisitante, sasCodRequisitado, sasDataRequisicao, sasSituacao, sasSalario, sasCodCargo) VALUES (990171, 990172, '2026-12-01', 0, 3500, 'K7')")
+        Try
+            Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi.mnuCadOpc(9))
+            f.cbSelSituacao.ListIndex = 0
+            Clica(f.cmdBusca)
+            f.grGrid.Row = 1 : f.grGrid.RowSel = 1
+            Chama(f, "grGrid_Click")
+            Botao(f.CRTBAR1, "EDITA")
+            Assert.True(f.txeDataAcaoAprovador.Focus())
+            Assert.True(f.txObservacao.Focus())
+            f.txObservacao.Text = "Revista"
+            Botao(f.CRTBAR1, "SALVA")
+            SemAvisos()
+            Assert.Equal("Revista", Valor("SELECT sasObservacao1 FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990172"))
+        Finally
+            Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990172")
+            Fecha()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J17_EscolhaDaEmpresa_OferecePedidosAbertos()
         Conecta()

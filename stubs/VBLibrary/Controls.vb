@@ -834,8 +834,9 @@ Namespace Global.VBLibrary
             End Set
         End Property
         ''' <summary>
-        ''' As on .NET (Mono's box empties the text on each Mask set): the mask the box already has
-        ''' keeps the text, and a mask put on a box without one takes the text typed so far.
+        ''' As on .NET (Mono's box empties the text on each Mask set, and puts TextMaskFormat back to
+        ''' IncludeLiterals): the mask the box already has keeps the text, a mask put on a box without
+        ''' one takes the text typed so far, and the box keeps its TextMaskFormat.
         ''' </summary>
         Public Shadows Property Mask() As String
             Get
@@ -845,7 +846,9 @@ Namespace Global.VBLibrary
                 If value = MyBase.Mask Then Exit Property
                 Dim s As String = If(MyBase.Mask = "", MyBase.Text, "")
                 Dim i As Integer = Me.SelectionStart
+                Dim f As MaskFormat = Me.TextMaskFormat
                 MyBase.Mask = value
+                Me.TextMaskFormat = f
                 If s <> "" Then MyBase.Text = s : Me.SelectionStart = i
             End Set
         End Property
