@@ -174,6 +174,12 @@ Partial Class f77CadSolicAltSalarial
 		End If
 	End Sub
 	
+	Private Sub cbNiveis_Click() Handles cbNiveis.Click
+		If Not fLoading Then
+			CRTBAR1.CR_SetBarra("2221120")
+		End If
+	End Sub
+	
 	''' <summary>
 	''' Date filter rules: both dates blank or both filled, each a valid date, and the start not
 	''' after the end.
@@ -493,6 +499,7 @@ Partial Class f77CadSolicAltSalarial
 					.CodAprovador = lCodPessoaAprovador
 					.Observacao = txObservacao.Text
 					If txSalario.Visible Then
+						.NroNivel = 0
 						.Salario = CDbl(txSalario.Text)
 					Else
 						' The level number is the text before the first "-" of the selected level
@@ -513,7 +520,7 @@ Partial Class f77CadSolicAltSalarial
 				Else
 					oCadSolic.Edita(oSolic)
 				End If
-                oAudit.CR_Registra("Solicitação de Alt. Salarial/Exclui/Requisitante: " & lCodPessoaRequisitante & " - Usuário: " & HSIS.UsrNome)
+                oAudit.CR_Registra("Solicitação de Alt. Salarial/" & If(fInclusao, "Inclui", "Edita") & "/Requisitante: " & lCodPessoaRequisitante & " - Usuário: " & HSIS.UsrNome)
                 CRTBAR1.CR_ClicaBotao(crBtnBUSCA)
 
                 'Caso o botão tenha sido o CANCELA
@@ -557,14 +564,6 @@ Trata_Erro:
 		
 		Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
 		fLoading = True
-		
-		grGrid.Col = 0
-		' Takes the text before the first "-" in the requester and employee cells. The codes are
-		' then replaced by those of the loaded record.
-		lCodPessoaRequisitante = Trim(VB.Left(grGrid.Text, InStr(grGrid.Text, "-") - 1))
-		grGrid.Col = 1
-		lCodPessoaMovida = Trim(VB.Left(grGrid.Text, InStr(grGrid.Text, "-") - 1))
-		
 		
 		With oCadSolic
 			.BuscaSolicitacao(lCodPessoaRequisitante, lCodPessoaMovida)

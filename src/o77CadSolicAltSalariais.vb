@@ -158,19 +158,23 @@ Friend Class o77CadSolicAltSalariais
         Err.Clear()
 
         sSQL = "SELECT * FROM SOLIC_ALTERACAO_SALARIO"
+        sSQL = sSQL & " WHERE sasCodRequisitante = ? AND sasCodRequisitado = ?"
         If mSelSituacao <> 3 Then
-            sSQL = sSQL & " WHERE sasSituacao = %" & mSelSituacao
+            sSQL = sSQL & " AND sasSituacao = %" & mSelSituacao
 
         End If
         If VB6Methods.IsDate6(mDataIni) And VB6Methods.IsDate6(mDataFim) Then
-            sSQL = sSQL & IIf(mSelSituacao = 3, " WHERE ", " AND ") & " sasDataRequisicao BETWEEN @" & mDataIni & " AND @" & mDataFim
+            sSQL = sSQL & " AND sasDataRequisicao BETWEEN @" & mDataIni & " AND @" & mDataFim
         End If
 
         sSQL = sSQL & " ORDER BY sasCodRequisitante ASC"
 
         With CR77Lib.oSQL
             If .CR_Traduz(sSQL) Then
-                mDset = mCnx.Execute(.CR_SQLGerado, , 0)
+                Dim oCmd As New ADODB.Command
+                oCmd.ActiveConnection = mCnx
+                oCmd.CommandText = .CR_SQLGerado
+                mDset = oCmd.Execute(, New Object() {pCodRequisitante, pCodRequisitado})
 
             Else
                 Err.Raise(1019, ctObj & "Carrega", .CR_MsgErro & vbNewLine & .CR_SQLGerado, ctErr)

@@ -560,6 +560,115 @@ Public Class CadastrosTests
         End Try
     End Sub
 
+    ' Employee 990174 in position pCargo, beside those of Pessoas, with no request.
+    Private Shared Sub Pessoa14(ByVal pCargo As String)
+        Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990174")
+        For Each t In {"MATRICULA_EXTERNA WHERE mteCodPessoa", "PESSOA_PESS WHERE pesCodPessoa", "PESSOA_FIS_FUNC WHERE pffCodPessoa"}
+            Executa("DELETE FROM " & t & " = 990174")
+        Next
+        Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario) VALUES (990174, ?, 0, 3000)", pCargo)
+        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteCandidato, mteNroMatrExterno, mteNroFilial, mteNomeExtenso) VALUES (990174, 'A01', 0, 174, 1, 'Pessoa 990174')")
+        Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesMatrExterna) VALUES (990174, 'Pessoa 990174', 174)")
+    End Sub
+
+    ' Employee 990172 in position K8, in class C1 of group G1, whose active table has levels 1 (2000,00)
+    ' and 5 (2600,00).
+    Private Shared Sub NiveisK8()
+        GrupoComClasse()
+        For Each t In {"CES_TABSAL_NIVEL", "CES_TABSAL_VIGENCIA", "CES_TABSAL_HEADER"}
+            Executa("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
+        Next
+        Executa("INSERT INTO CES_CLASSE_CARGO (CodEmpresa, CodGrupo, CodClasse, CodCargo) VALUES ('A01', 'G1', 'C1', 'K8')")
+        Executa("INSERT INTO CES_TABSAL_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao) VALUES ('A01', 'G1', 'TS8', 'Tabela')")
+        Executa("INSERT INTO CES_TABSAL_VIGENCIA (CodEmpresa, CodGrupo, CodTabela, DataVigencia, Ativa) VALUES ('A01', 'G1', 'TS8', '2020-01-01', 1)")
+        Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES ('A01', 'G1', 'TS8', '2020-01-01', 'C1', 1, 2000), ('A01', 'G1', 'TS8', '2020-01-01', 'C1', 5, 2600)")
+        Pessoas("K8")
+    End Sub
+
+    ' Inclui and Salvar: a request of requester 990171 for employee pCodigo with the salary typed, or,
+    ' when pSalario is Nothing, with level 05 picked from the table.
+    Private Shared Sub NovaSolicitacao(ByVal f As PelmeRa.f77CadSolicAltSalarial, ByVal pCodigo As Integer, ByVal pSalario As String)
+        Botao(f.CRTBAR1, "INCLUI")
+        f.CRMATR1.CR_SetPessoa(990171)
+        f.CRMATR2.CR_SetPessoa(pCodigo)
+        If pSalario Is Nothing Then f.cbNiveis.ListIndex = 2 Else f.txSalario.Text = pSalario
+        Botao(f.CRTBAR1, "SALVA")
+    End Sub
+
+    ' The user's click on the list's row of employee pCodigo.
+    Private Shared Sub ClicaLinha(ByVal f As PelmeRa.f77CadSolicAltSalarial, ByVal pCodigo As Integer)
+        For i As Integer = 1 To f.grGrid.Rows - 1
+            If f.grGrid.TextMatrix(i, 6) = CStr(pCodigo) Then f.grGrid.Row = i : f.grGrid.RowSel = i
+        Next
+        Chama(f, "grGrid_Click")
+    End Sub
+
+    ' Two requests of requester 990171, for employees 990172 and 990174: the second one's row edited
+    ' shows and saves the second request; the saves are audited as Inclui, then Edita.
+    <Fact>
+    Public Sub J17_SolicAltSalarial_SegundaLinhaEditada_SalvaASegunda()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Executa("DELETE FROM CES_CLASSE_CARGO WHERE CodEmpresa = ?", "A01")
+        Pessoas("K7")
+        Pessoa14("K7")
+        Try
+            Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi.mnuCadOpc(9))
+            NovaSolicitacao(f, 990172, "3500")
+            NovaSolicitacao(f, 990174, "3600")
+            Dim sAudit As String = "SELECT texto FROM CR_AUDITORIA ORDER BY id DESC LIMIT 1"
+            Assert.StartsWith("Solicitação de Alt. Salarial/Inclui/", CStr(Valor(sAudit)))
+            ClicaLinha(f, 990174)
+            Botao(f.CRTBAR1, "EDITA")
+            Assert.Equal(990174, f.CRMATR2.CR_oCodPessoa)
+            f.txSalario.Text = "3700"
+            f.txObservacao.Text = "Revista"
+            Botao(f.CRTBAR1, "SALVA")
+            Assert.Equal("3500.00|3700.00", Valor("SELECT GROUP_CONCAT(sasSalario ORDER BY sasCodRequisitado SEPARATOR '|') FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado IN (990172, 990174)"))
+            Assert.StartsWith("Solicitação de Alt. Salarial/Edita/", CStr(Valor(sAudit)))
+        Finally
+            Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado IN (990172, 990174)")
+            Fecha()
+        End Try
+    End Sub
+
+    ' A request with level 05 saved, then one for employee 990174, whose position K7 has no salary
+    ' table: the salary typed is saved with no level.
+    <Fact>
+    Public Sub J17_SolicAltSalarial_SalarioDigitado_SalvoSemNivel()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        NiveisK8()
+        Executa("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) VALUES ('A01', 'K7', 'Auxiliar', 0)")
+        Pessoa14("K7")
+        Try
+            Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi.mnuCadOpc(9))
+            NovaSolicitacao(f, 990172, Nothing)
+            NovaSolicitacao(f, 990174, "3400")
+            Assert.Equal("0-3400.00", Valor("SELECT CONCAT(sasNroNivel, '-', sasSalario) FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990174"))
+        Finally
+            Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado IN (990172, 990174)")
+            Fecha()
+        End Try
+    End Sub
+
+    ' A request with level 05 edited: picking level 01, and nothing else, turns Salvar on.
+    <Fact>
+    Public Sub J17_SolicAltSalarial_SoNivelTrocado_LigaSalvar()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        NiveisK8()
+        Try
+            Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi.mnuCadOpc(9))
+            NovaSolicitacao(f, 990172, Nothing)
+            ClicaLinha(f, 990172)
+            Botao(f.CRTBAR1, "EDITA")
+            f.cbNiveis.ListIndex = 1
+            Botao(f.CRTBAR1, "SALVA")
+            Assert.Equal("1-2000.00", Valor("SELECT CONCAT(sasNroNivel, '-', sasSalario) FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990172"))
+        Finally
+            Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990172")
+            Fecha()
+        End Try
+    End Sub
+
     ' The filter's end date typed, then typed again, stays in the box: the box puts its mask on at
     ' each change.
     <Fact>
