@@ -402,14 +402,7 @@ Namespace Global.CR77Lib
         ' Pending (open, situação 0) salary-change requests: pModo 1 counts them, 2 opens their list.
         Public Function CR_fVerifSolicAltSalarial(ByVal pCodEmpresa As String, ByVal pModo As Integer) As Integer
             Dim n As Integer = CInt(CRL_Valor("SELECT COUNT(*) FROM SOLIC_ALTERACAO_SALARIO WHERE sasSituacao = 0"))
-            If pModo = 2 Then
-                Dim f As Object = Nothing
-                For Each fo As Form In Application.OpenForms
-                    If fo.GetType().Name = "f77CadSolicAltSalarial" Then f = fo
-                Next
-                If f Is Nothing Then f = Activator.CreateInstance(Type.GetType("PelmeRa.f77CadSolicAltSalarial"))
-                f.Show()
-            End If
+            If pModo = 2 Then PelmeRa.My.Forms.f77CadSolicAltSalarial.Show()
             Return n
         End Function
 

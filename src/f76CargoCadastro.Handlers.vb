@@ -85,6 +85,11 @@ Partial Friend Class f76CargoCadastro
                     txDenom.SetFocus()
                     Exit Sub
                 End If
+                If Trim(txeESDtLei.ClipText) <> "" And Not IsDate(txeESDtLei.FormattedText) Then
+                    CR77Lib.oErr.CR_Msg(22, 16, "Crítica")
+                    txeESDtLei.SetFocus()
+                    Exit Sub
+                End If
                 sCodCargo = Trim(txCodCargo.Text)
                 With oCargo
                     .CodEmpresa = CR77Lib.P_EmpCargo

@@ -185,6 +185,24 @@ Public Class CadastrosTests
     End Sub
 
     <Fact>
+    Public Sub J12_Cargos_ESocial_DataDaLeiInvalida_Mensagem22()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.OK)
+        Try
+            Dim f = Menu(Of PelmeRa.f76CargoCadastro)(mdi.mnuCadOpc(1))
+            Botao(f.CRTBAR1, "INCLUI")
+            f.txCodCargo.Text = "K3" : f.txDenom.Text = "Cargo K3"
+            f.chkESindCarreiraPublica.Value = 1
+            f.SSTab1.Tab = 1
+            f.txeESDtLei.Text = "31/02/2026"
+            Botao(f.CRTBAR1, "SALVA")
+            Assert.Equal({"Data inválida."}, Avisos)
+            Assert.Same(f.txeESDtLei, f.ActiveControl)
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J15_FuncoesGratificadas_Tabela_Valores_Imprime_Exclui()
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
         Executa("DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = ?", "A01")
@@ -585,7 +603,8 @@ Public Class CadastrosTests
         Executa("INSERT INTO SOLIC_ALTERACAO_SALARIO (sasCodRequisitante, sasCodRequisitado, sasDataRequisicao, sasSituacao, sasSalario) VALUES (990171, 990173, '2026-12-01', 0, 10)")
         Try
             ' the company picked again, as at the start (whose messages Inicia clears)
-            Chama(Inicia(MsgBoxResult.Yes), "cbEmpresa_Click")
+            Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+            Chama(mdi, "cbEmpresa_Click")
             Assert.Contains(Avisos, Function(a) a.StartsWith("Existem solicitações de alteração salarial!"))
             Dim f = Application.OpenForms.OfType(Of PelmeRa.f77CadSolicAltSalarial)().Single()
             Dim achou As Boolean = False
@@ -593,6 +612,9 @@ Public Class CadastrosTests
                 If f.grGrid.TextMatrix(i, 6) = "990173" Then achou = True
             Next
             Assert.True(achou)
+            ' the menu then shows that same list, not a second one
+            Assert.Same(f, Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi.mnuCadOpc(9)))
+            Assert.Single(Application.OpenForms.OfType(Of PelmeRa.f77CadSolicAltSalarial)())
         Finally
             Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990173")
             Fecha()
