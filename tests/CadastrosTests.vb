@@ -283,10 +283,9 @@ Public Class CadastrosTests
             Botao(f.CRTBAR1, "SALVA")
             Assert.True("Tabela Um" = CStr(Valor("SELECT Denominacao FROM CES_TABSAL_HEADER WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodTabela='TS1'")), String.Join("|", Avisos))
 
-            ' a date for the table, then activate it (the date box stays disabled on a table's node, a
-            ' fault outside issue 18: it is enabled here as before)
-            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1"))
-            f.txeDtVigencia.Enabled = True
+            ' a date for the table on its empty date node, then activate it
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1").Child)
+            Assert.True(f.txeDtVigencia.Enabled)
             f.txeDtVigencia.Text = "01/02/2026"
             Clica(f.cmdIncluiVigencia)
             Assert.True(Valor("SELECT Ativa FROM CES_TABSAL_VIGENCIA WHERE CodEmpresa='A01' AND CodTabela='TS1' AND DataVigencia='2026-02-01'") IsNot Nothing, String.Join("|", Avisos))
@@ -344,9 +343,9 @@ Public Class CadastrosTests
             Assert.Null(Valor("SELECT ValorNivel FROM CES_TABSAL_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TS1' AND CodClasse='C1' AND NroNivel=4"))
             n.Close()
 
-            ' a second, inactive date is deleted alone
-            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1"))
-            f.txeDtVigencia.Enabled = True
+            ' a second, inactive date, typed on the first date's node, is deleted alone
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTS1").Child)
+            Assert.True(f.txeDtVigencia.Enabled)
             f.txeDtVigencia.Text = "01/06/2026"
             Clica(f.cmdIncluiVigencia)
             Dim nova As VBLibrary.VB6Node = Nothing
@@ -407,9 +406,9 @@ Public Class CadastrosTests
             Botao(f.CRTBAR1, "SALVA")
             Assert.True(3 = CInt(If(Valor("SELECT NroNiveisPorClasse FROM CES_TABREF_HEADER WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodTabela='TR1'"), 0)), String.Join("|", Avisos))
 
-            ' the date box stays disabled on a table's node (as in J13): enabled here as before
-            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1"))
-            f.txeDtVigencia.Enabled = True
+            ' a date for the table on its empty date node, then activate it
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1").Child)
+            Assert.True(f.txeDtVigencia.Enabled)
             f.txeDtVigencia.Text = "01/02/2026"
             Clica(f.cmdIncluiVigencia)
             Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR1").Child)
