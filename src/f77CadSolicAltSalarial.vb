@@ -168,13 +168,7 @@ Partial Class f77CadSolicAltSalarial
 		
 	End Sub
 	
-	Private Sub cbSituacao_Click() Handles cbSituacao.Click
-		If Not fLoading Then
-			CRTBAR1.CR_SetBarra("2221120")
-		End If
-	End Sub
-	
-	Private Sub cbNiveis_Click() Handles cbNiveis.Click
+	Private Sub cbSituacao_Click() Handles cbSituacao.Click, cbNiveis.Click
 		If Not fLoading Then
 			CRTBAR1.CR_SetBarra("2221120")
 		End If

@@ -171,10 +171,7 @@ Friend Class o77CadSolicAltSalariais
 
         With CR77Lib.oSQL
             If .CR_Traduz(sSQL) Then
-                Dim oCmd As New ADODB.Command
-                oCmd.ActiveConnection = mCnx
-                oCmd.CommandText = .CR_SQLGerado
-                mDset = oCmd.Execute(, New Object() {pCodRequisitante, pCodRequisitado})
+                mDset = CR77LibLogin.fConsultaCnx(mCnx, .CR_SQLGerado, pCodRequisitante, pCodRequisitado)
 
             Else
                 Err.Raise(1019, ctObj & "Carrega", .CR_MsgErro & vbNewLine & .CR_SQLGerado, ctErr)
