@@ -478,16 +478,16 @@ Public Class CadastrosTests
         End Try
     End Sub
 
-    ' Requester 990171 and employee 990172 in position pCargo, the only position of company A01.
+    ' Requester 990171 and employees 990172 and 990174 in position pCargo, the only position of company A01.
     Private Shared Sub Pessoas(ByVal pCargo As String)
-        Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado IN (990171, 990172)")
+        Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado IN (990171, 990172, 990174)")
         Executa("DELETE FROM CES_CARGO WHERE CodEmpresa = ?", "A01")
         Executa("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) VALUES ('A01', ?, 'Analista', 0)", pCargo)
         For Each t In {"MATRICULA_EXTERNA WHERE mteCodPessoa", "PESSOA_PESS WHERE pesCodPessoa", "PESSOA_FIS_FUNC WHERE pffCodPessoa"}
-            Executa("DELETE FROM " & t & " IN (990171, 990172)")
+            Executa("DELETE FROM " & t & " IN (990171, 990172, 990174)")
         Next
-        Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario) VALUES (990172, ?, 0, 3000)", pCargo)
-        For Each c In {990171, 990172}
+        Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario) VALUES (990172, ?, 0, 3000), (990174, ?, 0, 3000)", pCargo, pCargo)
+        For Each c In {990171, 990172, 990174}
             Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteCandidato, mteNroMatrExterno, mteNroFilial, mteNomeExtenso) VALUES (?, 'A01', 0, ?, 1, ?)", c, c - 990000, "Pessoa " & c)
             Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesMatrExterna) VALUES (?, ?, ?)", c, "Pessoa " & c, c - 990000)
         Next
@@ -577,18 +577,7 @@ Public Class CadastrosTests
         End Try
     End Sub
 
-    ' Employee 990174 in position pCargo, beside those of Pessoas, with no request.
-    Private Shared Sub Pessoa14(ByVal pCargo As String)
-        Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado = 990174")
-        For Each t In {"MATRICULA_EXTERNA WHERE mteCodPessoa", "PESSOA_PESS WHERE pesCodPessoa", "PESSOA_FIS_FUNC WHERE pffCodPessoa"}
-            Executa("DELETE FROM " & t & " = 990174")
-        Next
-        Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo, pffNivelSalarial, pffValorSalario) VALUES (990174, ?, 0, 3000)", pCargo)
-        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteCandidato, mteNroMatrExterno, mteNroFilial, mteNomeExtenso) VALUES (990174, 'A01', 0, 174, 1, 'Pessoa 990174')")
-        Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesMatrExterna) VALUES (990174, 'Pessoa 990174', 174)")
-    End Sub
-
-    ' Employee 990172 in position K8, in class C1 of group G1, whose active table has levels 1 (2000,00)
+    ' The employees of Pessoas in position K8, in class C1 of group G1, whose active table has levels 1 (2000,00)
     ' and 5 (2600,00).
     Private Shared Sub NiveisK8()
         GrupoComClasse()
@@ -627,7 +616,6 @@ Public Class CadastrosTests
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
         Executa("DELETE FROM CES_CLASSE_CARGO WHERE CodEmpresa = ?", "A01")
         Pessoas("K7")
-        Pessoa14("K7")
         Try
             Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi.mnuCadOpc(9))
             NovaSolicitacao(f, 990172, "3500")
@@ -655,7 +643,7 @@ Public Class CadastrosTests
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
         NiveisK8()
         Executa("INSERT INTO CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) VALUES ('A01', 'K7', 'Auxiliar', 0)")
-        Pessoa14("K7")
+        Executa("UPDATE PESSOA_FIS_FUNC SET pffCodCargo = 'K7' WHERE pffCodPessoa = 990174")
         Try
             Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi.mnuCadOpc(9))
             NovaSolicitacao(f, 990172, Nothing)

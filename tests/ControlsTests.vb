@@ -29,6 +29,17 @@ Public Class ControlsTests
             f.txDenom.Text = "Grupo de teste"
             Botao(f.CRTBAR1, "SALVA")
             Assert.Equal("Grupo de teste", Valor("SELECT Denominacao FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa = ? AND CodGrupo = ?", "T01", "GT9"))
+            ' The grid shows the row saved: painted, it holds more than one colour.
+            Using bmp As New System.Drawing.Bitmap(f.grGrade.Size.Width, f.grGrade.Size.Height)
+                f.grGrade.DrawToBitmap(bmp, New System.Drawing.Rectangle(0, 0, bmp.Width, bmp.Height))
+                Dim cores As New HashSet(Of Integer)
+                For x As Integer = 0 To bmp.Width - 1
+                    For y As Integer = 0 To bmp.Height - 1
+                        cores.Add(bmp.GetPixel(x, y).ToArgb())
+                    Next
+                Next
+                Assert.True(cores.Count > 1, "a grade ficou de uma cor só")
+            End Using
             ' Saving cancels the edit: the bar is back to its idle state.
             Assert.False(BotaoAtivo(f.CRTBAR1, "SALVA"))
 
@@ -112,33 +123,6 @@ Public Class ControlsTests
             ' The screen takes the person: its tabs open for the history.
             Assert.True(f.SSTab1.Enabled)
         Finally
-            Fecha()
-        End Try
-    End Sub
-
-    ' The group saved shows in the grid: the grid painted holds more than one colour (issue 23).
-    <Fact>
-    Public Sub Grupos_GradePintaOGrupoSalvo()
-        Dim mdi As PelmeRa.MDICSB = Inicia("T01", "Empresa Teste", "ACTRL", MsgBoxResult.Yes)
-        Executa("DELETE FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa = ? AND CodGrupo = ?", "T01", "GT7")
-        Try
-            Dim f = Menu(Of PelmeRa.f76Grupos)(mdi.mnuCadOpc(0))
-            Botao(f.CRTBAR1, "INCLUI")
-            f.txCodGrupo.Text = "GT7"
-            f.txDenom.Text = "Grupo pintado"
-            Botao(f.CRTBAR1, "SALVA")
-            Using bmp As New System.Drawing.Bitmap(f.grGrade.Size.Width, f.grGrade.Size.Height)
-                f.grGrade.DrawToBitmap(bmp, New System.Drawing.Rectangle(0, 0, bmp.Width, bmp.Height))
-                Dim cores As New HashSet(Of Integer)
-                For x As Integer = 0 To bmp.Width - 1
-                    For y As Integer = 0 To bmp.Height - 1
-                        cores.Add(bmp.GetPixel(x, y).ToArgb())
-                    Next
-                Next
-                Assert.True(cores.Count > 1, "a grade ficou de uma cor só")
-            End Using
-        Finally
-            Executa("DELETE FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa = ? AND CodGrupo = ?", "T01", "GT7")
             Fecha()
         End Try
     End Sub
