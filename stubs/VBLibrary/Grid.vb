@@ -476,6 +476,7 @@ Namespace Global.VBLibrary
             For Each rv As KeyValuePair(Of Integer, Integer) In VisibleRows()
                 For Each cv As KeyValuePair(Of Integer, Integer) In vcols
                     Dim r As Integer = rv.Key, c As Integer = cv.Key
+                    If ColW(c) <= 0 Then Continue For
                     Dim rect As New Rectangle(cv.Value, rv.Value, ColW(c), RowH)
                     Dim cell As FlexCell = m_Cells(r)(c)
                     Dim fixedCell As Boolean = r < m_FixedRows OrElse c < m_FixedCols
