@@ -544,15 +544,7 @@ Public Class CadastrosTests
     <Fact>
     Public Sub J17_SolicAltSalarial_NivelEscolhido_SalvoNaInclusaoENaEdicao()
         Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
-        GrupoComClasse()
-        For Each t In {"CES_TABSAL_NIVEL", "CES_TABSAL_VIGENCIA", "CES_TABSAL_HEADER"}
-            Executa("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
-        Next
-        Executa("INSERT INTO CES_CLASSE_CARGO (CodEmpresa, CodGrupo, CodClasse, CodCargo) VALUES ('A01', 'G1', 'C1', 'K8')")
-        Executa("INSERT INTO CES_TABSAL_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao) VALUES ('A01', 'G1', 'TS8', 'Tabela')")
-        Executa("INSERT INTO CES_TABSAL_VIGENCIA (CodEmpresa, CodGrupo, CodTabela, DataVigencia, Ativa) VALUES ('A01', 'G1', 'TS8', '2020-01-01', 1)")
-        Executa("INSERT INTO CES_TABSAL_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES ('A01', 'G1', 'TS8', '2020-01-01', 'C1', 1, 2000), ('A01', 'G1', 'TS8', '2020-01-01', 'C1', 5, 2600)")
-        Pessoas("K8")
+        NiveisK8()
         Try
             Dim f = Menu(Of PelmeRa.f77CadSolicAltSalarial)(mdi.mnuCadOpc(9))
             Botao(f.CRTBAR1, "INCLUI")

@@ -103,12 +103,7 @@ Public Class ValeTransporteTests
         Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Ok)
         Try
             Pessoa()
-            Dim f = Menu(Of PelmeRa.f77VTUtilizacaoVale)(mdi.mnuVTOpc(4))
-            f.optOpc(0).Value = True
-            f.chkTpPessoa.Value = 1
-            f.txeDataInicio.Text = "01/12/2026"
-            f.txeDataFinal.Text = "31/12/2026"
-            f.opCrtApur(1).Value = True
+            Dim f = Mapa(mdi, 1)
             f.txNroDias.Text = "22"
             Botao(f.CRTBAR1, "IMPRIME")
             SemAvisos()
@@ -443,12 +438,7 @@ Public Class ValeTransporteTests
             Executa("DELETE FROM FICHAFINANC_DETALHE WHERE finCodPessoa = ?", 990401)
             Executa("INSERT INTO FICHAFINANC_DETALHE (finCodPessoa, finCodigoRubrica, finDataCompet, finTipoFolhaSecund, FINDTINICVIGENCIA, finDtFimVigencia, finCaracFolha, finValorReferencia) VALUES (?, 777, 202612, '0102', ?, ?, 0, 20)",
                     990401, New Date(2026, 12, 1), New Date(2026, 12, 31))
-            Dim f = Menu(Of PelmeRa.f77VTUtilizacaoVale)(mdi.mnuVTOpc(4))
-            f.optOpc(0).Value = True
-            f.chkTpPessoa.Value = 1
-            f.txeDataInicio.Text = "01/12/2026"
-            f.txeDataFinal.Text = "31/12/2026"
-            f.opCrtApur(3).Value = True
+            Dim f = Mapa(mdi, 3)
             Assert.Equal("01.02", f.grCot.TextMatrix(1, 0))
             Assert.Equal("Mensal", f.grCot.TextMatrix(1, 1))
             f.grCot.Row = 1
@@ -478,12 +468,7 @@ Public Class ValeTransporteTests
             Executa("DELETE FROM SITUACAO_PESSOA WHERE sitCodPessoa = ?", 990401)
             Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitCodSituacao, sitDatainicio, sitDataFim) VALUES (?, '2', ?, ?)", 990401, New Date(2026, 12, 14), New Date(2026, 12, 18))
             Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitCodSituacao, sitDatainicio, sitDataFim) VALUES (?, '5', ?, ?)", 990401, New Date(2026, 12, 21), New Date(2026, 12, 22))
-            Dim f = Menu(Of PelmeRa.f77VTUtilizacaoVale)(mdi.mnuVTOpc(4))
-            f.optOpc(0).Value = True
-            f.chkTpPessoa.Value = 1
-            f.txeDataInicio.Text = "01/12/2026"
-            f.txeDataFinal.Text = "31/12/2026"
-            f.opCrtApur(0).Value = True
+            Dim f = Mapa(mdi, 0)
             Assert.Equal(1, CInt(f.chkFerias.Value))
             Botao(f.CRTBAR1, "IMPRIME")
             Pagina()
@@ -564,6 +549,17 @@ Public Class ValeTransporteTests
         Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitCodSituacao, sitDatainicio, sitDataFim) VALUES (?, '5', ?, ?)", 990401, New Date(2026, 12, 21), New Date(2026, 12, 22))
     End Sub
 
+    ' The Mapa from its menu item, over December 2026 for every person type, with criterion iCriterio.
+    Private Shared Function Mapa(ByVal mdi As PelmeRa.MDICSB, ByVal iCriterio As Integer) As PelmeRa.f77VTUtilizacaoVale
+        Dim f = Menu(Of PelmeRa.f77VTUtilizacaoVale)(mdi.mnuVTOpc(4))
+        f.optOpc(0).Value = True
+        f.chkTpPessoa.Value = 1
+        f.txeDataInicio.Text = "01/12/2026"
+        f.txeDataFinal.Text = "31/12/2026"
+        f.opCrtApur(iCriterio).Value = True
+        Return f
+    End Function
+
     ' Line, vouchers and value of each of person 990401's lines.
     Private Shared Function Vales() As String
         Dim l As New List(Of String)
@@ -582,12 +578,7 @@ Public Class ValeTransporteTests
         Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Ok)
         Try
             DuasLinhas()
-            Dim f = Menu(Of PelmeRa.f77VTUtilizacaoVale)(mdi.mnuVTOpc(4))
-            f.optOpc(0).Value = True
-            f.chkTpPessoa.Value = 1
-            f.txeDataInicio.Text = "01/12/2026"
-            f.txeDataFinal.Text = "31/12/2026"
-            f.opCrtApur(0).Value = True
+            Dim f = Mapa(mdi, 0)
             f.chkFerias.Value = 0
             Botao(f.CRTBAR1, "IMPRIME")
             Assert.Contains("rbutv", Pagina())
