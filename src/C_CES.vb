@@ -182,12 +182,12 @@ Module C_CES
 	
 	
 	''' <summary>
-	''' Reverse of C_fCaracFolhaLit, matching "Normal" exactly. Tipo 6 is not listed, so it falls to
-	''' Case Else and always gives 0, even for "Compl.". Only 0/1 and 3/4 map back and forth.
+	''' Reverse of C_fCaracFolhaLit, matching "Normal" exactly. Tipos 1 and 3 to 6 give 0 or 1, and
+	''' any other tipo except 2 falls to Case Else and gives 0. Only 0/1 and 3/4 map back and forth.
 	''' </summary>
 	Public Function C_fCaracFolhaNum(ByRef pCarac As Object, ByRef pTipo As Short) As Short
 		Select Case pTipo
-			Case 1, 3, 4, 5
+			Case 1, 3, 4, 5, 6
 				If pCarac = "Normal" Then
 					C_fCaracFolhaNum = 0
 				Else
@@ -939,7 +939,7 @@ L154:
 		
 		Dim dValorInt As Double
 		Dim dDecimal As Double
-		Dim iIndice As Short
+		Dim iIndice As Double
 		Dim dValor As Double
 		
 		Select Case pModo
@@ -980,7 +980,7 @@ L154:
 				dDecimal = CInt(pValor) Mod pInterv
 				If dDecimal <> 0 Then
 					' Example: 1230 with pInterv 50 gives Fix(24.6) = 24, so the result is 25 * 50
-					' = 1250. iIndice is Short, so pValor / pInterv must stay within the Short
+					' = 1250. iIndice is Double, so the quotient is not limited to the Short
 					' range.
 					iIndice = Fix(pValor / pInterv)
 					dValorInt = (iIndice + 1) * pInterv
