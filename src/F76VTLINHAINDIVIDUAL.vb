@@ -56,6 +56,7 @@ Friend Class f76VTLinhaIndividual
                     If .Retorno <> 0 Then
                         ' erro de acesso a dados
                         oErr.CR_MSG(548, 16, "Crítica")
+                        lfLoading = False
                         Exit Sub
                     End If
                     ' mostra o dado obtido em tela
@@ -111,6 +112,12 @@ Friend Class f76VTLinhaIndividual
 
             ' Alterar o Dias de VT ou Excluir o Dias de VT
             .Salva()
+            If .Retorno > 2 Then
+                oErr.CR_MSG(.Retorno, 16, "Salva")
+            End If
+            If .Retorno <> 0 Then
+                Exit Sub
+            End If
         End With
         ' Logs the matrícula and the trimmed number of days as typed.
         oAudit.CR_Registra("EdiçãoDiasVT/Matrícula/Dias: " & VT_lidMatricula & "/" & Trim(txDVlTransp.Text))
@@ -679,6 +686,7 @@ Trata_Erro:
         End With
         ' não retornou ok
         If oLinInd.Retorno Then
+            grCot.Redraw = True
             ' retorna cursor do mouse
             Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
             ' cai fora sem dado
