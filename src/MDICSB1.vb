@@ -617,7 +617,7 @@ L0:
         ' Idle seconds are the tick count now minus the tick of the last keyboard or mouse input,
         ' divided by 1000 and rounded to a whole number. For example, 95,400 ms since the last
         ' input gives 95.
-        Dim tempo_ocioso As Short = FormatNumber((CR77LibWAPI.GetTickCount() - stBarraOcios.dwTime) / 1000, 0)
+        Dim tempo_ocioso As Integer = FormatNumber((CR77LibWAPI.GetTickCount() - stBarraOcios.dwTime) / 1000, 0)
 
         ' The lock checks run only while the module is unlocked. Once it is locked, each tick
         ' skips straight to the unlock attempt below.
