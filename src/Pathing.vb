@@ -12,7 +12,7 @@ Module Pathing
         ' The API reads the buffer size in characters from this, so it must match the builder's
         ' capacity.
         Dim size As Integer = sb.Capacity
-        If originalPath(1) = ":"c Then
+        If originalPath.Length >= 2 AndAlso originalPath(1) = ":"c Then
             Select Case originalPath(0)
                 Case "a"c To "z"c, "A"c To "Z"c
                     ' Passes only the drive letter and colon; any nonzero result, such as for a
@@ -24,8 +24,8 @@ Module Pathing
                         Dim dInfo = New System.IO.DirectoryInfo(originalPath)
                         ' Keeps the part after the root, e.g. "X:\Docs\a.txt" has root "X:\" of
                         ' length 3, giving "Docs\a.txt".
-                        subpath = System.IO.Path.GetFullPath(originalPath).Substring(System.IO.Path.GetPathRoot(originalPath).Length)
-                        networkpath = sb.ToString().Trim() + subpath
+                        subpath = System.IO.Path.GetFullPath(originalPath).Substring(System.IO.Path.GetPathRoot(System.IO.Path.GetFullPath(originalPath)).Length)
+                        networkpath = System.IO.Path.Combine(sb.ToString().Trim(), subpath)
                         Return networkpath
                     End If
             End Select
