@@ -74,8 +74,8 @@ Partial Class f76AprovSalarialIndiv
                 End If
             Next ii
 
-            ' cmdEfetiva is enabled as soon as any marked row has both approvers. This loop never
-            ' disables it.
+            ' cmdEfetiva is enabled as soon as any marked row has both approvers, when the user may
+            ' apply salary changes. This loop never disables it.
             For ii = 1 To .Rows - 1
                 .Row = ii
                 .Col = 0
@@ -85,7 +85,7 @@ Partial Class f76AprovSalarialIndiv
                     .Col = 13
                     sAprov02 = .Text
                     If Trim(sAprov01) <> "" And Trim(sAprov02) <> "" Then
-                        cmdEfetiva.Enabled = True
+                        If I_fAprAltSalIndv Then cmdEfetiva.Enabled = True
                         Exit For
                     End If
                 End If
