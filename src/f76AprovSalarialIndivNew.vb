@@ -31,7 +31,7 @@ Friend Class f76AprovSalarialIndivNew
     ''' </summary>
     Dim lCodPessoa As String = ""
 
-    Dim iCodigo As Short
+    Dim iCodigo As Integer
 
     ''' <summary>
     ''' Changing the approval type reloads the pending list for that type, and every mark is
@@ -185,11 +185,11 @@ Erro:
                         .TotalSet = 0
                         .MontaSet(0)
 
-                        ' Every Retorno except 1 lets the change be applied. The salary history is
+                        ' Only a Retorno of 0 lets the change be applied. The salary history is
                         ' written before the approval log entry is deleted, so an error in
                         ' CR_AtualizaCargoSalario jumps to Erro and leaves this pending entry and
                         ' the remaining rows untouched.
-                        If .Retorno <> 1 Then
+                        If .Retorno = 0 Then
 
                             oHistSal.CR_aCodPessoa = .CodPessoa
                             oHistSal.CR_aDataAlteracao = .DataAlteracao
@@ -592,7 +592,7 @@ Erro:
         'Preencha com objetos instanciados como: .... = Nothing
 
         oHistSal = Nothing
-        My.Forms.f76AprovSalarialIndiv = Nothing
+        My.Forms.f76AprovSalarialIndivNew = Nothing
 
 
     End Sub
@@ -905,6 +905,8 @@ Erro:
 
         Dim oAprovador As New o77TipoAprovador
         Dim aAprovador As New Collection
+
+        If lfLoading Then Exit Sub
 
         MousePointer = VBRUN.MousePointerConstants.vbHourglass
 
@@ -1575,6 +1577,7 @@ Erro:
             BuscaCodPessoaAprovador = 0 & rs.Fields("pesCodPessoa").Value
             pCodUsuario = "" & rs.Fields("CodUsuario").Value
         End If
+        rs.Close()
 
 Sair:
         Exit Function
