@@ -437,6 +437,7 @@ Friend Class f76CargoCadastro
                 ' This adds grGradeAux's column 6 to nCount, and nCount then sizes grGrade's
                 ' column 1 below.
                 nCount = nCount + .get_ColWidth(6)
+                .Row = 0
                 .Col = 6
                 .Text = "Confiança"
             Else
