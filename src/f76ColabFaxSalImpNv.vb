@@ -137,8 +137,8 @@ TrataErro:
 
             rsTemp.MoveNext()
         Loop
-        pLstCargo.Visible = True
 Sair:
+        pLstCargo.Visible = True
         If Not rsTemp Is Nothing Then rsTemp.Close()
         rsTemp = Nothing
         Exit Sub
@@ -170,8 +170,8 @@ TrataErro:
             pLstFilial.AddItem(CR77Lib.oLib.CR_fAjustaDireita(CStr(rsTemp.Fields("filNroFilial").Value), 4, "") & "-" & rsTemp.Fields("filNomeFilial").Value)
             rsTemp.MoveNext()
         Loop
-        pLstFilial.Visible = True
 Sair:
+        pLstFilial.Visible = True
         If Not rsTemp Is Nothing Then rsTemp.Close()
         rsTemp = Nothing
         SQL = ""
@@ -205,8 +205,8 @@ TrataErro:
             pLstLotac.AddItem(Strings.Left(Trim(rsTemp.Fields("lotCodlotacao").Value) & Space(10), 10) & "-" & rsTemp.Fields("lotDenominacao").Value)
             rsTemp.MoveNext()
         Loop
-        pLstLotac.Visible = True
 Sair:
+        pLstLotac.Visible = True
         If Not rsTemp Is Nothing Then rsTemp.Close()
         rsTemp = Nothing
         SQL = ""
@@ -311,7 +311,7 @@ TrataErro:
                     LstColab.Selected(i) = False
                 Next i
                 LstColab.Visible = True
-                LstColab.ListIndex = 0
+                If LstColab.ListCount > 0 Then LstColab.ListIndex = 0
             Case 0 'Grupos de Cargos
                 LstGrupos.Visible = False
                 For i = 0 To LstGrupos.ListCount - 1
@@ -371,7 +371,7 @@ TrataErro:
                     LstColab.Selected(i) = True
                 Next i
                 LstColab.Visible = True
-                LstColab.ListIndex = 0
+                If LstColab.ListCount > 0 Then LstColab.ListIndex = 0
             Case 0 'grupo de cargos
                 LstGrupos.Visible = False
                 For i = 0 To LstGrupos.ListCount - 1
