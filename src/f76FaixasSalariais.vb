@@ -314,7 +314,7 @@ L10:
 			' The header becomes "N" plus the level, e.g. column 4 gets "N3".
 			For NroLinha = 2 To .Cols - 1
 				.Col = NroLinha
-				For i = 1 To .Rows - 2
+				For i = 1 To .Rows - 1
 					.Row = i
 					If .Text <> "" Then
 						.set_ColWidth(NroLinha, 1095)
