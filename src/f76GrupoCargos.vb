@@ -12,6 +12,7 @@ Friend Class f76GrupoCargos
     Dim lsUsrPrivInd As String = ""
     Dim sCodClasse As String = ""
     Dim sCodCargo As String = ""
+    Dim sClasseGrade As String = ""
     Dim mCodGrupo As String = ""
     Dim mNomeGrupo As String = ""
 
@@ -283,6 +284,7 @@ L1:
                 Exit Sub
             End If
             sCodClasse = .Text
+            sClasseGrade = .Text
             .Col = 2
             sCodCargo = .Text
             .Col = 3
@@ -374,7 +376,7 @@ L1:
                 With oClsCrg
                     .CodEmpresa = P_EmpCargo
                     .CodGrupo = mCodGrupo
-                    .CodClasse = sCodClasse
+                    .CodClasse = sClasseGrade
                     .CodCargo = sCodCargo
                     .Exclui()
                     If .Retorno = 0 Then
