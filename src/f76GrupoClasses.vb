@@ -15,6 +15,9 @@ Friend Class f76GrupoClasses
 	' Flag de Loading
 	Private lfLoading As Boolean
 	
+	' Flag de Montagem da Grade
+	Private lfMontandoGrade As Boolean
+	
 	' Modo de Edição
 	Private liModoEdicao As Short
 	
@@ -57,6 +60,7 @@ Friend Class f76GrupoClasses
 
         ' Muda Mouse
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+        lfMontandoGrade = True
 
         With grGrade
 
@@ -120,8 +124,8 @@ Friend Class f76GrupoClasses
 
                         ' Le Proxima Linha
                         .LeProximo()
-                        ' Lets other events run while the set is still being read, including
-                        ' clicks that use oClasse.
+                        ' Lets other events run while the set is still being read. Edit and
+                        ' delete clicks are ignored until the grid is filled.
                         VBLibrary.VB6Methods.DoEvents6()
 
                     End While
@@ -135,6 +139,7 @@ Friend Class f76GrupoClasses
 ' Reached on success and through Resume L0 after an error, so the toolbar and cursor are always
 ' restored.
 L0:
+        lfMontandoGrade = False
         ' Habilita Botoes
         CRTBAR1.CR_SetBarra("10222")
 
@@ -253,6 +258,8 @@ L1:
         ' Errors are shown and the handler ends. The toolbar state is not restored.
         On Error GoTo L0
 
+        If lfMontandoGrade And (Button.Key = "EDITA" Or Button.Key = "EXCLUI") Then Exit Sub
+
         Dim sSQL As String = ""
 
         Dim mvarBotao As String = Button.Key
@@ -318,6 +325,9 @@ L1:
                         ' Botões
                         CRTBAR1.CR_SetBarra("20121")
 
+                        ' Modo de Edição
+                        liModoEdicao = 2
+
                     End If
 
                 End With
@@ -334,9 +344,10 @@ L1:
                 ' Monta SQL de Busca
                 sSQL = "SELECT * FROM CES_CLASSE_CARGO"
                 ' Single quotes are doubled so a code containing an apostrophe stays inside the
-                ' SQL literal. This query filters by company and group only.
+                ' SQL literal. This query filters by company, group and class.
                 sSQL = sSQL & " WHERE CodEmpresa='" & Replace(P_EmpCargo, "'", "''") & "'"
                 sSQL = sSQL & " AND CodGrupo='" & Replace(mCodGrupo, "'", "''") & "'"
+                sSQL = sSQL & " AND CodClasse='" & Replace(sCodClasse, "'", "''") & "'"
 
                 ' Verifica Existencia de Dependencias
                 If oModObj.CR_fNaoPodeExcluir(sSQL, "Classes do Grupo") Then Exit Sub
