@@ -74,6 +74,8 @@ Friend Class f76Grupos
                     If .Retorno = 0 Then
                         frEdicao.Enabled = True
                         frEdicao.Caption = "Edição"
+                        liModoEdicao = 0
+                        txCodGrupo.Enabled = False
                         txCodGrupo.Text = .CodGrupo
                         txDenom.Text = .Denominacao
                         ' Delete is enabled only once the record has loaded.
@@ -134,7 +136,7 @@ Friend Class f76Grupos
                     .CodGrupo = sCodGrupo
                     .Denominacao = txDenom.Text
                     Dim lBuscou As Short = .BuscaChave()
-                    ' liModoEdicao is 1 only after INCLUI, and 0 otherwise, since EDITA never sets
+                    ' liModoEdicao is 1 only after INCLUI, and 0 otherwise, since EDITA resets
                     ' it; the audit text below calls anything but 1 an edit.
                     .Salva(liModoEdicao)
                     '--- Se deu erro na gravação ---
@@ -180,6 +182,7 @@ Friend Class f76Grupos
         End Select
         Exit Sub
 Erro_Clicado:
+        lfLoading = False
         Call oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Operação", 0)
     End Sub
 
