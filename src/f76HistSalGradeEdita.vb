@@ -149,7 +149,7 @@ TrataErro:
                 Cancel = True
                 Call CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.TBMAIS1PK)
             Else
-                C_CES.P_CodRetorno = 0
+                If C_CES.P_CodRetorno <> -1 Then C_CES.P_CodRetorno = 0
             End If
         End If
     End Sub
