@@ -164,8 +164,8 @@ L4:
 				Cancel = -1
 				CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBBotoesSALVA)
 			Else
-				' Declining to save reports "nothing saved" to the caller.
-				C_CES.P_CodRetorno = 0
+				' Declining to save keeps the result of any earlier save on this form for the caller.
+				If C_CES.P_CodRetorno <> -1 Then C_CES.P_CodRetorno = 0
 			End If
 		End If
 
