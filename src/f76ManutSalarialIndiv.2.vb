@@ -406,6 +406,7 @@ Partial Friend Class f76ManutSalarialIndiv
                             ' The job and salary are written here. The audit entry, the warning
                             ' and the screen refresh depend on it returning CRServicoOK.
                             .CR_AtualizaCargoSalario()
+                            If .CR_oRetorno <> CRServicoOK Then GoTo Trata_Sai
 
                             '==== Grava Data Alteração Original ====
                             If C_Opcoes.DataAltOriginal Then
