@@ -269,7 +269,7 @@ Erro_BuscaTbSalRef:
 
 			With grDistr
 
-				.Rows = iNroNiveisRef + 2
+				.Rows = iNroNiveis + 2
 				.Row = 0
 				.Col = 0
 				.ColAlignment(0) = 2
@@ -462,17 +462,17 @@ Erro_BuscaTbSalRef:
 
 			dValor = CDbl(txValor.Text)
 
-			' Values above the last limit go to the "Acima de" row and values below the first go
+			' Values above the last limit go to the "Acima de" row and values up to the first go
 			' to row 0.
 			If dValor > vFaixa(iNroNiveisRef) Then
 				iPos = iNroNiveisRef
 				Call MarcaCelula(iPos, dValor)
-			ElseIf dValor < vFaixa(1) Then
+			ElseIf dValor <= vFaixa(1) Then
 				iPos = 0
 				Call MarcaCelula(iPos, dValor)
 			Else
 				For I = 1 To iNroNiveisRef - 1
-					If dValor >= vFaixa(I) And dValor <= vFaixa(I + 1) Then
+					If dValor > vFaixa(I) And dValor <= vFaixa(I + 1) Then
 						iPos = I
 						Call MarcaCelula(iPos, dValor)
 					End If
