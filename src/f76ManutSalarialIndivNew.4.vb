@@ -430,6 +430,9 @@ Partial Friend Class f76ManutSalarialIndivNew
                             .CR_aNroRegistro = lNroRegistro
                             .CR_aNroMatricula = lMatricula
                             .CR_AtualizaCargoSalario()
+                            If .CR_oRetorno <> 0 Then
+                                Exit Select
+                            End If
                             If oModObj.CR_f77GetTipoVinculo(oModObj.CR_fGetTipoPessoa(lCodPessoa)) = 1 Then
                                 oModObj.CR_f77CtrGerEventoAlt("S-2206") 'vinculo CLT
                             ElseIf oModObj.CR_f77GetTipoVinculo(oModObj.CR_fGetTipoPessoa(lCodPessoa)) = 2 Then
