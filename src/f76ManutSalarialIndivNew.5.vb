@@ -60,16 +60,18 @@ L1:
 	
 	
 	Private Sub txAvalDesemp_Change() Handles txAvalDesemp.Change
-		If C_CES.C_Opcoes.AprovReajuste = 1 Then
-			' And is not short-circuit, so both conditions are always evaluated. The approval
-			' option together with a non-zero user level selects the alternative toolbar state.
-			If C_CES.I_fAprAltSalIndv And CR77LibLogin.HSIS.UsrNivel <> 0 Then
-				CRTBAR1.CR_SetBarra(("000220"))
+		If Not lfLoading Then
+			If C_CES.C_Opcoes.AprovReajuste = 1 Then
+				' And is not short-circuit, so both conditions are always evaluated. The approval
+				' option together with a non-zero user level selects the alternative toolbar state.
+				If C_CES.I_fAprAltSalIndv And CR77LibLogin.HSIS.UsrNivel <> 0 Then
+					CRTBAR1.CR_SetBarra(("000220"))
+				Else
+					CRTBAR1.CR_SetBarra(("000110"))
+				End If
 			Else
 				CRTBAR1.CR_SetBarra(("000110"))
 			End If
-		Else
-			CRTBAR1.CR_SetBarra(("000110"))
 		End If
 	End Sub
 	
@@ -99,14 +101,16 @@ L1:
 	
 	
 	Private Sub txLogPess_Change() Handles txLogPess.Change
-		If C_CES.C_Opcoes.AprovReajuste = 1 Then
-			If C_CES.I_fAprAltSalIndv And CR77LibLogin.HSIS.UsrNivel <> 0 Then
-				CRTBAR1.CR_SetBarra(("000220"))
+		If Not lfLoading Then
+			If C_CES.C_Opcoes.AprovReajuste = 1 Then
+				If C_CES.I_fAprAltSalIndv And CR77LibLogin.HSIS.UsrNivel <> 0 Then
+					CRTBAR1.CR_SetBarra(("000220"))
+				Else
+					CRTBAR1.CR_SetBarra(("000110"))
+				End If
 			Else
 				CRTBAR1.CR_SetBarra(("000110"))
 			End If
-		Else
-			CRTBAR1.CR_SetBarra(("000110"))
 		End If
 	End Sub
 	
@@ -213,7 +217,7 @@ L1:
 		
 		Dim vVlrRTG() As Double
 		
-		On Error Resume Next
+		On Error GoTo L1
 		
 		Dim vHist2 As New Stack(Of Integer)
 		
@@ -277,7 +281,7 @@ L1:
 			With grDistr
 				' Row 0 holds "Menos de", rows 1 to iNroNvRTG the bands, and row iNroNvRTG+1 "Mais
 				' de".
-				.Rows = iNroNiveisRef + 2
+				.Rows = iNroNvRTG + 2
 				.Row = 0
 				.Col = 0
 				
@@ -424,6 +428,7 @@ L0:
 		
 		Exit Sub
 		
+L1: 
 		CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Monta Indice RTG", 0)
 		Resume L0
 		
@@ -520,7 +525,7 @@ L0:
 			If dSalAtual > vFaixa(iNroNiveisRef) Then
 				iCodFxVlr = iNroNiveisRef
 				MarcaCelula(iCodFxVlr, dSalAtual)
-			ElseIf dSalAtual < vFaixa(1) Then 
+			ElseIf dSalAtual <= vFaixa(1) Then 
 				iCodFxVlr = 0
 				MarcaCelula(iCodFxVlr, dSalAtual)
 			Else
@@ -528,7 +533,7 @@ L0:
 					' Row i shows the band that ends at vFaixa(i+1). With vFaixa = 1000, 2000,
 					' 3000 the rows are "Até 1000", "Entre 1000,01-2000", "Entre 2000,01-3000" and
 					' "Acima de 3000,01", and a salary of 1500 marks row 1.
-					If dSalAtual >= vFaixa(iNvAux01) And dSalAtual <= vFaixa(iNvAux01 + 1) Then
+					If dSalAtual > vFaixa(iNvAux01) And dSalAtual <= vFaixa(iNvAux01 + 1) Then
 						iCodFxVlr = iNvAux01
 						MarcaCelula(iCodFxVlr, dSalAtual)
 					End If
