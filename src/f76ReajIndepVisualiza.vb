@@ -6,6 +6,8 @@ Friend Class f76ReajIndepVisualiza
     Private lsUsrPrivInd As String = "" 'se usuário tem privilégio
 
 	Private lfLoading As Boolean 'se está carregando o form
+	Private lfMontando As Boolean 'se o grid está sendo montado
+	Private lfRecarregar As Boolean 'se o grid deve ser montado de novo ao terminar
 	Private vtCodPess() As Integer 'matrículas mostrados no grid
 	Private lCodPessoa As Integer
     Private lMatricula As Integer
@@ -119,6 +121,12 @@ Friend Class f76ReajIndepVisualiza
         Dim lCount As Integer
         Dim sCodCargo As String = ""
 
+        If lfMontando Then
+            lfRecarregar = True
+            Exit Sub
+        End If
+        lfMontando = True
+
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 
         txNome.Text = ""
@@ -213,7 +221,13 @@ Friend Class f76ReajIndepVisualiza
 
 L_Final:
 
+        lfMontando = False
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+
+        If lfRecarregar Then
+            lfRecarregar = False
+            sMostraGrid()
+        End If
 
         Exit Sub
 
@@ -226,6 +240,8 @@ L_Erro:
     End Sub
 
     Private Sub grDiss_Click() Handles grDiss.Click
+
+        If lfMontando Then Exit Sub
 
         On Error Resume Next
 
