@@ -163,6 +163,9 @@ TrataErro:
         End If
 
 TrapErro:
+        If RS Is Nothing = False Then
+            RS.Close()
+        End If
         RS = Nothing
         Exit Function
 
