@@ -112,7 +112,7 @@ TrataErro:
 			Exit Sub
 		End If
 		'Não permite reajuste com mesma data de vigência
-		If txTabela.Text = txCTabDest.Text And txVigTab.Text = txDtVigTbDest.Text Then
+		If txTabela.Text = txCTabDest.Text And txVigTab.Text = txDtVigTbDest.FormattedText Then
 			oErr.CR_Msg(180, cCR_16, "Crítica")
 			txDtVigTbDest.SetFocus()
 			Exit Sub
