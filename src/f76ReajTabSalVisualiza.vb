@@ -208,8 +208,8 @@ L1:
                 sFiltro = sFiltro & " AND {CES_CARGO.CodEmpresa} in ['   ', '" & P_EmpCargo & "']"
                 sFiltro = sFiltro & " AND {LOTACAO.lotCodEmpresa} in ['   ', '" & P_EmpLotac & "']"
                 Report1.SelectionFormula = sFiltro
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
-                Report1.SetFormula("IdentReajuste= '" & C_TabCodIdentReaj & "-" & C_TabDescricao & "'", 2)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
+                Report1.SetFormula("IdentReajuste= '" & C_TabCodIdentReaj & "-" & Replace(C_TabDescricao, "'", "''") & "'", 2)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("rcvsds", False, 0)
                 If Not Report1.Action(1) Then
                     oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
