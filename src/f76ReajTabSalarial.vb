@@ -39,7 +39,7 @@ Partial Friend Class f76ReajTabSalarial
         With oTbHdr
             .TipoBanco = HSIS.BDClasse
             .BD = HSIS.BDConexao
-            .CodEmpresa = P_EmpCargo
+            .CodEmpresa = P_EmpTabSalar
             .CodGrupo = sCodGrupo
             .CodTabela = txCodTabOrig.Text
             .DataVigencia = txVigTabOrig.Text
