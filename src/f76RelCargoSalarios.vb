@@ -23,7 +23,7 @@ Partial Class f76RelCargoSalarios
         lsSql = lsSql & " WHERE Habilitado=0"
         ' For numeric codes, ordering by value puts "10" after "9" instead of after "1". The
         ' conversion function depends on the database class.
-        If saTipCod = 1 Then
+        If saTipCod Then
             If HSIS.BDClasse = 0 Then
                 lsSql = lsSql & " ORDER BY Val(Codcargo) ASC"
             ElseIf HSIS.BDClasse = 1 Then
