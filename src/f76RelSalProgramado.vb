@@ -305,8 +305,8 @@ L1:
             If Indice = 1 Then
                 sLotac = PL1.Retorno1
                 txNomeLotacao.Text = PL1.Retorno2
-                optOpc.Item(2).Enabled = True
-                optOpc.Item(2).Value = True
+                optOpc.Item(3).Enabled = True
+                optOpc.Item(3).Value = True
             End If
         End If
 
