@@ -266,7 +266,9 @@ Trata_Erro:
 						End If
 					Next
 					Sql = Sql & ")"
-					' Only the first row returned is read, and this query has no ORDER BY.
+					Sql = Sql & " ORDER BY fihDataPagto DESC"
+					' Only the first row returned is read, which is the latest payment in CompetAnt.
+					If Not dsetaux Is Nothing AndAlso dsetaux.State = ADODB.ObjectStateEnum.adStateOpen Then dsetaux.Close()
 					dsetaux = CR77LibLogin.HSIS.BDConexao.Execute(Sql)
 
 					If dsetaux.EOF = False Then
@@ -334,6 +336,7 @@ Trata_Saida:
 			dsettrb = Nothing
 		End If
 		If Not dsetaux Is Nothing Then
+			If dsetaux.State = ADODB.ObjectStateEnum.adStateOpen Then dsetaux.Close()
 			dsetaux = Nothing
 		End If
 		Exit Function
@@ -417,6 +420,7 @@ Trata_Erro:
 						End If
 					Next
 					Sql = Sql & ")"
+					If Not dsetaux Is Nothing AndAlso dsetaux.State = ADODB.ObjectStateEnum.adStateOpen Then dsetaux.Close()
 					dsetaux = CR77LibLogin.HSIS.BDConexao.Execute(Sql)
 					If dsetaux.EOF Then
 						' ----- resultado de pagametos
@@ -439,6 +443,8 @@ Trata_Erro:
 							End If
 						Next
 						Sql = Sql & ")"
+						Sql = Sql & " ORDER BY fihDataPagto DESC"
+						If Not dsetaux Is Nothing AndAlso dsetaux.State = ADODB.ObjectStateEnum.adStateOpen Then dsetaux.Close()
 						dsetaux = CR77LibLogin.HSIS.BDConexao.Execute(Sql)
 
 						If dsetaux.EOF = False Then
@@ -505,6 +511,7 @@ Trata_Saida:
 			dsettrb = Nothing
 		End If
 		If Not dsetaux Is Nothing Then
+			If dsetaux.State = ADODB.ObjectStateEnum.adStateOpen Then dsetaux.Close()
 			dsetaux = Nothing
 		End If
 		Exit Function
