@@ -378,7 +378,7 @@ ErrorHandler:
 
     Private Sub cbNiveis_Click() Handles cbNiveis.Click
         If lfLoading = False Then
-            If Not (Me.cbNiveis.ListIndex = 0) Then
+            If Me.cbNiveis.ListIndex > 0 Then
                 lblNivelProp.Caption = cbNiveis.ItemData(cbNiveis.ListIndex)
                 ' The salary is the text after the first "-" in the item. For "05-2500,00" that is
                 ' length 10 minus dash position 3, so the right 7 characters give "2500,00". The
@@ -567,6 +567,7 @@ ErrorHandler:
                         End If
                     Else
                         .CodCargoProposto = ""
+                        .CodGrupoProposto = ""
                         .CodClasseProposta = ""
                         .CodTabelaProposta = ""
                         .VigTabelaProposta = ""
@@ -595,6 +596,9 @@ ErrorHandler:
                         .PercOuValorReajuste = CDbl(Me.txRIPercValor.Text)
                         .SalarioProposto = 0
                         .Salva()
+                        If .Retorno <> 0 Then
+                            GoTo SaidaOK
+                        End If
 
                         ' The masked text is read without the slash: the first four digits are the
                         ' year and the last two are the month.
