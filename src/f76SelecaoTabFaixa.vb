@@ -153,6 +153,9 @@ Partial Friend Class f76SelecaoTabFaixa
         Else
             If Indice = 0 Then
                 txTbFx.Text = PL1.Retorno1
+                ' A new table needs a new start date, so Continua waits for the date pick.
+                txTbFxVig.Text = ""
+                cmdContinua.Enabled = False
                 ' The date list needs a table code, so it is enabled only after a table is picked.
                 cmdPList(1).Enabled = True
                 cmdPList(1).SetFocus()
