@@ -271,8 +271,8 @@ Friend Class f76TabGratificacao
                     .CodTabela = Me.txCodTabela.Text
                     .Exclui()
                     If .Retorno = 0 Then
-                        CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crtbCancela)
                         Call oAudit.CR_Registra("Tabela Função Gratificada/Exclui/Função: " & Me.txCodTabela.Text)
+                        CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crtbCancela)
 
                         Call Me.sMostraGrid()
                     End If
@@ -332,6 +332,7 @@ Friend Class f76TabGratificacao
                     .txDenominacao.Text = ""
                     .txeDataVigencia.Text = ""
                     .cmdGratificacoes.Enabled = False
+                    .liModoEdicao = 0
 
                     .CRTBAR1.CR_SetBarra("1022201")
 
