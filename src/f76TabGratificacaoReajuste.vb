@@ -106,7 +106,7 @@ Friend Class f76TabGratificacaoReajuste
             PercentualProg = (100 / .NroRegistros)
 
             wSetProg = 0
-            wContador = 1
+            wContador = 0
             Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
 
             wAuxRetorno = CR77LibView.CR_fSetProgresso("Reajuste das Gratificações", 2, "Reajustando... ", "", 0)
