@@ -224,9 +224,9 @@ L1:
     End Sub
     '##################################################################################
     Private Sub cmdGera_Click() Handles cmdGera.Click
-        ' Runtime errors inside the generation are skipped and execution carries on with the next
-        ' statement, so a failing conversion or save does not stop the loop by itself.
-        On Error Resume Next
+        ' A runtime error inside the generation is shown and stops the run, which then goes
+        ' straight to refreshing the grid.
+        On Error GoTo L1
         Dim ldValorInicial, ldDeltaCalc, ldValorCalc As Double
         Dim liNivel As Short
         Dim i As Short
@@ -258,7 +258,7 @@ L1:
 
         Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
         ldValorInicial = txValorInicial.Text
-        ldDeltaCalc = txDelta.Text
+        If Not optDelta(2).Value Then ldDeltaCalc = txDelta.Text
         ' A percentage below 1 is taken as a rate and turned into a factor, so 0,05 becomes 1,05.
         ' A value of 1 or more is used as the factor itself, so 1,05 and 0,05 give the same
         ' series.
@@ -356,6 +356,10 @@ L0:
         sMostraGrid()
         CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.CANCELA)
         Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+L1:
+        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Geração", 0)
+        Resume L0
     End Sub
     '##################################################################################
     Private Sub cmdOpcArred_Click() Handles cmdOpcArred.Click
@@ -518,6 +522,7 @@ L0:
                 ' lfLoading stops txValor_Change from enabling Save while the fields are filled
                 ' from the record.
                 lfLoading = True
+                liModoEdicao = 0
                 cbClasses.Enabled = False
                 txNivel.Enabled = False
                 With oNvlSal
@@ -570,10 +575,10 @@ L0:
                     .NroNivel = txNivel.Text
                     .Exclui()
                     If .Retorno = 0 Then
-                        CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.CANCELA)
                         ' The audit entry is written only after a successful delete. It identifies
                         ' the level by group, table, class and number.
                         oAudit.CR_Registra("Níveis Salariais/Exclui/Grupo: " & mCodGrupo & "/Tabela:" & mCodTabela & "/Classe:" & sCodClasse & "/Nvl:" & txNivel.Text)
+                        CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.CANCELA)
                         Call sMostraGrid()
                     End If
                 End With
