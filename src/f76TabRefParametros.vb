@@ -10,6 +10,7 @@ Partial Friend Class f76TabRefParametros
     Dim lsUsrPrivInd As String = ""
     Dim liModoEdicao As Short
     Dim lfLoading As Boolean
+    Dim lfFilling As Boolean
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
@@ -72,6 +73,7 @@ Partial Friend Class f76TabRefParametros
         Dim liLinha As Short
         '
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+        lfFilling = True
         '
         With grCot
             ' Dropping to one row first clears rows left from an earlier fill, for example when
@@ -117,6 +119,7 @@ L0:     With oParam
             Loop
         End With
 L1:
+        lfFilling = False
         CRTBAR1.CR_SetBarra("000220")
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
@@ -191,6 +194,7 @@ L2:
             Case "SAI" 'Sai da Janela
                 VBLibrary.VB6Methods.Unload6(Me)
             Case "EDITA" 'Modifica o Registro Corrente
+                If lfFilling Then Exit Sub
                 ' This stops txValor_Change from enabling buttons 6 and 7 while the fields are
                 ' filled from the record.
                 lfLoading = True
@@ -264,6 +268,7 @@ L2:
         End Select
         Exit Sub
 L4:
+        lfLoading = False
         CR_Retorno = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
     End Sub
 
