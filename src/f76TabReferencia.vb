@@ -511,6 +511,7 @@ Trata_Fim:
         Exit Sub
 
 Trata_Erro:
+        lfLoading = False
         BuscaErro = oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Operação", 0)
         Resume Trata_Fim
         Resume
