@@ -141,7 +141,7 @@ Partial Friend Class f76TabSalNiveis
         Dim x As Short
         Dim valor As Double, delta As Double
 
-        ' With Resume Next, a failed conversion or call does not stop the run. Only the Retorno
+        ' With Resume Next, a failed call does not stop the run. Only the input checks, the Retorno
         ' checks and the hourly ceiling check end it early.
         On Error Resume Next
 
@@ -176,6 +176,14 @@ Partial Friend Class f76TabSalNiveis
             End If
         End If
         
+        Err.Clear()
+        itens_max = CShort(txNroNiveis.Text)
+        x = CShort(txNivel.Text)
+        If Err.Number <> 0 Then
+            CR77Lib.oErr.CR_Msg(168, 16, "Crítica")
+            Exit Sub
+        End If
+
         Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
         valor = CDbl(txValorInicial.Text)
         delta = CDbl(txDelta.Text)
@@ -205,7 +213,6 @@ Partial Friend Class f76TabSalNiveis
             If .Retorno = 2 Then GoTo SAIDA
 
             'Grava os outros níveis
-            itens_max = CShort(txNroNiveis.Text)
             ' The count starts at 2 because the first level is already saved. A count of 1 or less
             ' saves only the first level.
             For x = 2 To itens_max
