@@ -211,7 +211,7 @@ TrataErro:
    End Sub
 
    Private Sub sCarregaTabelas()
-       On Error Resume Next
+       On Error GoTo TrataErro
        Dim oNode As VB6Node
        Dim sTab As String = ""
        Dim sTipo As String = ""
