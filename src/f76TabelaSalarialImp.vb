@@ -57,7 +57,7 @@ Friend Class f76TabelaSalarialImp
 		' ******************************************************************
 		' MOSTRA A LINHA DA EMPRESA NO CABECARIO DO RELATORIO
 		' ******************************************************************
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
 
 		' ******************************************************************
 		' SETA A FORMULA PARA COLOCAR INFORMACOES NO CABECALHO
