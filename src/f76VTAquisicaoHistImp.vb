@@ -40,7 +40,7 @@ Friend Class f76VTAquisicaoHistImp
                 Val(Trim(f76VTAquisicaoHistorico.txNroFilial.Text))
         End If
 
-        Report1.SetFormula("NomEmpr= '" & Trim(CR77LibLogin.HSIS.NomeEmpresa) & "'", 1)
+        Report1.SetFormula("NomEmpr= '" & Replace(Trim(CR77LibLogin.HSIS.NomeEmpresa), "'", "''") & "'", 1)
         Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rbhsav", False, 0)
 
         ' Action(1) returns False on failure, and the report's own error code and message are then
