@@ -73,6 +73,10 @@ Friend Class f76VTAquisicaoHistorico
                     Exit Sub
                 End If
 
+                If Trim(txNroFilial.Text) = "" Then
+                    Exit Sub
+                End If
+
                 ' Mode 1 means a new entry and 0 an existing one. Salva is called with 1 or 2 to
                 ' match.
                 VT_ModoOperacao = 1
@@ -91,8 +95,8 @@ Friend Class f76VTAquisicaoHistorico
 
                         .CodLinha = VT_aqvCodLinha
                         .CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
-                        ' Val turns the blank branch text " " into 0, so a save with no branch
-                        ' picked goes out with branch 0.
+                        ' Val turns the blank branch text " " into 0; inclusion is refused above
+                        ' while no branch is picked.
                         .NroFilial = Val(txNroFilial.Text)
                         .DtAquisicao = VT_aqvDtAquisicao
                         .EstqAnt = VT_aqvEstqAnt
