@@ -6,7 +6,7 @@ Partial Friend Class f76VTLinhaIndivEdita
 	Inherits VBLibrary.VB6Form
 	
     ''' <summary>
-    ''' Holds -1 when the dialog is left by SAI or CANCELA, and 0 otherwise. Form_Unload copies the
+    ''' Holds 0 only when the dialog is left by SALVA, and -1 otherwise. Form_Unload copies the
     ''' fields back to the VT_ values only while it is 0.
     ''' </summary>
     Dim lfCancela As Short
@@ -127,7 +127,8 @@ Partial Friend Class f76VTLinhaIndivEdita
                 End If
             End If
 
-            ' lfCancela is still 0 here, so this unload writes the checked values back.
+            ' lfCancela is set to 0 here, so this unload writes the checked values back.
+            lfCancela = 0
             Unload6(Me)
 
         ElseIf Button.Key = "CANCELA" Then
@@ -187,8 +188,8 @@ L1:
             txCodLinha.Enabled = True
         End If
 		
-		' This is reset last, so a normal close after loading saves the values.
-		lfCancela = 0
+		' This is set last, so any close other than SALVA after loading saves nothing.
+		lfCancela = -1
 		
 	End Sub
 	
