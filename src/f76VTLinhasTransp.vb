@@ -303,12 +303,12 @@ TrataErro:
                     End If
                     vComando = "SELECT lprCodLinha FROM LINHA_PRECO WHERE"
                     vComando = vComando & " lprCodLinha='" & Replace(VT_linCodLinha, "'", "''") & "'"
-                    If oModObj.CR_fNaoPodeExcluir(vComando, "Linha por Colaborador") <> 0 Then
+                    If oModObj.CR_fNaoPodeExcluir(vComando, "Preço da Linha") <> 0 Then
                         Exit Sub
                     End If
                     vComando = "SELECT evlCodLinha FROM ESTQ_VALE_TRANSP WHERE"
                     vComando = vComando & " evlCodLinha='" & Replace(VT_linCodLinha, "'", "''") & "'"
-                    If oModObj.CR_fNaoPodeExcluir(vComando, "Linha por Colaborador") <> 0 Then
+                    If oModObj.CR_fNaoPodeExcluir(vComando, "Estoque de Vale Transporte") <> 0 Then
                         Exit Sub
                     End If
                     ' 6 is the Yes answer of a VB message box. Any other answer leaves the line in
@@ -607,6 +607,7 @@ TrataErro:
 
         With HSIS.BDConexao.Execute(vComando, , 0)
             vTotLinha = .Fields("TotReg").Value
+            .Close()
         End With
         With grCot
             If vTotLinha = 0 Then
