@@ -420,6 +420,7 @@ TrataErro:
 		' Changing either date clears the grid and locks both it and the toolbar until Mostra
 		' validates the new period. This way no action can target rows from the old period.
 		CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.CR_TBINCLUI, CRToolBar80.crEnumTBBotaoStatus.CR_TBBOTAO_DESATIVADO)
+		CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.CR_TBEXCLUI, CRToolBar80.crEnumTBBotaoStatus.CR_TBBOTAO_DESATIVADO)
 		CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.CR_TBEDITA, CRToolBar80.crEnumTBBotaoStatus.CR_TBBOTAO_DESATIVADO)
 		CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.CR_TBCANCELA, CRToolBar80.crEnumTBBotaoStatus.CR_TBBOTAO_DESATIVADO)
 
@@ -441,6 +442,7 @@ TrataErro:
 	Private Sub txeDataInicio_Change() Handles txeDataInicio.Change
 
 		CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.CR_TBINCLUI, CRToolBar80.crEnumTBBotaoStatus.CR_TBBOTAO_DESATIVADO)
+		CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.CR_TBEXCLUI, CRToolBar80.crEnumTBBotaoStatus.CR_TBBOTAO_DESATIVADO)
 		CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.CR_TBEDITA, CRToolBar80.crEnumTBBotaoStatus.CR_TBBOTAO_DESATIVADO)
 		CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.CR_TBCANCELA, CRToolBar80.crEnumTBBotaoStatus.CR_TBBOTAO_DESATIVADO)
 
