@@ -57,6 +57,8 @@ Partial Class f77EnquadramentoSalarial
       ' When tables are tied to unions, a union code is required before anything loads. sCodGrupo
       ' stays empty in that case.
       If P_tbsParGbl4 = 1 And Trim(txCodSind.Text) = "" Then
+        SSTab1.Enabled = False
+        grGrade.Rows = 1
         Call oErr.CR_ExibeErros(346, "", VB.vbCritical, "Crítica", 1)
         cmdPList.SetFocus()
         Exit Sub
@@ -315,6 +317,8 @@ TrataErro:
     Dim sCodCargo As String = ""
 
     On Error GoTo TrataErro
+
+    ReDim vCargosGrupo(0)
 
     Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
 
@@ -1142,6 +1146,9 @@ TrataErro:
       dsetaux.MoveNext()
     End While
 
+    dsetaux.Close()
+    dsetaux = Nothing
+
   End Sub
 
   ''' <summary>
@@ -1584,12 +1591,16 @@ TrataErro:
     dsetaux = HSIS.BDConexao.Execute(sSql, , 0)
 
     iNroNivel = 0
-    ' iNioveis counts the rows read so far, across every class returned for the position. The
-    ' variable-step result is this count, not the NroNivel column.
+    ' iNioveis counts the rows read so far within the current class, and restarts when the class
+    ' changes. The variable-step result is this count, not the NroNivel column.
     iNioveis = 1
 
     While Not dsetaux.EOF
 
+      If pCodClasse <> "" & dsetaux.Fields("CodClasse").Value Then
+        iNioveis = 1
+        iNroNivel = 0
+      End If
       pCodClasse = "" & dsetaux.Fields("CodClasse").Value
       ' A null ValorNivel raises an error here, and control goes to TrataErro.
       dValorNivel = dsetaux.Fields("ValorNivel").Value
@@ -1636,6 +1647,8 @@ TrataErro:
     End If
 
 Fim:
+    If Not dsetaux Is Nothing Then dsetaux.Close()
+    dsetaux = Nothing
     fEnquadraSalario = iNroNivel
     Exit Function
 
