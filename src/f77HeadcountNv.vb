@@ -136,6 +136,7 @@ Friend Class f77HeadcountNv
                     ElseIf opEstrLot(2).Value = True Then
                         If chkAgrupLotac.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
                             .NroFilial = 0
+                            sRet = fBuscaHistLotac(dsettrb.Fields("mteCodEmpresa").Value, dsettrb.Fields("mteCodPessoa").Value, dtFim, sLotac, iFilial)
                         Else
                             sRet = fBuscaHistLotac(dsettrb.Fields("mteCodEmpresa").Value, dsettrb.Fields("mteCodPessoa").Value, dtFim, sLotac, iFilial)
 
@@ -187,11 +188,12 @@ Friend Class f77HeadcountNv
                     If opSelPeriodo(0).Value = True Then
                         .QtdAtivos = 1
                     Else
-                        ' DateDiff with "m" counts calendar month changes and ignores the day. A
-                        ' start on 28/02 against dtFim 31/03 gives 1, and a start in the final
-                        ' month gives 0. The result is kept within 0..NrCompet, so a contract from
-                        ' years back still counts 3 in a three-month range.
-                        Dim lqtd As Short = VBLibrary.VB6VariantMethods.DateDiff6("m", dsettrb.Fields("pfuDtInicioContrato").Value, dtFim, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                        ' DateDiff with "m" counts calendar month changes and ignores the day, so
+                        ' one is added for the start month. A start on 28/02 against dtFim 31/03
+                        ' gives 2, and a start in the final month gives 1. The result is kept
+                        ' within 0..NrCompet, so a contract from years back still counts 3 in a
+                        ' three-month range.
+                        Dim lqtd As Short = VBLibrary.VB6VariantMethods.DateDiff6("m", dsettrb.Fields("pfuDtInicioContrato").Value, dtFim, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1
 
                         If lqtd < 0 Then
                             lqtd = 0
@@ -1131,7 +1133,7 @@ TrataErro:
         End Select
         '*** Fim do Tratamento de Erros
 
-        fBuscaHistLotac = True
+        fBuscaHistLotac = False
         Resume Fim
     End Function
 
