@@ -167,22 +167,22 @@ Partial Friend Class f77HistoricoSalImprime
         '-->Busca Mascaras para esta empresa--CGCs, CEI, PIS e CPF
         If CR77Lib.oModObj.CR_fGetMascEdicao(4, "global", CgcMask, CgcFormat) > 0 Then
             nContr = CR77Lib.oErr.CR_Msg(30, 16, "Crítica")
-            Exit Sub
+            GoTo EndImpresstudo
         End If
 
         If CR77Lib.oModObj.CR_fGetMascEdicao(5, "global", CeiMask, CEIFormat) > 0 Then
             nContr = CR77Lib.oErr.CR_Msg(31, 16, "Crítica")
-            Exit Sub
+            GoTo EndImpresstudo
         End If
 
         If CR77Lib.oModObj.CR_fGetMascEdicao(14, "global", NroPismask, NroPisFormat) > 0 Then
             nContr = CR77Lib.oErr.CR_Msg(34, 16, "Crítica")
-            Exit Sub
+            GoTo EndImpresstudo
         End If
 
         If CR77Lib.oModObj.CR_fGetMascEdicao(6, "global", CpfMask, CPFFormat) > 0 Then
             nContr = CR77Lib.oErr.CR_Msg(32, 16, "Crítica")
-            Exit Sub
+            GoTo EndImpresstudo
         End If
 
 
@@ -649,6 +649,7 @@ TrataErro:
 
             lstAltSalarial.Enabled = True
         Else
+            opRel(0).Value = True
             opRel(1).Enabled = False
             txDenomGrupo.Text = ""
             wgCodGrupo = 0
