@@ -318,7 +318,7 @@ Partial Friend Class f77HistoricoSalarial
 
                         .FixedAlignment(0) = MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
                         .FixedAlignment(1) = MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
-                        .FixedAlignment(1) = MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+                        .FixedAlignment(2) = MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
 
                         .ColWidth(0) = 1125 'data
                         .ColWidth(1) = 800 'Código
