@@ -441,7 +441,7 @@ Partial Friend Class f77HistoricoSalarial
 
 							.CR_Salva(CRHstSal80.crEnumHSSelectSet.CR_HS_SET_SALARIO, liModoEdicao)
 							'Inclusão/Alteração da Data Alteração Original do ESocial
-							If Me.IdDataAltOriginal Then
+							If Me.IdDataAltOriginal AndAlso .CR_oRetorno = CR_OK Then
 								oModObj.CR_f77HistSalGravaDataAltOriginal(.CR_aCodPessoa, .CR_aDataAlteracao, .CR_aCodMotivo, txeDataAltOriginal.FormattedText)
 							End If
 							If .CR_oRetorno = CR_OK Then
