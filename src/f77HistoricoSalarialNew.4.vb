@@ -377,7 +377,7 @@ Partial Friend Class f77HistoricoSalarialNew
                     End If
 
                     If Not VB6Methods.IsNumeric6(txVarPercentual.Text) Then
-                        oErr.CR_Msg(CR_Show_Cod_Empresa_Error, vbCritical, "Crítica")
+                        oErr.CR_Msg(CR_Show_Inv_Var_Percent_Error, vbCritical, "Crítica")
                         txVarPercentual.SetFocus()
                         Exit Sub
                     End If
