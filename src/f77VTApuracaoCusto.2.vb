@@ -430,6 +430,8 @@ ErrorHandler:
         StrSql = StrSql & " OR sitDataFim is Null)"
         StrSql = StrSql & " ORDER BY sitDataInicio ASC"
 
+        rSet.Close()
+        rSet = Nothing
         rSet = HSIS.BDConexao.Execute(StrSql, , 0)
         While Not rSet.EOF
 
