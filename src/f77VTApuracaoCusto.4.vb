@@ -158,6 +158,12 @@ vbErrHandler:
             Exit Sub
         End If
 
+        If Not VBLibrary.VB6Methods.IsNumeric6(txCodRub.Text) OrElse Val(txCodRub.Text) > Short.MaxValue OrElse Val(txCodRub.Text) < Short.MinValue Then
+            oErr.CR_Msg(47, 16, "Crítica")
+            txCodRub.SetFocus()
+            Exit Sub
+        End If
+
         ' Row 0 is the header, so data rows are 1 to Rows - 1.
         NReal = grCot.Rows - 1
 
