@@ -716,7 +716,7 @@ Public Function BuscaChave() As Boolean
             BuscaChave = True
       End If
       mBuscaChave = True
-      BuscaChave = True
+      BuscaChave = mChaveExiste
 
 Erro_Cria_Exit:
       rs = Nothing
@@ -816,21 +816,31 @@ Monta_Sql:
                   vSQL = vSQL & "#" & CStr(mValorMedio) & ")"
             Else
                   vSQL = "UPDATE CES_FAIXAS_RTG SET "
+                  vSQL = vSQL & " CodClasse =$[" & mCodClasse & "],"
+                  vSQL = vSQL & " NroNivel = %" & CStr(mNroNivel) & ","
+                  vSQL = vSQL & " CodTabela =$[" & mCodTabela & "],"
+                  vSQL = vSQL & " ValorSalario = #" & CStr(mValorSalario) & ","
+                  vSQL = vSQL & " RTG = #" & CStr(mRTG) & ","
+                  vSQL = vSQL & " PercMinimo = #" & CStr(mPercMinimo) & ","
+                  vSQL = vSQL & " PercMaximo = #" & CStr(mPercMaximo) & ","
+                  vSQL = vSQL & " ValorMinimo = #" & CStr(mValorMinimo) & ","
+                  vSQL = vSQL & " ValorMaximo = #" & CStr(mValorMaximo) & ","
+                  If Trim(mDataUltReajuste) = "" Then
+                        vSQL = vSQL & " DataUltReajuste = NULL,"
+                  Else
+                        vSQL = vSQL & " DataUltReajuste = @" & mDataUltReajuste & ","
+                  End If
+                  vSQL = vSQL & " EnqFaixa =$[" & mEnqFaixa & "],"
+                  vSQL = vSQL & " Adc1Ref = #" & CStr(mAdc1Ref) & ","
+                  vSQL = vSQL & " Adc1Valor = #" & CStr(mAdc1Valor) & ","
+                  vSQL = vSQL & " Adc2Ref = #" & CStr(mAdc2Ref) & ","
+                  vSQL = vSQL & " Adc2Valor = #" & CStr(mAdc2Valor) & ","
+                  vSQL = vSQL & " CodGrupo =$[" & mCodGrupo & "],"
+                  vSQL = vSQL & " ValorMedio = #" & CStr(mValorMedio)
 
                   vSQL = vSQL & " WHERE "
                   vSQL = vSQL & " CodEmpresa =$[" & mCodEmpresa & "]"
                   vSQL = vSQL & " AND CodPessoa = %" & CStr(mCodPessoa)
-                  vSQL = vSQL & " AND CodClasse =$[" & mCodClasse & "]"
-                  vSQL = vSQL & " AND NroNivel = %" & CStr(mNroNivel)
-                  vSQL = vSQL & " AND CodTabela =$[" & mCodTabela & "]"
-                  vSQL = vSQL & " AND ValorSalario = #" & CStr(mValorSalario)
-                  vSQL = vSQL & " AND RTG = #" & CStr(mRTG)
-                  vSQL = vSQL & " AND PercMinimo = #" & CStr(mPercMinimo)
-                  vSQL = vSQL & " AND PercMaximo = #" & CStr(mPercMaximo)
-                  vSQL = vSQL & " AND ValorMinimo = #" & CStr(mValorMinimo)
-                  vSQL = vSQL & " AND ValorMaximo = #" & CStr(mValorMaximo)
-                  vSQL = vSQL & " AND DataUltReajuste = @" & mDataUltReajuste
-                  vSQL = vSQL & " AND EnqFaixa =$[" & mEnqFaixa & "]"
             End If
 
             tabela = CR77Lib.oSQL
@@ -838,6 +848,7 @@ Monta_Sql:
                   mCnx.Execute(tabela.CR_SQLGerado, , -1)
             Else
                   Call CR77Lib.oErr.CR_ExibeErros(1019, tabela.CR_MsgErro & vbNewLine & tabela.CR_SQLGerado, 16, "Método: Salva", 0)
+                  mRetorno = 2
                   Exit Sub
             End If
             tabela = Nothing
