@@ -187,6 +187,8 @@ MontaSet_Err:
 
 		Dim vSql As String
 		Dim hRow_Renamed As Short
+		Dim vRs As ADODB.Recordset
+		Dim vSemLinha As Boolean
 		On Error GoTo Salva_Err
 
 		vSql = "SELECT * FROM GRATIF_PESSOA "
@@ -195,7 +197,12 @@ MontaSet_Err:
 		vSql = vSql & " AND gpsDataVigencia=" & oLib.CR_FormatData(mgpsDataVigencia, mvarTipoBanco)
 		vSql = vSql & " AND gpsCodGratificacao='" & Replace(mgpsCodGratificacao, "'", "''") & "'"
 
-		If mvarCn.Execute(vSql, , 0).EOF = True Then
+		vRs = mvarCn.Execute(vSql, , 0)
+		vSemLinha = vRs.EOF
+		vRs.Close()
+		vRs = Nothing
+
+		If vSemLinha = True Then
 			If pModo = 1 Then
 				hRow_Renamed = 1
 			Else
