@@ -259,7 +259,10 @@ Friend Class o76GratIndividualNew
 
         ' MontaSet may be called repeatedly on the same object, so the previous recordset is
         ' closed before a new one replaces it.
-        If Not mvarDset Is Nothing Then mvarDset.Close()
+        If Not mvarDset Is Nothing Then
+            mvarDset.Close()
+            mvarDset = Nothing
+        End If
 
         ' The join pairs each person's bonus with its GRATIF_VALOR row by table, validity date
         ' and bonus code. A bonus with no value row for CodEmpresa is left out of the result.
@@ -318,7 +321,12 @@ Trata_Erro:
         ' The existence check runs before any write. Mode 1 (insert) stops with error 15 when
         ' the key already exists. Any other mode stops with error 45 when it does not. Neither
         ' case writes anything, and both set Retorno to 2.
-        If (mvarCn.Execute(vSQL, , 0).EOF) Then
+        Dim vRsChave As ADODB.Recordset
+        Dim vNaoExiste As Boolean
+        vRsChave = mvarCn.Execute(vSQL, , 0)
+        vNaoExiste = vRsChave.EOF
+        vRsChave.Close()
+        If (vNaoExiste) Then
             If pModo = 1 Then 'inclusão e não existe registro de outro cadastro c/ a msm chave
                 nTipoManut = 1
             Else
