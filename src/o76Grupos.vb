@@ -114,6 +114,9 @@ Friend Class o76Grupos
 			Exit Sub
 		End If
         
+        If Not mvarDset Is Nothing Then
+            If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
+        End If
         mvarDset = Nothing
         mvarDset = New ADODB.Recordset
 		
@@ -169,6 +172,7 @@ ErrorHandler:
 		
 		If mvarTipoBanco = - 1 Then
 			CR77Lib.oErr.CR_ExibeErros(1020, "", gErrorTipos.CR_Critico, "Método: BuscaChave", 1)
+			mvarRetorno = gRetornoTipos.CR_Interno
             Exit Function
 		End If
 		
@@ -179,13 +183,15 @@ ErrorHandler:
 		Sql = Sql & " AND CodGrupo ='" & Replace(mCodGrupo, "'", "''") & "'"
 		
 		
-		If mvarCn.Execute(Sql, , 0).EOF Then
+		Dim rsChave As ADODB.Recordset = mvarCn.Execute(Sql, , 0)
+		If rsChave.EOF Then
 			mvarChaveExiste = False
 			BuscaChave = False
 		Else
 			mvarChaveExiste = True
 			BuscaChave = True
 		End If
+		rsChave.Close()
 		mvarBuscaChave = True
 		
 SaiFora:
