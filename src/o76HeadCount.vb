@@ -213,6 +213,7 @@ Trata_Erro:
       Exit Sub
     End If
 
+    If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
     mDset = Nothing
     mDset = New ADODB.RecordsetClass
 
@@ -330,6 +331,7 @@ Trata_Erro:
     mBuscaChave = True
 
 Fechar:
+    If Not oDset Is Nothing AndAlso oDset.State <> ADODB.ObjectStateEnum.adStateClosed Then oDset.Close()
     oDset = Nothing
     BuscaChave = bRetorno
     Exit Function
@@ -433,6 +435,7 @@ RetryPoint:
 
     Else  '- Erro ao Traduzir SQL
       Call oErr.CR_ExibeErros(1019, oSql.CR_MsgErro & vbCrLf & oSql.CR_SQLGerado, MsgBoxStyle.Critical, "Método: Salva", 0)
+      mRetorno = 2
       Exit Sub
     End If
     oSql = Nothing
@@ -591,6 +594,7 @@ Trata_Erro:
     On Error Resume Next
 
     'fecha conjunto de dados ativo
+    If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
     mDset = Nothing
     mCnx = Nothing
 
