@@ -312,6 +312,7 @@ L1:
 			' The "" & prefix turns a NULL column into an empty string, so NULL and blank both
 			' count as no first approver.
 			If Trim(CStr("" & Rst.Fields("UsuarioAprovador01").Value)) = "" Then
+				Rst.Close()
 				iCab = "UPDATE RGL_LOG_APROVACAO SET "
 				iCab = iCab & "UsuarioAprovador01 = '" & fSql(pCodUsuario) & "'"
 				iCab = iCab & " WHERE CodPessoa = " & pCodPessoa
@@ -320,6 +321,7 @@ L1:
 				mRetorno = 0
 				Exit Sub
 			ElseIf Trim(CStr("" & Rst.Fields("UsuarioAprovador01").Value)) <> pCodUsuario Then 
+				Rst.Close()
 				iCab = "UPDATE RGL_LOG_APROVACAO SET "
 				iCab = iCab & "UsuarioAprovador02 = '" & fSql(pCodUsuario) & "'"
 				iCab = iCab & " WHERE CodPessoa = " & pCodPessoa
@@ -328,11 +330,13 @@ L1:
 				mRetorno = 0
 				Exit Sub
 			Else
+				Rst.Close()
 				mRetorno = 3
 				pRetorno = 3
 				Exit Sub
 			End If
 		Else
+			Rst.Close()
 			mRetorno = 45
 			Exit Sub
 		End If
@@ -340,6 +344,7 @@ L1:
 		
 L0: 
 		Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: EditaUsuarioAprovacao", 0)
+		If Not Rst Is Nothing AndAlso Rst.State = ADODB.ObjectStateEnum.adStateOpen Then Rst.Close()
 		mRetorno = 2
 		
 	End Sub
@@ -753,6 +758,7 @@ L2:
 		End If
 		
 		' Drops the previous set, so an earlier walk with LeProximo cannot be continued.
+		If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		
@@ -905,17 +911,16 @@ L0:
         ' previous values.
         If CR77LibLogin.HSIS.CustomID = "CST0021" Then
             mUsuarioAprovador03 = "" & mDset.Fields("UsuarioAprovador03").Value
-            ' Unlike the approver columns, these are read without the "" & prefix. A NULL in any
-            ' of them raises an error, jumps to L0 with mRetorno 2, and leaves the later fields
-            ' unloaded.
-            mLogPessoal0 = mDset.Fields("LogPessoal0").Value
-            mLogPessoal1 = mDset.Fields("LogPessoal1").Value
-            mLogPessoal2 = mDset.Fields("LogPessoal2").Value
-            mLogPessoal3 = mDset.Fields("LogPessoal3").Value
-            mAvalDesemp0 = mDset.Fields("AvalDesemp0").Value
-            mAvalDesemp1 = mDset.Fields("AvalDesemp1").Value
-            mAvalDesemp2 = mDset.Fields("AvalDesemp2").Value
-            mAvalDesemp3 = mDset.Fields("AvalDesemp3").Value
+            ' Like the approver columns, these are read with the "" & prefix, so a NULL is read
+            ' as an empty string.
+            mLogPessoal0 = "" & mDset.Fields("LogPessoal0").Value
+            mLogPessoal1 = "" & mDset.Fields("LogPessoal1").Value
+            mLogPessoal2 = "" & mDset.Fields("LogPessoal2").Value
+            mLogPessoal3 = "" & mDset.Fields("LogPessoal3").Value
+            mAvalDesemp0 = "" & mDset.Fields("AvalDesemp0").Value
+            mAvalDesemp1 = "" & mDset.Fields("AvalDesemp1").Value
+            mAvalDesemp2 = "" & mDset.Fields("AvalDesemp2").Value
+            mAvalDesemp3 = "" & mDset.Fields("AvalDesemp3").Value
         End If
 
         ' With the flag off, the column is not read and the value is left blank.
