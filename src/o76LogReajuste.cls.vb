@@ -226,6 +226,7 @@ Friend Class o76LogReajuste : Implements IDisposable
         End If
         ' Any recordset from an earlier call is dropped. A new call restarts the listing from the
         ' first row.
+        If Not mDset Is Nothing AndAlso mDset.State <> 0 Then mDset.Close()
         mDset = Nothing
         mDset = New ADODB.Recordset
 
@@ -422,6 +423,7 @@ MontaSQL:
                 mCnx.Execute(.CR_SQLGerado, , -1)
             Else
                 CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -684,6 +686,7 @@ TrataErro:
 
         On Error Resume Next
 
+        If Not mDset Is Nothing AndAlso mDset.State <> 0 Then mDset.Close()
         mDset = Nothing
 
     End Sub
