@@ -288,6 +288,7 @@ Sai_Funcao:
     ' Both the normal exit and the error path pass through here, so the recordset reference is
     ' always released.
     If Not mRs Is Nothing Then
+      If (mRs.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mRs.Close()
       mRs = Nothing
     End If
 
@@ -377,6 +378,7 @@ Monta_Instrucao:
         Me.mCnx.Execute(.CR_SQLGerado)
       Else
         CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+        mRetorno = 2
         Exit Sub
       End If
       '--------------------------------------------------------------------
@@ -465,7 +467,11 @@ Trata_Erro:
     vInstrucao = vInstrucao & " CodEmpresa =$[" & CR77Lib.oLib.CR_fCheckTexto(mCodEmpresa) & "]"
     vInstrucao = vInstrucao & " AND CodIdentReaj =$[" & CR77Lib.oLib.CR_fCheckTexto(mCodIdentReaj) & "]"
     vInstrucao = vInstrucao & " AND Descricao =$[" & CR77Lib.oLib.CR_fCheckTexto(mDescricao) & "]"
-    vInstrucao &= " AND DataIdentReaj = @" & mDataIdentReaj
+    If Trim(CType(mDataIdentReaj, String)) = "" Then
+      vInstrucao &= " AND DataIdentReaj IS NULL"
+    Else
+      vInstrucao &= " AND DataIdentReaj = @" & mDataIdentReaj
+    End If
 
     With CR77Lib.oSQL
       '--------------------------------------------------------------------
