@@ -120,7 +120,7 @@ Erro_Salva:
         mvarParNroSeq = mvarDset.Fields("parInsNroSequencial").Value
         ' Concatenating with "" turns a DBNull name into an empty string.
         mvarNomeParam = "" & mvarDset.Fields("parInsNomeParametro").Value
-        mvarParConteudo = Trim(mvarDset.Fields("parInsConteudoParam").Value)
+        mvarParConteudo = Trim("" & mvarDset.Fields("parInsConteudoParam").Value)
         mvarRetorno = 0
 
         Exit Sub
@@ -169,6 +169,7 @@ Erro_LeProximo:
 
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
+        If Not mvarDset Is Nothing Then mvarDset.Close()
         mvarDset = Nothing
     End Sub
 #Region "IDisposable Support"
