@@ -320,7 +320,7 @@ Friend Class o76ReajIndependente
                 ' the next start is 4.
                 lPosIni = lPosFin + 1
             Loop
-            sSQL = sSQL & ")"
+            If lPosIni > 1 Then sSQL = sSQL & ")"
         End If
 
         ' Same splitting as the union list, applied to job codes.
@@ -497,6 +497,7 @@ Erro_Exclui:
             Else
                 Dim iResult As Short
                 iResult = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, vbCritical, "Método: EscreveLog", 0)
+                mvarRetorno = 2
                 Exit Sub
             End If
         End With
@@ -699,6 +700,10 @@ Erro_MoveDados:
             SQL = SQL & ")"
         End If
 
+        If mvarDataAdmissao <> "" Then
+            SQL = SQL & " AND pfuDtInicioContrato <= " & oLib.CR_FormatData(CStr(mvarDataAdmissao), mvarTipoBanco)
+        End If
+
         Rst = mvarCn.Execute(SQL, , 0)
 
         If Not Rst.EOF Then
@@ -708,6 +713,7 @@ Erro_MoveDados:
         End If
 
 Sai_Nro:
+        If Not Rst Is Nothing AndAlso Rst.State <> ADODB.ObjectStateEnum.adStateClosed Then Rst.Close()
         Rst = Nothing
         Exit Function
 
