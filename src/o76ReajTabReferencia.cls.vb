@@ -157,6 +157,7 @@ Friend Class o76ReajTabReferencia
         mSql = mSql & " WHERE CodEmpresa='" & fSqlTexto(mCodEmpresa) & "'"
         mSql = mSql & " AND Codgrupo='" & fSqlTexto(mCodGrupo) & "'"
         mSql = mSql & " AND CodTabela='" & fSqlTexto(mCodTabDest) & "'"
+        mRs.Close()
         mRs = mCnx.Execute(mSql, , 0)
         ' mStatus 0 means the target header is missing, 1 means the header exists without this
         ' validity date, and 2 means both exist. Only in case 2 are the old levels cleared, and in
@@ -171,6 +172,7 @@ Friend Class o76ReajTabReferencia
             mSql = mSql & " AND Codgrupo='" & fSqlTexto(mCodGrupo) & "'"
             mSql = mSql & " AND CodTabela='" & fSqlTexto(mCodTabDest) & "'"
             mSql = mSql & " AND DataVigencia=" & CR77Lib.oLib.CR_FormatData(CStr(mDtVigDest), mBDClasse)
+            mRs.Close()
             mRs = mCnx.Execute(mSql, , 0)
             If mRs.EOF = False Then
                 mStatus = 2
@@ -229,6 +231,9 @@ Friend Class o76ReajTabReferencia
         mRetorno = 0
 Inicializa_Fim:
 
+        If Not mRs Is Nothing Then
+            If mRs.State <> ADODB.ObjectStateEnum.adStateClosed Then mRs.Close()
+        End If
         mRs = Nothing
         Exit Sub
 Inicializa_Erro:
