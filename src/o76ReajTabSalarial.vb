@@ -469,6 +469,7 @@ L0:
         mvarConsulta = "SELECT * FROM CES_TABSAL_NIVEL"
         ' The old cursor is dropped before the query, so a failed query leaves no stale level row
         ' to read.
+        If Not mvarDNvl Is Nothing AndAlso mvarDNvl.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDNvl.Close()
         mvarDNvl = Nothing
         mvarConsulta = mvarConsulta & " WHERE CodEmpresa='" & SqlTexto(mvarCodEmpresa) & "'"
         mvarConsulta = mvarConsulta & " AND CodGrupo='" & SqlTexto(mvarCodGrupo) & "'"
@@ -764,6 +765,7 @@ L1:
             GetValor = CR77Lib.oLib.CR_fFormataValor(mvarNRec.Fields("ValorNivel").Value)
         End If
 L0:
+        If Not mvarNRec Is Nothing AndAlso mvarNRec.State = ADODB.ObjectStateEnum.adStateOpen Then mvarNRec.Close()
         mvarNRec = Nothing
         Exit Function
 L1:
@@ -794,7 +796,7 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Errors from MoveNext are ignored. Callers should loop while Retorno is 0 and stop at 1 or 2.
+    ''' An error from MoveNext sets Retorno to 2. Callers should loop while Retorno is 0 and stop at 1 or 2.
     ''' </summary>
     Public Sub NivelLeProximo()
 
@@ -803,8 +805,11 @@ L0:
         If mvarDNvl Is Nothing Then
             mvarRetorno = 1
         Else
+            Err.Clear()
             mvarDNvl.MoveNext()
-            If mvarDNvl.EOF Then
+            If Err.Number <> 0 Then
+                mvarRetorno = 2
+            ElseIf mvarDNvl.EOF Then
                 mvarRetorno = 1
             Else
                 Call sMoveDadosNvl()
@@ -823,8 +828,11 @@ L0:
         If mvarDPes Is Nothing Then
             mvarRetorno = 1
         Else
+            Err.Clear()
             mvarDPes.MoveNext()
-            If mvarDPes.EOF Then
+            If Err.Number <> 0 Then
+                mvarRetorno = 2
+            ElseIf mvarDPes.EOF Then
                 mvarRetorno = 1
             Else
                 Call sMoveDadosPes()
