@@ -263,6 +263,7 @@ Friend Class o76RsmSalar
         ' Existence is kept only in mChaveExiste, and Salva reads it from there.
         BuscaChave = True
 Fim_:
+        If Not dset Is Nothing AndAlso dset.State = ADODB.ObjectStateEnum.adStateOpen Then dset.Close()
         dset = Nothing
         Exit Function
 Err_:
@@ -367,6 +368,7 @@ Tenta_de_novo:
             mCnx.Execute(cSQL.CR_SQLGerado)
         Else
             CR77Lib.oErr.CR_ExibeErros(1019, cSQL.CR_MsgErro & vbCrLf & cSQL.CR_SQLGerado, 16, "Método: " & "Salva", 0)
+            mRetorno = 2
             Exit Sub
         End If
         cSQL = Nothing
