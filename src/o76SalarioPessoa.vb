@@ -148,7 +148,10 @@ Friend Class o76SalarioPessoa
             Exit Sub
         End If
 
-        ' The previous result set is dropped, so LeProximo continues from the new query.
+        ' The previous result set is closed and dropped, so LeProximo continues from the new query.
+        If Not mvarDset Is Nothing Then
+            If (mvarDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mvarDset.Close()
+        End If
         mvarDset = Nothing
 
         ' The join limits rows to positions of the given company. If the position is not in
@@ -185,6 +188,7 @@ MontaSetErr:
     ''' </summary>
     Public Sub Salva()
         Dim vSQL As String
+        Dim vRs As ADODB.Recordset
 
         On Error GoTo SalvaErr
 
@@ -192,10 +196,13 @@ MontaSetErr:
         vSQL = vSQL & " WHERE pffCodPessoa=" & mpffCodPessoa
 
         ' With no row for CodPessoa, the method stops with Retorno 45 before running any UPDATE.
-        If mvarCn.Execute(vSQL, , 0).EOF Then
+        vRs = mvarCn.Execute(vSQL, , 0)
+        If vRs.EOF Then
+            vRs.Close()
             mvarRetorno = 45
             Exit Sub
         End If
+        vRs.Close()
 
         vSQL = "UPDATE PESSOA_FIS_FUNC "
         vSQL = vSQL & " SET pffCodCargo='" & Replace(mpffCodCargo, "'", "''") & "'"
@@ -272,7 +279,7 @@ SalvaErr:
 
         ' Concatenating with an empty string turns a null union code into "".
         mpffCodSindicato = "" & mvarDset.Fields("pffCodSindicato").Value
-        mcrgDenominacao = mvarDset.Fields("Denominacao").Value
+        mcrgDenominacao = "" & mvarDset.Fields("Denominacao").Value
 
         'pffCodTabSalarial
         If IsDBNull(mvarDset.Fields("pffCodTabSalarial").Value) Then
