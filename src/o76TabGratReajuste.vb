@@ -190,8 +190,8 @@ Friend Class o76TabGratReajuste
 
     On Error GoTo Erro_Leitura
 
-    ' The count runs first. A count of 0, whether from no rows or a failed query, returns 1 and
-    ' leaves any earlier recordset open.
+    ' The count runs first. A count of 0 returns 1 and leaves any earlier recordset open. A failed
+    ' count is handled as an error.
     mvarNroRegs = fCalcNroRegs1()
     If mvarNroRegs = 0 Then
       mvarRetorno = 1
@@ -330,14 +330,16 @@ Erro_Leitura:
     AtualizaGratifPessoa = False
 
     ' Any existing link at the destination is removed first, so the UPDATE cannot leave two links
-    ' for the person there. If destination and origin are the same, this delete removes the link
-    ' and the UPDATE then matches nothing.
-    wSql = "DELETE FROM GRATIF_PESSOA"
-    wSql = wSql & " WHERE gpsCodPessoa=" & pCdPess
-    wSql = wSql & " AND gpsCodTabela=?"
-    wSql = wSql & " AND gpsDataVigencia=" & oLib.CR_FormatData(pVigD, mvarTipoBanco)
+    ' for the person there. If destination and origin are the same, the delete is skipped and the
+    ' link stays.
+    If pTabD <> pTabO Or oLib.CR_FormatData(pVigD, mvarTipoBanco) <> oLib.CR_FormatData(pVigO, mvarTipoBanco) Then
+      wSql = "DELETE FROM GRATIF_PESSOA"
+      wSql = wSql & " WHERE gpsCodPessoa=" & pCdPess
+      wSql = wSql & " AND gpsCodTabela=?"
+      wSql = wSql & " AND gpsDataVigencia=" & oLib.CR_FormatData(pVigD, mvarTipoBanco)
 
-    fExecuta(wSql, pTabD)
+      fExecuta(wSql, pTabD)
+    End If
 
     wSql = "UPDATE GRATIF_PESSOA SET "
     wSql = wSql & " gpsCodTabela=?,"
@@ -383,8 +385,8 @@ Erro_Leitura:
     Dim wSql As String
     Dim wDset As ADODB.Recordset
 
-    ' Any failure leaves the result at 0, which callers treat as "no rows" and not as an error.
-    On Error Resume Next
+    ' Any failure is passed on to the caller's error handler.
+    On Error GoTo 0
 
     fCalcNroRegs1 = 0
 
@@ -410,18 +412,18 @@ Erro_Leitura:
   End Function
 
   ''' <summary>
-  ''' This count does not join PESSOA_FIS_FUNC, while MontaSetEfet does.
+  ''' This count uses the same joins as MontaSetEfet, including PESSOA_FIS_FUNC.
   ''' </summary>
   Private Function fCalcNroRegs(ByVal pEmp As String) As Integer
     Dim wSql As String
     Dim wDset As ADODB.Recordset
 
-    On Error Resume Next
+    On Error GoTo 0
 
     fCalcNroRegs = 0
 
     wSql = "SELECT Count(*) AS C"
-    wSql = wSql & " FROM  GRATIF_PESSOA,GRATIF_VALOR,MATRICULA_EXTERNA "
+    wSql = wSql & " FROM  GRATIF_PESSOA,GRATIF_VALOR,MATRICULA_EXTERNA,PESSOA_FIS_FUNC "
     wSql = wSql & " WHERE "
     wSql = wSql & " gvlCodEmpresa=?"
     wSql = wSql & " AND gpsCodTabela=?"
@@ -429,6 +431,7 @@ Erro_Leitura:
     wSql = wSql & " AND gpsDataVigencia=" & oLib.CR_FormatData(mgvlDataVigencia, mvarTipoBanco)
     wSql = wSql & " AND gpsDataVigencia=gvlDataVigencia"
     wSql = wSql & " AND gpsCodGratificacao=gvlCodGratificacao"
+    wSql = wSql & " AND gpsCodPessoa=pffCodPessoa"
     wSql = wSql & " AND mteCodEmpresa=?"
     wSql = wSql & " AND gpsCodPessoa=mteCodPessoa"
     wSql = wSql & " AND mteUltSituacao<>'3'"
@@ -471,7 +474,6 @@ Erro_Leitura:
     If Not wDset.EOF Then
       mvarRetorno = 0
       mvarExiteTab = True
-      Exit Sub
     End If
 
 Sai:
