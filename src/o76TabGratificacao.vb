@@ -118,6 +118,7 @@ Friend Class o76TabGratificacao
             mvarRetorno = 2
             Exit Sub
         End If
+        If Not mvarDset Is Nothing AndAlso mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
         mvarDset = Nothing
         wSQL = "SELECT * FROM GRATIFICACAO "
         wSQL = wSQL & " WHERE gtfCodEmpresa = '" & Replace(CodEmpresa, "'", "''") & "'"
