@@ -191,17 +191,20 @@ Friend Class o76TabRefParam
         ' Deletes the existing levels before writing, so no level from a previous, larger spread
         ' is left behind.
         Call Exclui()
+        If mvarRetorno <> 0 Then GoTo L0
 
         ' Walks downward from the centre. Each step lowers the percentage by one more mPerc.
-        For i = 1 To pNroNiveis - mNivelCentral
+        For i = 1 To mNivelCentral - 1
             Me.NroParametro() = mNivelCentral - i
             Me.Percentual() = 100 - (mCount * mPerc)
             Call Salva()
+            If mvarRetorno <> 0 Then GoTo L0
             mCount = mCount + 1
         Next
         Me.NroParametro() = mNivelCentral
         Me.Percentual() = 100
         Call Salva()
+        If mvarRetorno <> 0 Then GoTo L0
 
         mCount = 1
 
@@ -210,11 +213,12 @@ Friend Class o76TabRefParam
             Me.NroParametro() = j
             Me.Percentual() = 100 + (mCount * mPerc)
             Call Salva()
+            If mvarRetorno <> 0 Then GoTo L0
             mCount = mCount + 1
         Next
 
         ' Exclui and Salva trap their own errors and record them in Retorno, so those errors never
-        ' reach L1. Retorno holds only the result of the last Salva.
+        ' reach L1. A failure recorded in Retorno stops the rebuild and the function returns False.
         CriaParametrosPadrao = True
 L0:
         Exit Function
@@ -245,6 +249,9 @@ L1:
             Exit Sub
         End If
 
+        If Not mvarDset Is Nothing Then
+            If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
+        End If
         mvarDset = Nothing
         mvarDset = New ADODB.Recordset
         mSQL = "SELECT * FROM CES_TABREF_PARAMETRO"
@@ -292,7 +299,7 @@ L0:
         mSQL = mSQL & " AND CodTabela ='" & fTextoSQL(mCodTabela) & "'"
         mSQL = mSQL & " AND NroParametro = " & CStr(mNroParametro)
 
-        ' An error in this lookup leaves mInclui at 0, so a retry from L0 runs the UPDATE.
+        ' An error in this lookup is retried by rerunning the lookup itself.
         If mvarCn.Execute(mSQL, , 0).EOF Then
             mInclui = 1
         Else
@@ -331,11 +338,11 @@ L1:
         Exit Sub
 
 L2:
-        ' A return of 4 (MsgBoxResult.Retry) reruns the write with the same SQL choice. Any other
+        ' A return of 4 (MsgBoxResult.Retry) reruns the statement that failed. Any other
         ' answer sets Retorno to 2.
         Select Case CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Método: Salva", 0)
             Case 4
-                Resume L0
+                Resume
         End Select
         mvarRetorno = 2
         Resume L1
@@ -461,6 +468,9 @@ L0:
 
 	Private Sub Class_Terminate_VB6()
         On Error Resume Next
+        If Not mvarDset Is Nothing Then
+            If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
+        End If
         mvarDset = Nothing
 
 	End Sub
@@ -476,7 +486,7 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Drops only the recordset reference. The connection set through BD is left open.
+    ''' Closes and drops only the recordset. The connection set through BD is left open.
     ''' </summary>
     Protected Overridable Overloads Sub Dispose(ByVal disposing As Boolean)
         Class_Terminate_VB6()
