@@ -378,6 +378,7 @@ Sair:
 Err_Renamed:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "BuscaFaixasSalariais", 0)
+        mvarRetorno = 2
         Resume Sair
 
     End Sub
@@ -419,6 +420,7 @@ Err_Renamed:
             mFind = mFind & " AND CodTabela='" & SqlTexto(mCodTabela) & "'"
             mFind = mFind & " AND DataVigencia=" & CR77Lib.oLib.CR_FormatData(mDataVigencia, mvarTipoBanco)
 
+            mRs.Close()
             mRs = mvarCn.Execute(mFind, , 0)
             If mRs.EOF = False Then
                 pMaxN = 0 & mRs.Fields("NV").Value
@@ -427,6 +429,7 @@ Err_Renamed:
         End If
 
 Sair:
+        If Not mRs Is Nothing AndAlso mRs.State = ADODB.ObjectStateEnum.adStateOpen Then mRs.Close()
         mRs = Nothing
         Exit Function
 
@@ -930,6 +933,7 @@ Sair:
 Err_Renamed:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Busca Níveis", 0)
+        mvarRetorno = 2
         Resume Sair
 
     End Function
