@@ -459,6 +459,10 @@ trata_erro:
 trata_erro:
         Call oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: IncluiVigencia", 0)
         mvarRetorno = 2
+        If Not rs Is Nothing Then
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
+        End If
+        rs = Nothing
     End Sub
 
     Public Sub Salva(ByVal pModo As Short)
