@@ -206,8 +206,9 @@ Friend Class o77CadJobId
             Exit Sub
         End If
 
-        ' Any earlier recordset is dropped, so LeProximo always walks the set from the latest
+        ' Any earlier recordset is closed and dropped, so LeProximo always walks the set from the latest
         ' call.
+        If Not mDset Is Nothing AndAlso (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
         mDset = Nothing
         mDset = New ADODB.Recordset
         mJobId = New Microsoft.VisualBasic.Collection
@@ -293,6 +294,7 @@ TrataErro:
 
 BuscaChave_Sai:
 
+        If Not rs Is Nothing AndAlso (rs.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
         rs = Nothing
         Exit Function
 
@@ -383,6 +385,7 @@ Salva_Monta:
                 mCnx.Execute(.CR_SQLGerado, , ADODB.ExecuteOptionEnum.adOptionUnspecified)
             Else
                 Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -494,6 +497,7 @@ TrataErro:
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
 
+        If Not mDset Is Nothing AndAlso (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
     End Sub
