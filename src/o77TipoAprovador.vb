@@ -176,6 +176,10 @@ Friend Class o77TipoAprovador
 
         ' Only the first row is used, so ASC picks the lowest TipoAprovador of the user and DESC
         ' the highest.
+        If Not (mvarDset Is Nothing) Then
+            mvarDset.Close()
+            mvarDset = Nothing
+        End If
         mvarDset = mvarCn.Execute(mSql, , 0)
         ' With no row, the properties keep their previous values.
         If (mvarDset.EOF) Then Exit Sub
@@ -226,6 +230,10 @@ TrataErro:
             mSql = mSql & " ORDER BY TipoAprovador DESC "
         End If
 
+        If Not (mvarDset Is Nothing) Then
+            mvarDset.Close()
+            mvarDset = Nothing
+        End If
         mvarDset = mvarCn.Execute(mSql, , 0)
 
         Do While Not mvarDset.EOF
@@ -325,12 +333,14 @@ TrataErro:
             mvarDset = Nothing
         End If
 
-        mSql = "LOTACAO,EMPRESA_DESCRITOR "
+        mSql = "SELECT dcrCodEmpLotac FROM LOTACAO,EMPRESA_DESCRITOR "
         mSql = mSql & " WHERE lotCodEmpresa=dcrCodEmpLotac"
         mSql = mSql & " AND dcrCodEmpresa='" & fSqlTexto(mCodEmpresa) & "'"
 
         mvarDset = mvarCn.Execute(mSql, , 0)
         mCodEmpLotac = mvarDset.Fields("dcrCodEmpLotac").Value
+        mvarDset.Close()
+        mvarDset = Nothing
 
         ' Departments are matched by mCodEmpLotac, the company code read above, and the join
         ' brings in lotDenominacao for sMoveDados.
@@ -449,7 +459,7 @@ TrataErro:
         ' The delete runs first, so the three inserts replace the approvers of this company,
         ' branch and department instead of adding duplicates. If an insert fails, the statements
         ' already run stay in effect and Retorno becomes 2.
-        If vModo = 1 Then
+        If vModo = 1 Or vModo = 0 Then
 
             mSql = "DELETE FROM CES_TIPO_APROVADOR"
             mSql = mSql & " WHERE "
