@@ -368,6 +368,7 @@ L0:
         ' Closes the set left by an earlier call, because only one set is kept per instance.
         If Not (mvarDset) Is Nothing Then
             mvarDset.Close()
+            mvarDset = Nothing
         End If
 
         'não contar quantidade de registros pois aumenta a demora.
