@@ -193,12 +193,12 @@ Erro_AjustaDtAdmissao:
                 mvarWModo = 1
             Else
                 mvarRetorno = 45
-                Exit Sub
+                GoTo TrataSaida
             End If
         Else
             If pModo = 1 Then
                 mvarRetorno = 15
-                Exit Sub
+                GoTo TrataSaida
             Else
                 mvarWModo = 0
             End If
