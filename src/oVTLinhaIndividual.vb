@@ -124,7 +124,7 @@ Friend Class oVTLinhaIndividual
 		
 		
 		' Closing the earlier recordset lets MontaSet run again for another person.
-		If Not mvarDset Is Nothing Then
+		If Not mvarDset Is Nothing AndAlso mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then
 			mvarDset.Close()
 		End If
 		
