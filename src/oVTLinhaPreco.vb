@@ -274,6 +274,8 @@ Trata_Erro:
     ' With descending date order, the first row is the most recent price. That row gets '1', even
     ' if it is not the row just saved.
     sSQL = sSQL & " ORDER BY lprDataPreco Desc"
+    oRs.Close()
+    oRs = Nothing
     oRs = mvarCn.Execute(sSQL, , 0)
     If Not oRs.EOF Then
       sSQL = "UPDATE LINHA_PRECO SET "
@@ -319,18 +321,20 @@ Trata_Erro:
       sSQL = "UPDATE LINHA_PRECO SET "
       sSQL = sSQL & "lprReserva ='0'"
       sSQL = sSQL & " WHERE "
-      sSQL = sSQL & " lprCodLinha ='" & oRs.Fields("lprCodLinha").Value & "'"
+      sSQL = sSQL & " lprCodLinha ='" & Replace(CStr(oRs.Fields("lprCodLinha").Value), "'", "''") & "'"
       mvarCn.Execute(sSQL, , -1)
 
       'Update do Ultimo Preço
       sSQL = "UPDATE LINHA_PRECO SET "
       sSQL = sSQL & "lprReserva ='1'"
       sSQL = sSQL & " WHERE "
-      sSQL = sSQL & " lprCodLinha ='" & oRs.Fields("lprCodLinha").Value & "'"
+      sSQL = sSQL & " lprCodLinha ='" & Replace(CStr(oRs.Fields("lprCodLinha").Value), "'", "''") & "'"
       sSQL = sSQL & " AND lprDataPreco = " & CR77Lib.oLib.CR_FormatData(CStr(oRs.Fields("lprDataPreco").Value), mvarTipoBanco)
       mvarCn.Execute(sSQL, , -1)
     End If
 
+    mvarRetorno = 0
+    fMarcaPrecoAtual = True
 Ret_Salva:
     If Not oRs Is Nothing Then
       oRs.Close()
