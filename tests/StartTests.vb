@@ -171,6 +171,27 @@ Public Class StartTests
         End Try
     End Sub
 
+    ' J05: eleven hours idle (more seconds than a Short holds) against a ten-hour limit: the tick locks.
+    <Fact>
+    Public Sub J05_Timer1_BloqueiaAposLongaOciosidade()
+        Dim f As PelmeRa.MDICSB = AbreMDIF01(MsgBoxResult.Ok)
+        Dim ultima = GetType(PelmeRa.CR77LibWAPI).GetField("mUltimaEntrada", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Try
+            CR77Lib.I_TempoMaxInatividade = 600
+            CR77Lib.I_ProcGeracaoAtivo = 0
+            CR77LibWAPI.GetLastInputInfo(New CR77LibWAPI.LASTINPUTINFO)
+            ultima.SetValue(Nothing, Environment.TickCount - 11 * 3600 * 1000)
+            ComModal(Of Form)(Sub(fm) Clica(CType(fm.CancelButton, Button)), Sub() Chama(f, "Timer1_Timer"))
+            Assert.True(CR77Lib.I_ModBloqInatRestAcesso)
+            Assert.Equal("BLOQUEADO", f.stBar.Panels(3).Text)
+        Finally
+            ultima.SetValue(Nothing, Environment.TickCount)
+            CR77Lib.I_TempoMaxInatividade = 0
+            CR77Lib.I_ModBloqInatRestAcesso = False
+            Fecha()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J06_TitulosDaBarra_E_SairComConfirmacao()
         Dim f As PelmeRa.MDICSB = AbreMDIF01(MsgBoxResult.Ok)
