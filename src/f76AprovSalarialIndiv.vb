@@ -132,8 +132,8 @@ Err_Renamed:
                             .CodPessoa = grCot.Text
                             .TotalSet = 0
                             .MontaSet()
-                            ' Any Retorno other than 1 goes on to the history update.
-                            If .Retorno <> 1 Then
+                            ' Only a Retorno of 0 goes on to the history update.
+                            If .Retorno = 0 Then
                                 oHistSal.CR_aCodPessoa = .CodPessoa
                                 oHistSal.CR_aDataAlteracao = .DataAlteracao
                                 oHistSal.CR_aCodMotivo = .CodMotivo
