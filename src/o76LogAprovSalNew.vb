@@ -259,6 +259,7 @@ TrataErro:
 			' No row for pCodPessoa leaves pRetorno unchanged. So does an error.
 			mRetorno = 45
 		End If
+		RsSql.Close()
 		
 		Exit Sub
 Trata_Erro: 
@@ -737,6 +738,7 @@ TrataErro:
 			mRetorno = 2
 			Exit Sub
 		End If
+		If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 
