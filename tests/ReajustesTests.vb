@@ -517,4 +517,10 @@ Public Class ReajustesTests
         End Try
     End Sub
 
+    ' Mode 5 with interval 2 lifts 70001 to 70002, a quotient past the range of a Short.
+    <Fact>
+    Public Sub Arredondamento_intervalo_com_valor_alto()
+        Assert.Equal(70002.0, C_CES.C_fArredonda(70001, 5, 2))
+    End Sub
+
 End Class
