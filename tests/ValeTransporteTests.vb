@@ -607,4 +607,11 @@ Public Class ValeTransporteTests
             Fecha()
         End Try
     End Sub
+
+    ' A sheet of type 6 shown as "Compl." in the grids is read back as complementary (1), not normal.
+    <Fact>
+    Public Sub CaracFolha_tipo_6_volta_como_complementar()
+        Assert.Equal("Compl.", C_CES.C_fCaracFolhaLit(1, 6))
+        Assert.Equal(1S, C_CES.C_fCaracFolhaNum("Compl.", 6))
+    End Sub
 End Class
