@@ -540,6 +540,7 @@ Partial Friend Class f76ManutSalarialIndiv
                         .CR_aNroMatricula = lMatricula
                         .CR_aHGCodRubrica = txCodRub.Text
                         .CR_AtualizaGratificacao(CRHSAlteracao)
+                        If .CR_oRetorno <> CRServicoOK Then GoTo Trata_Sai
 
                         '============================   EVENTOS S-2206  ===========================================================
                         If oModObj.CR_f77GetTipoVinculo(oModObj.CR_fGetTipoPessoa(lCodPessoa)) = 1 Then
