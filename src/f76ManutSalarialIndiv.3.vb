@@ -48,6 +48,8 @@ Erro_Node:
 
 	Private Sub txAvalDesemp_Change() Handles txAvalDesemp.Change
 
+		If lfLoading Then Exit Sub
+
 		' The approval toolbar is shown only when adjustment approval is enabled and the user has
 		' the approval right at a non-zero level.
 		If C_Opcoes.AprovReajuste = 1 Then
@@ -79,6 +81,8 @@ Erro_Node:
 	End Sub
 
 	Private Sub txLogPess_Change() Handles txLogPess.Change
+
+		If lfLoading Then Exit Sub
 
 		If C_Opcoes.AprovReajuste = 1 Then
 			If I_fAprAltSalIndv And CR77LibLogin.HSIS.UsrNivel <> 0 Then
