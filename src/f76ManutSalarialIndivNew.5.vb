@@ -441,7 +441,7 @@ L1:
 		
 		Dim dSalAtual As Double
 		
-		On Error Resume Next
+		On Error GoTo L1
 		
 		If lblCodTabRef.Caption = "" Then
 			GoTo L0
@@ -549,6 +549,7 @@ L0:
 		
 		Exit Sub
 		
+L1: 
 		CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Monta Faixas", 0)
 		Resume L0
 	End Sub
