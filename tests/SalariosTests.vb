@@ -204,6 +204,32 @@ Public Class SalariosTests
         End Try
     End Sub
 
+    ' J23 variable step: cargo CG1 also in class CL2 (2000/2200); a salary of 2100 is level 1 of CL2.
+    <Fact>
+    Public Sub J23_Enquadramento_StepVariavel_NivelDentroDaClasse()
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Ok)
+        Try
+            Tabela()
+            Pessoas()
+            Executa("INSERT INTO CES_CLASSE_CARGO (CodEmpresa, CodGrupo, CodClasse, CodCargo) VALUES ('B01', 'G1', 'CL2', 'CG1')")
+            Executa("REPLACE INTO CR_OPCAO_SISTEMA (grupo, opcao, valor) VALUES ('3', '10', '1')")
+            Executa("UPDATE PESSOA_FIS_FUNC SET pffNivelSalarial = 0, pffCodClasse = NULL, pffValorSalario = 2100 WHERE pffCodPessoa = 990181")
+            Dim f As PelmeRa.f77EnquadramentoSalarial = Menu(Of PelmeRa.f77EnquadramentoSalarial)(mdi.mnuSalOpc(8))
+            f.cbGrupos.ListIndex = 1
+            Assert.Equal("990181", f.grGrade.TextMatrix(1, 5))
+            f.grGrade.Row = 1 : f.grGrade.Col = 0
+            Chama(f, "grGrade_Click")
+            f.SSTab1.Tab = 6
+            Clica(f.cmdEnquadrarTabela)
+            SemAvisos()
+            Assert.Equal(1, CInt(Valor("SELECT pffNivelSalarial FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990181")))
+            Assert.Equal("CL2", CStr(Valor("SELECT pffCodClasse FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = 990181")))
+        Finally
+            Executa("DELETE FROM CR_OPCAO_SISTEMA WHERE grupo = '3' AND opcao = '10'")
+            Fecha()
+        End Try
+    End Sub
+
     ' J22: a salary history entry added through the screen is written, printed and deleted.
     <Fact>
     Public Sub J22_Historico_IncluiImprimeExclui()
