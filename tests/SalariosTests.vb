@@ -295,6 +295,40 @@ Public Class SalariosTests
         End Try
     End Sub
 
+    ' J19 reference table TR1 of G1 (class CL1 up to 1000, 2000 and 3000): a salary equal to a limit
+    ' is marked in the one band that ends at it.
+    <Fact>
+    Public Sub J19_ManutencaoIndividual_FaixaDoLimite()
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Ok)
+        Try
+            Tabela()
+            Pessoas()
+            For Each t As String In {"CES_TABREF_NIVEL", "CES_TABREF_VIGENCIA", "CES_TABREF_HEADER"}
+                Executa("DELETE FROM " & t & " WHERE CodEmpresa = 'B01'")
+            Next
+            Executa("INSERT INTO CES_TABREF_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao) VALUES ('B01', 'G1', 'TR1', 'Mercado')")
+            Executa("INSERT INTO CES_TABREF_VIGENCIA (Ativa, CodEmpresa, CodGrupo, CodTabela, DataVigencia) VALUES (1, 'B01', 'G1', 'TR1', '2026-01-01')")
+            For n As Integer = 1 To 3
+                Executa("INSERT INTO CES_TABREF_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES ('B01', 'G1', 'TR1', '2026-01-01', 'CL1', ?, ?)", n, n * 1000)
+            Next
+            Executa("UPDATE PESSOA_FIS_FUNC SET pffValorSalario = 1000 WHERE pffCodPessoa = 990182")
+            Dim f As PelmeRa.f76ManutSalarialIndiv = Menu(Of PelmeRa.f76ManutSalarialIndiv)(mdi.mnuSalOpc(1))
+            For Each p As Object() In {New Object() {990181, 1, "2.000,00"}, New Object() {990182, 0, "1.000,00"}}
+                f.CRMATR1.CR_SetPessoa(CInt(p(0)))
+                Assert.Equal("TR1", f.lblCodTabRef.Caption)
+                Dim marcadas As New List(Of String)
+                For r As Integer = 0 To 3
+                    marcadas.Add(f.grDistr.TextMatrix(r, 3))
+                Next
+                Dim esperado As New List(Of String) From {"", "", "", ""}
+                esperado(CInt(p(1))) = CStr(p(2))
+                Assert.Equal(esperado, marcadas)
+            Next
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     ' With approval switched on in Opções the change waits in the approval log (picked up by J20); the salary stays.
     <Fact>
     Public Sub J19_ComAprovacao_VaiParaOLog()
