@@ -632,6 +632,7 @@ Partial Friend Class f76ManutSalarialIndivNew
                             .CR_AtualizaGratificacao(CRHstSal80.crEnumHSModoAlteracao.CR_fModoExcluir)
                             .CR_AtualizaGratificacao(CRHstSal80.crEnumHSModoAlteracao.CR_fModoIncluir)
                         End If
+                        If .CR_oRetorno <> 0 Then Exit Select
 
                         If oModObj.CR_f77GetTipoVinculo(oModObj.CR_fGetTipoPessoa(lCodPessoa)) = 1 Then
                             oModObj.CR_f77CtrGerEventoAlt("S-2206") 'vinculo CLT
