@@ -66,9 +66,8 @@ Partial Friend Class f77HeadCountNvHist
       adoCargos.MoveNext()
     End While
 
-    pLstCargo.Visible = True
-
 TrataSaida:
+    pLstCargo.Visible = True
     ' The recordset may be Nothing if Execute failed, so it is tested before Close.
     If Not adoCargos Is Nothing Then
       adoCargos.Close()
@@ -111,8 +110,8 @@ TrataErro:
       adoFiliais.MoveNext()
     End While
 
-    pLstFilial.Visible = True
 TrataSaida:
+    pLstFilial.Visible = True
     If Not adoFiliais Is Nothing Then
       adoFiliais.Close()
     End If
@@ -153,8 +152,8 @@ TrataErro:
       pLstLotac.AddItem(VB.Left(Trim(adoLotacao.Fields("lotCodlotacao").Value) & Space(10), 10) & "-" & adoLotacao.Fields("lotDenominacao").Value)
       adoLotacao.MoveNext()
     End While
-    pLstLotac.Visible = True
 TrataSaida:
+    pLstLotac.Visible = True
     If Not adoLotacao Is Nothing Then
       adoLotacao.Close()
     End If
