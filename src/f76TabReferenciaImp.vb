@@ -44,7 +44,7 @@ Friend Class f76TabReferenciaImp
 		End If
 
 		Report1.SelectionFormula = sSelFormula
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
 		Report1.ReportFileName = CR_f76MontaNomeExterno("rctbrf", False, 0)
 
 		' A failed report run is reported from the report's own error code and message, not
