@@ -412,7 +412,7 @@ error_Renamed:
 		
 		Report1.SelectionFormula = formu
 		' NomEmpr uses slot 0, which sImprime never sets.
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		
 		If (opEstrLot(1).Value = True) Then
 			Report1.SetFormula("TpResumo = 1", 1)
