@@ -163,6 +163,9 @@ Friend Class o76Classes
 			Exit Sub
 		End If
 		
+		If Not mvarDset Is Nothing Then
+			If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
+		End If
 		mvarDset = Nothing
 		
 		mvarDset = New ADODB.Recordset
@@ -235,6 +238,7 @@ Trata_Erro:
 		
 		If mvarTipoBanco = -1 Then
 			Call CR77Lib.oErr.CR_ExibeErros(1020, "", 16, "Método: BuscaChave", 1)
+			mvarRetorno = 2
 			Exit Function
 		End If
 		
@@ -255,6 +259,7 @@ Trata_Erro:
 			mvarChaveExiste = True
 			BuscaChave = True
 		End If
+		rs.Close()
 		
 		mvarBuscaChave = True
 		
