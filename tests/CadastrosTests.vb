@@ -70,6 +70,42 @@ Public Class CadastrosTests
             Fecha()
         End Try
     End Sub
+    ' A group's row picked after Include, then saved: the group is edited. In its classes, a class
+    ' picked after Include is edited, and a class no position uses is deleted beside one in use.
+    <Fact>
+    Public Sub J11_Grupos_Classes_EditaAposIncluir_ExcluiClasseSemCargos()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        GrupoComClasse()
+        Executa("INSERT INTO CES_CLASSE (CodEmpresa, CodGrupo, CodClasse, PontosInferior, PontosSuperior) VALUES ('A01', 'G1', 'C2', 11, '20')")
+        Executa("INSERT INTO CES_CLASSE_CARGO (CodEmpresa, CodGrupo, CodClasse, CodCargo) VALUES ('A01', 'G1', 'C1', 'K1')")
+        Try
+            Dim f = Menu(Of PelmeRa.f76Grupos)(mdi.mnuCadOpc(0))
+            Botao(f.CRTBAR1, "INCLUI")
+            f.grGrade.Row = 1
+            Chama(f, "grGrade_Click")
+            f.txDenom.Text = "Grupo Alterado"
+            Botao(f.CRTBAR1, "SALVA")
+            Assert.Equal("Grupo Alterado", Valor("SELECT Denominacao FROM CES_GRUPO_ATIVIDADE WHERE CodEmpresa='A01' AND CodGrupo='G1'"))
+
+            f.grGrade.Row = 1
+            Chama(f, "grGrade_Click")
+            ComModal(Of PelmeRa.f76GrupoClasses)(Sub(c)
+                                                    Botao(c.CRTBAR1, "INCLUI")
+                                                    c.grGrade.Row = Enumerable.Range(1, c.grGrade.Rows - 1).First(Function(i) c.grGrade.TextMatrix(i, 0) = "C1")
+                                                    Chama(c, "grGrade_Click")
+                                                    c.txNroPtsSup.Text = "15"
+                                                    Botao(c.CRTBAR1, "SALVA")
+                                                    c.grGrade.Row = Enumerable.Range(1, c.grGrade.Rows - 1).First(Function(i) c.grGrade.TextMatrix(i, 0) = "C2")
+                                                    Chama(c, "grGrade_Click")
+                                                    Botao(c.CRTBAR1, "EXCLUI")
+                                                End Sub, Sub() Clica(f.cmdClasses))
+            Assert.True("15" = CStr(Valor("SELECT PontosSuperior FROM CES_CLASSE WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodClasse='C1'")), String.Join("|", Avisos))
+            Assert.Null(Valor("SELECT CodClasse FROM CES_CLASSE WHERE CodEmpresa='A01' AND CodGrupo='G1' AND CodClasse='C2'"))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     ' The row of Job Id 7101 clicked in the list.
     Private Shared Sub LinhaJobId(ByVal f As PelmeRa.f77CadJobId)
         f.grFilial.Row = Enumerable.Range(1, f.grFilial.Rows - 1).First(Function(i) f.grFilial.TextMatrix(i, 0) = "7101")
