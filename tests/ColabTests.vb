@@ -72,4 +72,15 @@ Public Class ColabTests
         Assert.Contains("rcsfrt", sPagina)
     End Sub
 
+    ' Mark all and unmark all on the employees' tab while no employee has been added yet.
+    <Fact>
+    Public Sub MarcaEDesmarcaTodos_SemColaboradores()
+        Dim mdi As PelmeRa.MDICSB = Inicia("T35", "Empresa T35", "ADMT35", MsgBoxResult.Ok)
+        Dim f As PelmeRa.f76ColabFaxSalImpNv = Menu(Of PelmeRa.f76ColabFaxSalImpNv)(mdi.mnuRelOpc(1))
+        f.SSTab1.Tab = 7
+        Clica(f.cmdMarca(1))
+        Clica(f.cmdDesmarca(1))
+        Assert.Equal(0, f.LstColab.ListCount)
+    End Sub
+
 End Class
