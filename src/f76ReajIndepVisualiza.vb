@@ -401,9 +401,9 @@ L_Final:
 
                 Report1.SelectionFormula = sSql
 
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
 
-                Report1.SetFormula("IdentReajuste= '" & C_CES.C_CodIdentReaj & "-" & C_CES.C_Descricao & "'", 2)
+                Report1.SetFormula("IdentReajuste= '" & C_CES.C_CodIdentReaj & "-" & Replace(C_CES.C_Descricao, "'", "''") & "'", 2)
 
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rcvsds", False, 0)
 
