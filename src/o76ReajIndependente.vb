@@ -631,7 +631,7 @@ Erro_MoveDados:
                 End If
                 lPosIni = lPosFin + 1
             Loop
-            SQL = SQL & ")"
+            If lPosIni > 1 Then SQL = SQL & ")"
         End If
         If mvarOpcaoReaj3 = 1 Then
             lPosIni = 1
