@@ -2,6 +2,8 @@ Partial Friend Class f76ReajTabSalVisualiza
 	Inherits VBLibrary.VB6Form
     Private oLog As New o76LogReajuste
     Private Report1 As New CRRelMgr80.CRGerenciadorRelatorios
+    Private lfMontando As Boolean 'se o grid está sendo montado
+    Private lfRecarregar As Boolean 'se o grid deve ser montado de novo ao terminar
     Public opOrdem As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -102,6 +104,12 @@ Partial Friend Class f76ReajTabSalVisualiza
         Dim CodCargo As String = ""
         Dim iCont As Short
 
+        If lfMontando Then
+            lfRecarregar = True
+            Exit Sub
+        End If
+        lfMontando = True
+
         Me.MousePointer = 11
         With grDiss
             ' Shrinking to one row clears every data row but keeps the fixed header in row 0, then
@@ -183,7 +191,12 @@ Partial Friend Class f76ReajTabSalVisualiza
             End If
         End With
 L0:
+        lfMontando = False
         Me.MousePointer = 0
+        If lfRecarregar Then
+            lfRecarregar = False
+            sMostraGrid()
+        End If
         Exit Sub
 ' Every error resumes at L0, so the mouse pointer is always reset from the hourglass (11).
 L1:
