@@ -97,6 +97,31 @@ Public Class ReajustesTests
         End Try
     End Sub
 
+    ' J26: the origin table R1 chosen as destination on its own date is refused and keeps its levels.
+    <Fact>
+    Public Sub J26_TabelaReferencia_recusa_a_origem_na_mesma_data()
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
+        For Each sTab As String In {"CES_TABREF_HEADER", "CES_TABREF_VIGENCIA", "CES_TABREF_NIVEL"}
+            Executa("DELETE FROM " & sTab & " WHERE CodEmpresa = ?", "C01")
+        Next
+        Executa("INSERT INTO CES_TABREF_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao, NroNiveisPorClasse) VALUES (?, ?, ?, ?, ?)", "C01", "GR", "R1", "Referência", 1)
+        Executa("INSERT INTO CES_TABREF_VIGENCIA (CodEmpresa, CodGrupo, CodTabela, DataVigencia, Ativa) VALUES (?, ?, ?, ?, ?)", "C01", "GR", "R1", #1/1/2026#, 1)
+        Executa("INSERT INTO CES_TABREF_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, ValorNivel) VALUES (?, ?, ?, ?, ?, ?, ?)", "C01", "GR", "R1", #1/1/2026#, "A", 1, 1000.0)
+        Try
+            Dim f As PelmeRa.f76ReajTabReferencia = Menu(Of PelmeRa.f76ReajTabReferencia)(mdi.mnuReajOpc(2))
+            Escolha = "GR"
+            Clica(f.cmdPList(0))
+            f.txCTabDest.Text = "R1"
+            f.txNTabDest.Text = "Referência"
+            f.txDtVigTbDest.Text = "01/01/2026"
+            f.txPercent.Text = (1.1).ToString()
+            Clica(f.cmdReajusta)
+            Assert.True(1000.0 = CDbl(Valor("SELECT ValorNivel FROM CES_TABREF_NIVEL WHERE CodEmpresa = ? AND CodTabela = ? AND NroNivel = ?", "C01", "R1", 1)), String.Join("|", Avisos))
+        Finally
+            Sai()
+        End Try
+    End Sub
+
     ' People of company C01 with independent salaries (level 0): codes 770301.. earning the given values.
     Private Shared Sub Pessoas(ByVal ParamArray aSalarios() As Double)
         Executa("DELETE FROM CES_LOG_REAJUSTE WHERE CodEmpresa = ?", "C01")
