@@ -227,6 +227,30 @@ Public Class ReajustesTests
         End Try
     End Sub
 
+    ' J25 with the cargos of company C09: the origin table's header is still read from the salary
+    ' tables' company, so T1 shows its own base (hourly).
+    <Fact>
+    Public Sub J25_TabelaSalarial_base_da_origem_com_cargos_de_outra_empresa()
+        Conecta()
+        Executa("REPLACE INTO CR_EMPRESA_COMPARTILHA (empCodEmpresa, ecpCargo) VALUES (?, ?)", "C01", "C09")
+        Dim mdi As PelmeRa.MDICSB = Abre(MsgBoxResult.Yes)
+        For Each sTab As String In {"CES_TABSAL_HEADER", "CES_TABSAL_VIGENCIA", "CES_TABSAL_NIVEL"}
+            Executa("DELETE FROM " & sTab & " WHERE CodEmpresa = ?", "C01")
+        Next
+        Executa("INSERT INTO CES_TABSAL_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao, BaseValor, NroNiveisPorClasse) VALUES (?, ?, ?, ?, ?, ?)", "C01", "GS", "T1", "Tabela 2025", 1, 2)
+        Executa("INSERT INTO CES_TABSAL_VIGENCIA (CodEmpresa, CodGrupo, CodTabela, DataVigencia, Ativa) VALUES (?, ?, ?, ?, ?)", "C01", "GS", "T1", #1/1/2026#, 1)
+        Try
+            Dim f As PelmeRa.f76ReajTabSalarial = Menu(Of PelmeRa.f76ReajTabSalarial)(mdi.mnuReajOpc(1))
+            Escolha = "GS"
+            Clica(f.cmdPlist(1))
+            Assert.Equal("T1", f.txCodTabOrig.Text)
+            Assert.Equal("Hora", f.lblBase.Caption)
+        Finally
+            Executa("DELETE FROM CR_EMPRESA_COMPARTILHA WHERE empCodEmpresa = ?", "C01")
+            Sai()
+        End Try
+    End Sub
+
     Private Shared Function Celula(ByVal g As VBLibrary.VB6MSFlexGrid, ByVal iLin As Integer, ByVal iCol As Integer) As String
         g.Row = iLin
         g.Col = iCol
