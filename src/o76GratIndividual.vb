@@ -139,6 +139,7 @@ Friend Class o76GratIndividual
 		' A set left from an earlier call is closed before it is replaced.
 		If Not (mvarDset Is Nothing) Then
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 
 
