@@ -161,6 +161,35 @@ Public Class RelatoriosTests
         End Try
     End Sub
 
+    ' J37: 990371 was paid twice in November (2800, then 3000 on the 30th) and promoted to 3300 in
+    ' December: the promotion counts from the last November payment.
+    <Fact>
+    Public Sub J37_ResumoSalarial_PromocaoContaDoUltimoPagamentoDoMesAnterior()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
+        Try
+            Executa("DELETE FROM TIPO_FOLHA WHERE tpfCodEmpresa = 'E01'")
+            Executa("INSERT INTO TIPO_FOLHA (tpfCodEmpresa, tpfCodFolha, tpfDenominacao) VALUES ('E01', '0101', 'Mensal')")
+            Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
+            Executa("DELETE FROM FICHAFINANC_HEADER WHERE fihCodEmpresa = 'E01'")
+            For Each p As Object() In {New Object() {202611, "2026-11-05", 2800.0}, New Object() {202611, "2026-11-30", 3000.0}, New Object() {202612, "2026-12-30", 3300.0}}
+                Executa("INSERT INTO FICHAFINANC_HEADER (fihCodEmpresa, fihNroFilial, fihCodLotacao, fihCodPessoa, fihDataCompet, fihDataPagto, fihSalario, fihHorasFisicas, fihTipoSalario, fihTipoFolhaSecund) VALUES ('E01', 1, 'L1', 990371, ?, ?, ?, 220, 2, 101)", p(0), p(1), p(2))
+            Next
+            Executa("DELETE FROM RGL_HISTORICO_SALARIAL WHERE CodPessoa = 990371")
+            Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, DataAlteracao, CodMotivo) VALUES (990371, '2026-12-01', '02')")
+            Dim f As PelmeRa.f76ResumoSalarial = Menu(Of PelmeRa.f76ResumoSalarial)(mdi.mnuRelOpc(3))
+            Competencia(f.mskCompet, "202612")
+            Marca(f.LstFolhas, "01-01 ")
+            Marca(f.lstPromocoes, "02 ")
+            Marca(f.lstAltSalarial, "02 ")
+            f.opEstrLot(1).Value = True
+            Botao(f.CRTBAR1, "IMPRIME")
+            Pagina()
+            Assert.Equal(300.0, CDbl(Valor("SELECT crsVlrPromocao FROM RESUMO_SALARIAL WHERE crsCodEmpresa = 'E01' AND crsCodPessoa = 990371")))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     ' 990381 works since 2020, 990382 was admitted in December 2026, 990383 left in November.
     Private Shared Sub Pessoas()
         Cadastros()
