@@ -311,6 +311,22 @@ Public Class CadastrosTests
         End Try
     End Sub
 
+    ' A table deleted from the screen is audited with its code.
+    <Fact>
+    Public Sub J15_FuncoesGratificadas_Exclui_AuditaOCodigo()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        Executa("DELETE FROM GRATIFICACAO WHERE gtfCodEmpresa = ?", "A01")
+        Executa("INSERT INTO GRATIFICACAO (gtfCodEmpresa, gtfCodTabela, gtfDataVigencia, gtfDenominacao) VALUES ('A01', 'GX', '2026-03-01', 'Chefias')")
+        Executa("DELETE FROM CR_AUDITORIA WHERE texto LIKE 'Tabela Função Gratificada/Exclui/%'")
+        Try
+            Dim f = Menu(Of PelmeRa.f76TabGratificacao)(mdi.mnuCadOpc(6))
+            Botao(f.CRTBAR1, "EXCLUI")
+            Assert.Equal("Tabela Função Gratificada/Exclui/Função: GX", Valor("SELECT texto FROM CR_AUDITORIA WHERE texto LIKE 'Tabela Função Gratificada/Exclui/%'"))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     ' Group G1 of company A01 with class C1.
     Private Shared Sub GrupoComClasse()
         For Each t In {"CES_CLASSE_CARGO", "CES_CLASSE", "CES_GRUPO_ATIVIDADE"}
