@@ -466,7 +466,7 @@ Partial Friend Class f77HistoricoSalarialNew
                 .Rows = .Height / 230
                 .set_FixedAlignment(0, 4)
                 .set_FixedAlignment(1, 4)
-                .set_FixedAlignment(1, 4)
+                .set_FixedAlignment(2, 4)
                 .set_ColWidth(0, 1125)
                 .set_ColWidth(1, 800)
                 .set_ColWidth(2, 800)
