@@ -447,10 +447,10 @@ Partial Friend Class f77HistoricoSalarialNew
                             oModObj.CR_f77GravaHistSalarialDocumentos(lCodPessoa, txeData.FormattedText, txMotivoAlter.Text, txNumeroDocumento.Text, txTipoDocumento.Text, txeDataDocumento.FormattedText, txtObservacaoDoc.Text)
                         End If
 
-                        ' The document and original-date writes run whatever CR_oRetorno holds
-                        ' after CR_Salva. Only the audit entry and the grid refresh depend on a
-                        ' zero return.
-                        If IdDataAltOriginal Then
+                        ' The document write runs whatever CR_oRetorno holds after CR_Salva. The
+                        ' original date, the audit entry and the grid refresh depend on a zero
+                        ' return.
+                        If IdDataAltOriginal AndAlso .CR_oRetorno = 0 Then
                             oModObj.CR_f77HistSalGravaDataAltOriginal(.CR_aCodPessoa, .CR_aDataAlteracao, .CR_aCodMotivo, txeDataAltOriginal.FormattedText)
                         End If
 
