@@ -367,6 +367,7 @@ Grava77:
                     ElseIf opEstrLot(2).Value = True Then
                         If chkAgrupLotac.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
                             .NroFilial = 0
+                            sRet = fBuscaHistLotac(dsettrb.Fields("mteCodEmpresa").Value, dsettrb.Fields("mteCodPessoa").Value, dtFim, sLotac, iFilial)
                         Else
                             sRet = fBuscaHistLotac(dsettrb.Fields("mteCodEmpresa").Value, dsettrb.Fields("mteCodPessoa").Value, dtFim, sLotac, iFilial)
 
@@ -569,6 +570,7 @@ Grava77:
                     ElseIf opEstrLot(2).Value = True Then
                         If chkAgrupLotac.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
                             .NroFilial = 0
+                            sRet = fBuscaHistLotac(dsettrb.Fields("mteCodEmpresa").Value, dsettrb.Fields("mteCodPessoa").Value, dtFim, sLotac, iFilial)
                         Else
                             sRet = fBuscaHistLotac(dsettrb.Fields("mteCodEmpresa").Value, dsettrb.Fields("mteCodPessoa").Value, dtFim, sLotac, iFilial)
 
@@ -766,6 +768,7 @@ Grava77:
                     ElseIf opEstrLot(2).Value = True Then
                         If chkAgrupLotac.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
                             .NroFilial = 0
+                            sRet = fBuscaHistLotac(dsettrb.Fields("mteCodEmpresa").Value, dsettrb.Fields("mteCodPessoa").Value, dtFim, sLotac, iFilial)
                         Else
                             sRet = fBuscaHistLotac(dsettrb.Fields("mteCodEmpresa").Value, dsettrb.Fields("mteCodPessoa").Value, dtFim, sLotac, iFilial)
 
@@ -957,6 +960,7 @@ Grava77:
                     ElseIf opEstrLot(2).Value = True Then
                         If chkAgrupLotac.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
                             .NroFilial = 0
+                            sRet = fBuscaHistLotac(dsettrb.Fields("mteCodEmpresa").Value, dsettrb.Fields("mteCodPessoa").Value, dtFim, sLotac, iFilial)
                         Else
                             sRet = fBuscaHistLotac(dsettrb.Fields("mteCodEmpresa").Value, dsettrb.Fields("mteCodPessoa").Value, dtFim, sLotac, iFilial)
 
