@@ -435,6 +435,7 @@ Rotina_Erro:
             Exit Sub
         End If
 
+        If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
         mDset = Nothing
         mDset = New ADODB.Recordset
 
@@ -544,6 +545,7 @@ Rotina_Erro:
         mBuscaChave = True
 
 Rotina_Sai:
+        If Not vMSet Is Nothing AndAlso vMSet.State <> ADODB.ObjectStateEnum.adStateClosed Then vMSet.Close()
         vMSet = Nothing
         Exit Function
 
@@ -868,6 +870,7 @@ Rotina_Erro:
 
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
+        If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
     End Sub
@@ -881,7 +884,7 @@ Rotina_Erro:
 
     Protected Overridable Overloads Sub Dispose(ByVal disposing As Boolean)
 
-        ' Dispose only drops this object's references to the recordset and the connection.
+        ' Dispose closes the recordset and drops this object's references to it and the connection.
         Me.Class_Terminate_VB6()
 
     End Sub
