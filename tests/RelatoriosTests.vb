@@ -353,6 +353,25 @@ Public Class RelatoriosTests
         End Try
     End Sub
 
+    ' J38 "Posição Acumulada": a person admitted in the range's last month worked one month of it.
+    <Fact>
+    Public Sub J38_HeadCountAcumulado_ContaOMesDaAdmissao()
+        Dim mdi As PelmeRa.MDICSB = Inicia("E01", "Empresa Rel", "ADMREL", MsgBoxResult.Yes)
+        Try
+            Pessoas()
+            Dim f As PelmeRa.f77HeadcountNv = Menu(Of PelmeRa.f77HeadcountNv)(mdi.mnuRelOpc(4))
+            f.opSelPeriodo(1).Value = True
+            Competencia(f.txeCompet(0), "202611")
+            Competencia(f.txeCompet(1), "202612")
+            Marca(f.LstTpPess, "E1")
+            Botao(f.CRTBAR1, "IMPRIME")
+            Pagina()
+            Assert.Equal(1, CInt(Valor("SELECT cghQtdAtivos FROM HEADCOUNT WHERE cghCodEmpresa = 'E01' AND cghCodPessoa = 990382")))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     ' The screens' checks: each refusal shows its message and prints nothing.
     <Fact>
     Public Sub Criticas_RecusamSemImprimir()
