@@ -396,6 +396,38 @@ Public Class SalariosTests
         End Try
     End Sub
 
+    ' J19 scheduled changes on one open form: a new position (CG3, group G1), then a horizontal
+    ' move, which proposes no group.
+    <Fact>
+    Public Sub J19_Programacao_MovimentoHorizontalAposNovoCargo()
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
+        Executa("REPLACE INTO CR_CARACTERISTICA (carCodigo, carItem, carDescricao) VALUES ('HSTSALAR', '02', 'Promoção')")
+        Try
+            Tabela()
+            Pessoas()
+            Dim f As PelmeRa.f76ManutSalarialIndiv = Menu(Of PelmeRa.f76ManutSalarialIndiv)(mdi.mnuSalOpc(1))
+            f.CRMATR1.CR_SetPessoa(990181)
+            f.SSTab1.Tab = 3
+            ComModal(Of PelmeRa.f76SalarioProgramacao)(Sub(p)
+                                                           p.txeCompet.Text = "2027/01"
+                                                           p.txCodMotivo.Text = "02"
+                                                           p.PL1.Retorno1 = "CG3"
+                                                           Chama(p, "PL1_Change", CShort(0), True)
+                                                           p.cbNiveis.ListIndex = 1
+                                                           Botao(p.CRTBAR1, "SALVA")
+                                                           p.SSTab1.Tab = 1
+                                                           p.cbNiveisAtual.ListIndex = 2
+                                                           Botao(p.CRTBAR1, "SALVA")
+                                                       End Sub, Sub() Botao(f.CRTBAR1, "INCLUI"))
+            Assert.Empty(Avisos)
+            Assert.Equal("G1", CStr(Valor("SELECT CodGrupoProposto FROM CES_SALARIO_ALTPROG WHERE CodPessoa = 990181 AND CodServico = 0")))
+            Assert.Equal(1100.0, CDbl(Valor("SELECT SalarioProposto FROM CES_SALARIO_ALTPROG WHERE CodPessoa = 990181 AND CodServico = 1")))
+            Assert.Equal("", Valor("SELECT CodGrupoProposto FROM CES_SALARIO_ALTPROG WHERE CodPessoa = 990181 AND CodServico = 1") & "")
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     ' The history dialog answered: change date 01/12/2026, motive 02, OK.
     Private Shared Sub Historico(ByVal d As CRHstSal80.fDadosHistorico)
         Dim tx As List(Of TextBox) = d.Controls.OfType(Of TextBox)().ToList()
