@@ -551,6 +551,25 @@ Public Class SalariosTests
         End Try
     End Sub
 
+    ' J22 print from the Gratificações tab, the report option left as the screen opens.
+    <Fact>
+    Public Sub J22_HistoricoGratificacao_ImprimeComAOpcaoInicial()
+        Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
+        Try
+            Pessoas()
+            Dim f As PelmeRa.f77HistoricoSalarial = Menu(Of PelmeRa.f77HistoricoSalarial)(mdi.mnuSalOpc(7))
+            f.CRMATR1.CR_SetPessoa(990181)
+            f.SSTab1.Tab = 1
+            Botao(f.CRTBAR1, "IMPRIME")
+            Dim imp As PelmeRa.f77HistoricoSalImprime = Application.OpenForms.OfType(Of PelmeRa.f77HistoricoSalImprime)().Single()
+            Botao(imp.CRTBAR1, "IMPRIME")
+            Assert.Contains("rahsgr", Pagina())
+            Assert.Empty(Avisos)
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     ' The complementary pay and grade tabs are shown for CST0007 only.
     Private Shared Function AbreHistoricoCST0007() As PelmeRa.f77HistoricoSalarial
         Dim mdi As PelmeRa.MDICSB = Inicia("B01", "Empresa Salarios", "ADMSAL", MsgBoxResult.Yes)
