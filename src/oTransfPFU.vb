@@ -283,6 +283,7 @@ Erro_Salva:
         ' Any earlier recordset is closed before the new query replaces it.
         If Not mvarDset Is Nothing Then
             mvarDset.Close()
+            mvarDset = Nothing
         End If
 
         mvarWASQL = "SELECT * FROM PESSOA_FUNC "
