@@ -131,6 +131,7 @@ Class oVTLinhaPreco
     ' is replaced.
     If Not mvarDset Is Nothing Then
       mvarDset.Close()
+      mvarDset = Nothing
     End If
 
     ' Single quotes are doubled so the code stays inside the SQL string literal.
@@ -169,6 +170,7 @@ Trata_Erro:
 
     If Not mvarDset Is Nothing Then
       mvarDset.Close()
+      mvarDset = Nothing
     End If
 
     sSQL = "SELECT Distinct lprCodLinha FROM LINHA_PRECO"
