@@ -141,6 +141,7 @@ Friend Class oVTHistAquisicao
 		' The previous set is closed first, so the same object can be reopened for another key.
 		If Not mvarDset Is Nothing Then
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 		
 		' Doubling single quotes keeps a quote in a code inside the SQL string literal instead of
