@@ -88,7 +88,7 @@ Partial Class f76VTLinhaIndivImp
         ' The restriction is appended with no separator, so it must carry its own connector.
         sFormula = sFormula & sRestricao
         Report1.SelectionFormula = sFormula
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
         If txPrestI.Text <> "" Then
             Report1.SetFormula("Selecao= " & "'Prestador Inicial: " & txPrestI.Text & "   Final: " & txPrestF.Text & "'", 1)
         Else
