@@ -46,7 +46,7 @@ Inherits VB6Form
                                                            "'and {ESTQ_VALE_TRANSP.evlCodEmpresa} = '" & HSIS.CodEmpresa & "'"
         End If
 
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+        Report1.SetFormula("NomEmpr= '" & Strings.Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
 
         Report1.ReportFileName = CR_f76MontaNomeExterno("rbestq", False, 0)
         ' A failed print returns False rather than raising, so its own error code and message are
