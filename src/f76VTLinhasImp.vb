@@ -48,7 +48,7 @@ Friend Class f76VTLinhasImp
 		
 		Report1.SelectionFormula = cFormula
 		
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		
 		If txPrestI.Text <> "" Then
 			Report1.SetFormula("Selecao= 'Prestador Inicial: " & txPrestI.Text & "   Final: " & txPrestF.Text & "'", 1)
@@ -101,7 +101,7 @@ Erro_sImprime:
 		
 		Report1.SelectionFormula = cFormula
 		
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		
 		If txPrestI.Text <> "" Then
 			Report1.SetFormula("Selecao= 'Prestador Inicial: " & txPrestI.Text & "   Final: " & txPrestF.Text & "'", 1)
