@@ -32,7 +32,7 @@ Partial Friend Class f76VTPassagemPrecoImprime
                     ' an error here, which the handler below shows.
                     Report1.SelectionFormula = "{LINHA_PRECO.lprCodLinha} = " & "'" & Replace(f76VTPassagem.Text1.Text, "'", "''") & "'" & "and" & " {LINHA_PRECO.lprDataPreco} in" & " Date(" & Year(vPrm1) & "," & Month(vPrm1) & "," & DateAndTime.Day(vPrm1) & ")" & " " & "to " & " Date(" & Year(vPrm2) & "," & Month(vPrm2) & "," & DateAndTime.Day(vPrm2) & ")"
                 End If
-                Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rblnpr", False, 0)
                 If Not Report1.Action(1) Then
                     Call CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
