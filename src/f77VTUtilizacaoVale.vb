@@ -1017,7 +1017,7 @@ Tratamento:
             .LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
             ' The lotação clause also accepts an empty company code.
             .SelectionFormula = "{VALE_TRANSP_INDIV.VTICODEMPRESA} = '" & HSIS.CodEmpresa & "'" & " AND {LOTACAO.lotCodEmpresa} in ['" & P_EmpLotac & "', '']"
-            .SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+            .SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
             .SetFormula("Periodo1= '" & txeDataInicio.Text & "'", 1)
             .SetFormula("Periodo2= '" & txeDataFinal.Text & "'", 2)
             .SetFormula("ComplNormal= '" & If(opTpVale(0).Value, "Normal", "Complementar") & "'", 3)
