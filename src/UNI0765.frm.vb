@@ -107,7 +107,7 @@ Partial Friend Class f76VTEntregaVale
 
         Report1.SelectionFormula = sql
 
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.SetFormula("Periodo1= '" & txeDataInicio.Text & "'", 1)
         Report1.SetFormula("Periodo2= '" & txeDataFinal.Text & "'", 2)
         Report1.SetFormula("ComplNormal= '" & IIf(opTpVale(0).Value, "Normal", "Complementar") & "'", 3)
