@@ -494,6 +494,8 @@ Resume1:
         sSql = sSql & " OR sitDataFim is Null)"
         sSql = sSql & " ORDER BY sitDataInicio ASC"
 
+        Rst.Close()
+        Rst = Nothing
         Rst = HSIS.BDConexao.Execute(sSql)
 
         GoTo Recordset
