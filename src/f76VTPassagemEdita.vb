@@ -28,7 +28,8 @@ Partial Friend Class f76VTPassagemEdita
 					IndValor.SetFocus()
 					Exit Sub
 				End If
-				' lfCancela stays False on this path, so Form_Unload copies the inputs back.
+				' lfCancela is set False on this path only, so Form_Unload copies the inputs back.
+				lfCancela = False
 				VBLibrary.VB6Methods.Unload6(Me)
 				Exit Sub
 			Case "CANCELA"
@@ -66,7 +67,7 @@ TrataErro:
 			IndData.Text = ""
 			IndValor.Text = ""
 		End If
-		lfCancela = False
+		lfCancela = True
 		
 	End Sub
 	
