@@ -63,6 +63,7 @@ Partial Friend Class f76VTEstoqueEdita
 					IndValor.SetFocus()
 					Exit Sub
 				End If
+				lfCancela = False
 				Unload6(Me)
 				
 			Case "CANCELA"
@@ -114,7 +115,7 @@ TrataErro:
 			txNomeFilial.Text = ""
 			IndValor.Text = ""
 		End If
-		lfCancela = False
+		lfCancela = True
 		
 	End Sub
 	
