@@ -74,6 +74,7 @@ Friend Class f76VTAquisicaoHistEdita
 					IndAqs.SetFocus()
 					Exit Sub
 				End If
+				lfCancela = False
 				VBLibrary.VB6Methods.Unload6(Me)
 				Exit Sub
 				
@@ -133,9 +134,8 @@ Erro_CRTBAR_Clicado:
 			IndValor.Text = ""
 			IndAqs.Text = ""
 		End If
-		' Cleared last, so any unload not started by SAI or CANCELA counts as accepted and writes
-		' the fields back.
-		lfCancela = False
+		' Set last, so any unload not started by SALVA counts as cancelled and writes nothing back.
+		lfCancela = True
 	End Sub
 	
 	''' <summary>
