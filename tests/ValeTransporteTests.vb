@@ -614,4 +614,24 @@ Public Class ValeTransporteTests
         Assert.Equal("Compl.", C_CES.C_fCaracFolhaLit(1, 6))
         Assert.Equal(1S, C_CES.C_fCaracFolhaNum("Compl.", 6))
     End Sub
+
+    ' Linhas por Pessoa: the edit dialog closed without SALVA saves nothing.
+    <Fact>
+    Public Sub J29_Linhas_por_pessoa_fechada_sem_salvar_nao_grava()
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Yes)
+        Try
+            Pessoa()
+            Executa("INSERT INTO LINHA (linCodLinha, linDenominacao, linCodPrestador, linTipoPassagem, linHabilitado) VALUES (?, ?, ?, '1', 0)", "D31", "Expresso", "DP1")
+            Dim f = Menu(Of PelmeRa.f76VTLinhaIndividual)(mdi.mnuVTOpc(2))
+            Matricula(f, "401")
+            ComModal(Of PelmeRa.f76VTLinhaIndivEdita)(Sub(d)
+                                                          d.txCodLinha.Text = "D31"
+                                                          d.txNroPass.Text = "3"
+                                                      End Sub, Sub() Botao(f.CRTBAR1, "INCLUI"))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM LINHA_INDIV_DATA WHERE lidCodPessoa = ? AND lidCodLinha = ?", 990401, "D31")))
+            SemAvisos()
+        Finally
+            Fecha()
+        End Try
+    End Sub
 End Class
