@@ -634,4 +634,33 @@ Public Class ValeTransporteTests
             Fecha()
         End Try
     End Sub
+
+    ' A pay item code typed with a letter, without Enter, is refused when the parameters are confirmed.
+    <Fact>
+    Public Sub J32_Apuracao_recusa_rubrica_nao_numerica()
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Yes)
+        Try
+            Pessoa()
+            Folha()
+            Dim f = Menu(Of PelmeRa.f77VTApuracaoCusto)(mdi.mnuVTOpc(6))
+            f.opOpcAtual(0).Value = True
+            f.chkTpPessoa.Value = 1
+            f.txeDataInicio.Text = "01/12/2026"
+            f.txeDataFinal.Text = "31/12/2026"
+            f.opCrtApur(1).Value = True
+            f.txNroDias.Text = "22"
+            Clica(f.cmdAprop)
+            f.SSTab1.SelectedIndex = 1
+            f.grCot.Row = 1
+            Chama(f, "grCot_Click")
+            f.txCodLote.Text = "DL1"
+            f.txDenomLote.Text = "VT Dezembro"
+            f.txCodRub.Text = "5O1"
+            Avisos.Clear()
+            Clica(f.cmdConfParam)
+            Assert.Equal("Código da rubrica inválido.", Avisos.Single())
+        Finally
+            Fecha()
+        End Try
+    End Sub
 End Class
