@@ -530,6 +530,41 @@ Public Class CadastrosTests
         End Try
     End Sub
 
+    ' RTG generation of 5 levels from 2000 with only 3 parameters (90, 100, 110): levels 1-3 take
+    ' 1800, 2000, 2200; no level is made for the missing parameters 4 and 5.
+    <Fact>
+    Public Sub J14_TabReferencia_Niveis_RTG_com_menos_parametros()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        GrupoComClasse()
+        For Each t In {"CES_TABREF_NIVEL", "CES_TABREF_VIGENCIA", "CES_TABREF_HEADER", "CES_TABREF_PARAMETRO"}
+            Executa("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
+        Next
+        Executa("INSERT INTO CES_TABREF_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao, NroNiveisPorClasse) VALUES ('A01', 'G1', 'TR2', 'Referencia Dois', 3)")
+        Executa("INSERT INTO CES_TABREF_VIGENCIA (Ativa, CodEmpresa, CodGrupo, CodTabela, DataVigencia) VALUES (1, 'A01', 'G1', 'TR2', '2026-02-01')")
+        Executa("INSERT INTO CES_TABREF_PARAMETRO (CodEmpresa, CodGrupo, CodTabela, nroParametro, Percentual) VALUES ('A01', 'G1', 'TR2', 1, 90), ('A01', 'G1', 'TR2', 2, 100), ('A01', 'G1', 'TR2', 3, 110)")
+        Try
+            Dim f = Menu(Of PelmeRa.f76TabReferencia)(mdi.mnuCadOpc(4))
+            f.cbGrupos.ListIndex = 1
+            Chama(f, "cbGrupos_Click")
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR2").Child)
+            ComModal(Of PelmeRa.f76TabRefNiveisNv)(
+                Sub(n)
+                    Botao(n.CRTBAR1, "INCLUI")
+                    n.cbClasses.ListIndex = 0
+                    Chama(n, "cbClasses_Click")
+                    n.optDelta(2).Value = True
+                    n.txValorInicial.Text = "2000" : n.txNroNiveis.Text = "5"
+                    Clica(n.cmdGera)
+                End Sub, Sub() Clica(f.cmdNiveis))
+            Dim sNivel As String = "SELECT ValorNivel FROM CES_TABREF_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TR2' AND CodClasse='C1' AND NroNivel=?"
+            Assert.True(1800 = CDbl(If(Valor(sNivel, 1), 0)), String.Join("|", Avisos))
+            Assert.True(2200 = CDbl(If(Valor(sNivel, 3), 0)), String.Join("|", Avisos))
+            Assert.Null(Valor(sNivel, 4))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     ' Requester 990171 and employees 990172 and 990174 in position pCargo, the only position of company A01.
     Private Shared Sub Pessoas(ByVal pCargo As String)
         Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado IN (990171, 990172, 990174)")
