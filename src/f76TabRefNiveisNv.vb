@@ -659,6 +659,7 @@ L1:
         End Select
         Exit Sub
 L0:
+        lfLoading = False
         oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
     End Sub
     '##################################################################################
