@@ -24,6 +24,7 @@ Partial Friend Class f76TabRefNiveisNv
     Private lsUsrPrivInd As String = ""
     Private liModoEdicao As Short
     Private lfLoading As Boolean
+    Private lfFilling As Boolean
     'Códigos das classes de referência
     Private sCodClasse As String = "" 'Classe atual
     'Armazena Parâmetros para RTG
@@ -101,6 +102,7 @@ Partial Friend Class f76TabRefNiveisNv
         Dim lsClasse As String = ""
         Dim lfClasseNumerica As Boolean
         Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+        lfFilling = True
         With grCot
             ' Shrinking to one row first drops every row from the previous load and keeps only the
             ' header. The grid is then refilled to its visible height, so empty rows fill the
@@ -174,6 +176,7 @@ Partial Friend Class f76TabRefNiveisNv
             End If
         End With
 L0:
+        lfFilling = False
         CRTBAR1.CR_SetBarra("10222")
         Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
         Exit Sub
@@ -519,6 +522,7 @@ L1:
                 End With
                 cbClasses.SetFocus()
             Case "EDITA"
+                If lfFilling Then Exit Sub
                 ' lfLoading stops txValor_Change from enabling Save while the fields are filled
                 ' from the record.
                 lfLoading = True
