@@ -340,6 +340,7 @@ Trata_Erro:
                 ' This suppresses the Change handlers while fields are filled from the record, so
                 ' loading does not alter the toolbar button states.
                 lfLoading = True
+                liModoEdicao = 0
                 cmdNiveis.Enabled = False
                 cmdAtiva.Enabled = False
 
