@@ -565,6 +565,43 @@ Public Class CadastrosTests
         End Try
     End Sub
 
+    ' Include started, then an existing table and an existing level picked: their edits are saved.
+    <Fact>
+    Public Sub J14_TabReferencia_Inclui_e_depois_edita_existente()
+        Dim mdi As PelmeRa.MDICSB = Inicia(MsgBoxResult.Yes)
+        GrupoComClasse()
+        For Each t In {"CES_TABREF_NIVEL", "CES_TABREF_VIGENCIA", "CES_TABREF_HEADER", "CES_TABREF_PARAMETRO"}
+            Executa("DELETE FROM " & t & " WHERE CodEmpresa = ?", "A01")
+        Next
+        Executa("INSERT INTO CES_TABREF_HEADER (CodEmpresa, CodGrupo, CodTabela, Denominacao, NroNiveisPorClasse) VALUES ('A01', 'G1', 'TR3', 'Referencia Tres', 3)")
+        Executa("INSERT INTO CES_TABREF_VIGENCIA (Ativa, CodEmpresa, CodGrupo, CodTabela, DataVigencia) VALUES (1, 'A01', 'G1', 'TR3', '2026-02-01')")
+        Executa("INSERT INTO CES_TABREF_NIVEL (CodEmpresa, CodGrupo, CodTabela, DataVigencia, CodClasse, NroNivel, TipoDelta, ValorDelta, ValorNivel) VALUES ('A01', 'G1', 'TR3', '2026-02-01', 'C1', 1, 1, 0, 1000)")
+        Try
+            Dim f = Menu(Of PelmeRa.f76TabReferencia)(mdi.mnuCadOpc(4))
+            f.cbGrupos.ListIndex = 1
+            Chama(f, "cbGrupos_Click")
+            Botao(f.CRTBAR1, "INCLUI")
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR3"))
+            f.txDenominacao.Text = "Referencia Alterada"
+            Botao(f.CRTBAR1, "SALVA")
+            Assert.True("Referencia Alterada" = CStr(Valor("SELECT Denominacao FROM CES_TABREF_HEADER WHERE CodEmpresa='A01' AND CodTabela='TR3'")), String.Join("|", Avisos))
+
+            Chama(f, "tvTabSal_NodeClick", f.tvTabSal.Nodes("TABTR3").Child)
+            ComModal(Of PelmeRa.f76TabRefNiveisNv)(
+                Sub(n)
+                    Botao(n.CRTBAR1, "INCLUI")
+                    n.grCot.Row = 1
+                    Chama(n, "grCot_Click")
+                    n.txValor.Text = "1500"
+                    Botao(n.CRTBAR1, "SALVA")
+                    n.CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.CANCELA)
+                End Sub, Sub() Clica(f.cmdNiveis))
+            Assert.True(1500 = CDbl(If(Valor("SELECT ValorNivel FROM CES_TABREF_NIVEL WHERE CodEmpresa='A01' AND CodTabela='TR3' AND CodClasse='C1' AND NroNivel=1"), 0)), String.Join("|", Avisos))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     ' Requester 990171 and employees 990172 and 990174 in position pCargo, the only position of company A01.
     Private Shared Sub Pessoas(ByVal pCargo As String)
         Executa("DELETE FROM SOLIC_ALTERACAO_SALARIO WHERE sasCodRequisitado IN (990171, 990172, 990174)")
