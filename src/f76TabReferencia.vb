@@ -4,6 +4,7 @@ Friend Class f76TabReferencia
     Inherits VBLibrary.VB6Form
     Dim oTabSal As New o76TabSalRef
     Dim lfLoading As Boolean
+    Dim lfFilling As Boolean
     ''' <summary>
     ''' Set to 1 during inclusion and 0 after cancel. It is passed to Salva.
     ''' </summary>
@@ -206,6 +207,7 @@ Trata_Erro:
         Dim sComplemento As String = ""
 
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+        lfFilling = True
 
         With tvTabSal
             .Nodes.Clear()
@@ -278,6 +280,7 @@ Trata_Erro:
         tvTabSal.Refresh()
 
 Trata_Fim:
+        lfFilling = False
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
 
@@ -337,6 +340,7 @@ Trata_Erro:
 
             Case "EDITA"
 
+                If lfFilling Then Exit Sub
                 ' This suppresses the Change handlers while fields are filled from the record, so
                 ' loading does not alter the toolbar button states.
                 lfLoading = True
