@@ -161,17 +161,17 @@ Err_Renamed:
                                     Call oAudit.CR_Registra("Salários/Manutenção Individual/Log Aprovação/Exclusão/Matrícula: " & .NroMatricula)
                                 End If
 
-                                If C_Opcoes.DataAltOriginal = True Then
+                                If C_Opcoes.DataAltOriginal = True AndAlso oHistSal.CR_oRetorno = 0 Then
                                     iRet = oModObj.CR_f77HistSalGravaDataAltOriginal(.CodPessoa, .DataAlteracao, .CodMotivo, .DataAltOriginal)
                                 End If
 
                                 ' Link type 1 flags events S-2206, S-2240 and S-2241, type 2 flags
-                                ' S-2306, and any other type flags none.
-                                If oModObj.CR_f77GetTipoVinculo(oModObj.CR_fGetTipoPessoa(VBLibrary.VB6SpecialMethods.ByVal6(.CodPessoa))) = 1 Then
+                                ' S-2306, and any other type or a failed update flags none.
+                                If oHistSal.CR_oRetorno = 0 AndAlso oModObj.CR_f77GetTipoVinculo(oModObj.CR_fGetTipoPessoa(VBLibrary.VB6SpecialMethods.ByVal6(.CodPessoa))) = 1 Then
                                     Call oModObj.CR_f77CtrGerEventoAlt("S-2206")
                                     Call oModObj.CR_f77CtrGerEventoAlt("S-2240")
                                     Call oModObj.CR_f77CtrGerEventoAlt("S-2241")
-                                ElseIf oModObj.CR_f77GetTipoVinculo(oModObj.CR_fGetTipoPessoa(VBLibrary.VB6SpecialMethods.ByVal6(.CodPessoa))) = 2 Then
+                                ElseIf oHistSal.CR_oRetorno = 0 AndAlso oModObj.CR_f77GetTipoVinculo(oModObj.CR_fGetTipoPessoa(VBLibrary.VB6SpecialMethods.ByVal6(.CodPessoa))) = 2 Then
                                     Call oModObj.CR_f77CtrGerEventoAlt("S-2306")
                                 End If
 
