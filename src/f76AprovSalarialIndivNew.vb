@@ -186,9 +186,9 @@ Erro:
                         .MontaSet(0)
 
                         ' Only a Retorno of 0 lets the change be applied. The salary history is
-                        ' written before the approval log entry is deleted, so an error in
-                        ' CR_AtualizaCargoSalario jumps to Erro and leaves this pending entry and
-                        ' the remaining rows untouched.
+                        ' written before the approval log entry is deleted, so a failure in
+                        ' CR_AtualizaCargoSalario leaves this pending entry and the remaining rows
+                        ' untouched.
                         If .Retorno = 0 Then
 
                             oHistSal.CR_aCodPessoa = .CodPessoa
@@ -209,6 +209,7 @@ Erro:
                             oHistSal.CR_aNroRegistro = .NroRegistro
                             oHistSal.CR_aNroMatricula = .NroMatricula
                             oHistSal.CR_AtualizaCargoSalario()
+                            If oHistSal.CR_oRetorno <> 0 Then GoTo Sair
 
                             CR77Lib.oAudit.CR_Registra("Salários/Manutenção Individual/Salários/Alteração/Matrícula: " & .NroMatricula)
 
@@ -532,7 +533,7 @@ Erro:
                     .Rows = grGrade.Height / 230
                     .FixedAlignment(0) = MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
                     .FixedAlignment(1) = MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
-                    .FixedAlignment(1) = MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+                    .FixedAlignment(2) = MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
                     .ColWidth(0) = 1125
                     .ColWidth(1) = 800
                     .ColWidth(2) = 800
