@@ -505,6 +505,7 @@ Exit_Renamed:
        Exit Sub
 
 TrataFClicado:
+       lfLoading = False
        Dim VbMsgBoxResult6 As MsgBoxResult
        VbMsgBoxResult6 = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Operação", 0)
        Resume Exit_Renamed
