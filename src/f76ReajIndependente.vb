@@ -61,8 +61,8 @@ Friend Class f76ReajIndependente
             pLstCargo.AddItem(sCodCargo & " - " & RS.Fields("Denominacao").Value, -1)
             RS.MoveNext()
         Loop
-        pLstCargo.Visible = True
 TrapErro:
+        pLstCargo.Visible = True
         If RS Is Nothing = False Then
             RS.Close()
         End If
