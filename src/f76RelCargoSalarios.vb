@@ -58,9 +58,8 @@ Partial Class f76RelCargoSalarios
             rr.MoveNext()
         Loop
 
-        pLstCargo.Visible = True
-
 SAI:
+        pLstCargo.Visible = True
         If rr IsNot Nothing Then
             rr.Close()
         End If
