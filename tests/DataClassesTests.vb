@@ -1,4 +1,4 @@
-' The module's data classes added for issue 8, writing and reading their rows on MariaDB.
+' The module's data classes, writing and reading their rows on MariaDB.
 Public Class DataClassesTests
 
     <Fact>

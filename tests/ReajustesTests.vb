@@ -548,7 +548,7 @@ Public Class ReajustesTests
         End Try
     End Sub
 
-    ' Issue 20 step 3: the raise's confirmation (message 12) asks about the operation, not about
+    ' The raise's confirmation (message 12) asks about the operation, not about
     ' deleting a record.
     <Fact>
     Public Sub Confirmacao_do_reajuste_nao_fala_de_exclusao()

@@ -649,7 +649,7 @@ Public Class SalariosTests
         End Try
     End Sub
 
-    ' Issue 19 (J21-J23), company B21: group G1 with table TB1 (cargo CG1 in class CL1 at 1000, cargo CG2
+    ' J21-J23, company B21: group G1 with table TB1 (cargo CG1 in class CL1 at 1000, cargo CG2
     ' in class CL2 at 2000) and person 990211 in CG1 earning 1000; message boxes answered Yes.
     Private Shared Function Base19() As PelmeRa.MDICSB
         Base19 = Inicia("B21", "Empresa B21", "ADMB21", MsgBoxResult.Yes)
