@@ -29,7 +29,7 @@ Partial Class f76AprovSalarialIndiv
     ''' marked row has both approvers.
     ''' </summary>
     Private Sub cmdAprova_Click() Handles cmdAprova.Click
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
         Dim ii As Short, iRet as Short
         Dim sAprov01 As String = ""
         Dim sAprov02 As String = ""
@@ -93,7 +93,7 @@ Partial Class f76AprovSalarialIndiv
         End With
 Err_Exit:
         Exit Sub
-Err_Renamed:
+TrataErro:
         iRet = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "cmdAprova_Click - Linha: " & Erl(), 0)
         Resume Err_Exit
     End Sub
@@ -101,7 +101,7 @@ Err_Renamed:
     Private Sub cmdEfetiva_Click() Handles cmdEfetiva.Click
         ' Applies each marked entry to the salary history, writes audit records and flags
         ' reporting events by the person's link type.
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
         Dim ii As Short
         Dim iRet As Short
         Dim lOK As Boolean
@@ -193,7 +193,7 @@ Err_Renamed:
 Err_Exit:
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
-Err_Renamed:
+TrataErro:
         ii = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "cmdEfetiva_Click", 0)
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Resume Err_Exit
@@ -355,7 +355,7 @@ Err_Renamed:
         Dim ii As Short
 
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
         Select Case Button.Key
             Case "SAI"
                 VBLibrary.VB6Methods.Unload6(Me)
@@ -391,7 +391,7 @@ Err_Renamed:
 Err_Exit:
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
-Err_Renamed:
+TrataErro:
         ii = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Atualização", 0)
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Resume Err_Exit

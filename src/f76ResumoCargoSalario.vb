@@ -33,7 +33,7 @@ Partial Friend Class f76ResumoCargoSalario
 	''' </summary>
 	Private Sub sImprime()
 
-		On Error GoTo error_Renamed
+		On Error GoTo TrataErro
 		
 		Dim nTotErros As Short
 		nTotErros = 0
@@ -295,7 +295,7 @@ bye:
 
 ' Any runtime error is shown, the progress display is ended, and Resume bye restores the mouse
 ' pointer.
-error_Renamed: 
+TrataErro: 
 		nTotErros = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Impressão", 0)
 		oProgresso.CR_Termina()
 		
@@ -308,7 +308,7 @@ error_Renamed:
 	''' </summary>
 	Private Sub cmdImprimir_Click()
 		
-		On Error GoTo error_Renamed
+		On Error GoTo TrataErro
 		
 		Dim nTotErros As Short
 		nTotErros = 0
@@ -536,7 +536,7 @@ bye:
 		VisualBasic6_Support.Screen6.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		Exit Sub
 		
-error_Renamed: 
+TrataErro: 
 		nTotErros = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Impressão", 0)
 		oProgresso.CR_Termina()
 		
@@ -569,7 +569,7 @@ error_Renamed:
 	
 	Private Sub CRTBAR1_Clicado(ByVal Button As Object) Handles CRTBAR1.Clicado
 		
-		On Error GoTo error_Renamed
+		On Error GoTo TrataErro
 		Select Case Button.Key
 			Case "SAI"
 				VBLibrary.VB6Methods.Unload6(Me)
@@ -577,7 +577,7 @@ error_Renamed:
 				sImprime()
 		End Select
 		Exit Sub
-error_Renamed: 
+TrataErro: 
 		Dim nTotErros As Short
 		nTotErros = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
 	End Sub
@@ -617,7 +617,7 @@ error_Renamed:
 	''' </summary>
 	Private Sub sCarregaTpPess(ByRef pLst As VBLibrary.VB6CheckedListBox)
 		
-		On Error GoTo error_Renamed
+		On Error GoTo TrataErro
 		
 		Dim X As Short
 		Dim rsTpPess As ADODB.Recordset
@@ -645,7 +645,7 @@ Sai:
 		rsTpPess = Nothing
 		Exit Sub
 		
-error_Renamed: 
+TrataErro: 
 		X = oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Exibição da Tela")
 		' When CR_TrataErros returns 5, execution resumes at the next statement. Otherwise it
 		' jumps to Sai, which closes the recordset.

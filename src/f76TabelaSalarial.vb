@@ -74,12 +74,12 @@ Partial Friend Class f76TabelaSalarial
                CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.e7tbCancelar)
            End If
        End With
-Exit_Renamed:
+Sair:
        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
        Exit Sub
 TrataErro:
        Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Ativação", 0)
-       Resume Exit_Renamed
+       Resume Sair
    End Sub
 
    Private Sub cmdGrafico_Click() Handles cmdGrafico.Click
@@ -110,12 +110,12 @@ TrataErro:
            ' non-zero code.
            CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.e7tbCancelar)
        End With
-Exit_Renamed:
+Sair:
        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
        Exit Sub
 TrataErro:
        Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Atualização", 0)
-       Resume Exit_Renamed
+       Resume Sair
    End Sub
 
    Private Sub cmdNiveis_Click() Handles cmdNiveis.Click
@@ -203,11 +203,11 @@ TrataErro:
            Loop
        End With
        cbGrupos.ListIndex = 0
-Exit_Renamed:
+Sair:
        Exit Sub
 TrataErro:
        Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Carrega Grupos", 0)
-       Resume Exit_Renamed
+       Resume Sair
    End Sub
 
    Private Sub sCarregaTabelas()
@@ -264,12 +264,12 @@ TrataErro:
            Loop
        End With
        tvTabSal.Refresh()
-Exit_Renamed:
+Sair:
        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
        Exit Sub
 TrataErro:
        Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Carrega Tabelas", 0)
-       Resume Exit_Renamed
+       Resume Sair
    End Sub
 
    Private Sub Form_QueryUnload(ByRef Cancel As Short, ByRef UnloadMode As Short) Handles MyBase.QueryUnload
@@ -501,14 +501,14 @@ TrataErro:
 
        End Select
 
-Exit_Renamed:
+Sair:
        Exit Sub
 
 TrataFClicado:
        lfLoading = False
        Dim VbMsgBoxResult6 As MsgBoxResult
        VbMsgBoxResult6 = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Operação", 0)
-       Resume Exit_Renamed
+       Resume Sair
 
    End Sub
 
@@ -541,11 +541,11 @@ TrataFClicado:
            End If
            CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.e4tbRegistro)
        End If
-Exit_Renamed:
+Sair:
        Exit Sub
 TrataErro:
        Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Seleção", 0)
-       Resume Exit_Renamed
+       Resume Sair
    End Sub
    ''' <summary>
    ''' Sets pRet to True when any child date node of pNode is marked ATIVA, stopping at the first

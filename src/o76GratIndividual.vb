@@ -187,7 +187,7 @@ MontaSet_Err:
 	Public Sub Salva(ByVal pModo As Short)
 
 		Dim vSql As String
-		Dim hRow_Renamed As Short
+		Dim vInclui As Short
 		Dim vRs As ADODB.Recordset
 		Dim vSemLinha As Boolean
 		On Error GoTo Salva_Err
@@ -205,7 +205,7 @@ MontaSet_Err:
 
 		If vSemLinha = True Then
 			If pModo = 1 Then
-				hRow_Renamed = 1
+				vInclui = 1
 			Else
 				Dim tmp0 As Short = oErr.CR_ExibeErros(45, "", 16, "Método: Salva", 1)
 				mvarRetorno = 2
@@ -217,11 +217,11 @@ MontaSet_Err:
 				mvarRetorno = 2
 				Exit Sub
 			Else
-				hRow_Renamed = 0
+				vInclui = 0
 			End If
 		End If
 
-		If hRow_Renamed = 1 Then
+		If vInclui = 1 Then
 			vSql = "INSERT INTO GRATIF_PESSOA"
 			vSql = vSql & "(gpsCodPessoa,gpsCodTabela,gpsDataVigencia,gpsCodGratificacao,"
 			vSql = vSql & "gpsCodRubrica) VALUES ("

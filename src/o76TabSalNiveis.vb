@@ -167,7 +167,7 @@ Friend Class o76TabSalNiveis
     End Function
     Public Sub MontaSet()
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         Dim mFind As String
 
@@ -239,7 +239,7 @@ Friend Class o76TabSalNiveis
 
         Exit Sub
 
-Err_Renamed:
+TrataErro:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Método: MontaSet", 0)
         mvarRetorno = 2
@@ -252,7 +252,7 @@ Err_Renamed:
     ''' </summary>
     Public Function GetNroMaiorNivel() As Short
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         Dim mFind As String
         Dim mRs As ADODB.Recordset
@@ -289,7 +289,7 @@ Sair:
         mRs = Nothing
         Exit Function
 
-Err_Renamed:
+TrataErro:
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "GetNroMaiorNível", 0)
         Resume Sair
 
@@ -301,7 +301,7 @@ Err_Renamed:
     ''' </summary>
     Public Sub GetTabelaAtiva()
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         Dim mFind As String
         Dim mRs As ADODB.Recordset
@@ -324,7 +324,7 @@ Sair:
         mRs = Nothing
         Exit Sub
 
-Err_Renamed:
+TrataErro:
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "GetTabelaAtiva", 0)
         mvarRetorno = 2
         Resume Sair
@@ -336,7 +336,7 @@ Err_Renamed:
     ''' Salva or Exclui would use those values as its key.
     ''' </summary>
     Public Sub BuscaFaixasSalariais()
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         Dim mFind As String
 
@@ -375,7 +375,7 @@ Err_Renamed:
 Sair:
         Exit Sub
 
-Err_Renamed:
+TrataErro:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "BuscaFaixasSalariais", 0)
         mvarRetorno = 2
@@ -391,7 +391,7 @@ Err_Renamed:
         Dim mFind As String
         Dim mRs As ADODB.Recordset
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         mFind = "SELECT DISTINCT CodClasse "
         GetMaxTamGrafico = False
@@ -433,7 +433,7 @@ Sair:
         mRs = Nothing
         Exit Function
 
-Err_Renamed:
+TrataErro:
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Calc. Tamanho do Gráfico", 0)
         GetMaxTamGrafico = False
         Resume Sair
@@ -441,7 +441,7 @@ Err_Renamed:
     End Function
     Public Function ProximoNivel() As Short
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         Dim mFind As String
         Dim mRs As ADODB.Recordset
@@ -468,7 +468,7 @@ Sair:
         mRs = Nothing
         Exit Function
 
-Err_Renamed:
+TrataErro:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Método: ProximoNivel", 0)
         ' -1 tells the caller that the lookup failed, as distinct from a real next level.
@@ -481,7 +481,7 @@ Err_Renamed:
     ''' </summary>
     Public Function BuscaChave() As Boolean
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         Dim mFind As String
 
@@ -520,7 +520,7 @@ Err_Renamed:
 Sair:
         Exit Function
 
-Err_Renamed:
+TrataErro:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Método: BuscaChave", 0)
         mvarBuscaChave = False
@@ -530,7 +530,7 @@ Err_Renamed:
     End Function
     Public Sub Salva(ByVal pModo As Short)
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         Dim mFind As String
         Dim mMode As Short
@@ -616,7 +616,7 @@ L_Salva_1:
 L_Salva_2:
         Exit Sub
 
-Err_Renamed:
+TrataErro:
 
         ' When the error dialog returns 4, the statement is rebuilt and run again from L_Salva_1.
         ' Any other answer ends with Retorno 2.
@@ -628,7 +628,7 @@ Err_Renamed:
     End Sub
     Private Sub sMoveDados()
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         If mvarDset Is Nothing Then
             mvarRetorno = 1
@@ -688,7 +688,7 @@ Err_Renamed:
 
         Exit Sub
 
-Err_Renamed:
+TrataErro:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Método: MoveDados", 0)
 
@@ -697,7 +697,7 @@ Err_Renamed:
     End Sub
     Private Sub sMoveDadosFaixas()
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         If mvarDset Is Nothing Then
             mvarRetorno = 1
@@ -719,7 +719,7 @@ Err_Renamed:
 
         Exit Sub
 
-Err_Renamed:
+TrataErro:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Método: MoveDadosFaixas", 0)
 
@@ -734,7 +734,7 @@ Err_Renamed:
 
         Dim mFind As String = ""
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         mFind = "DELETE FROM CES_TABSAL_NIVEL"
 
@@ -751,7 +751,7 @@ Err_Renamed:
 
         Exit Sub
 
-Err_Renamed:
+TrataErro:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Método: Exclui", 0)
 
@@ -762,7 +762,7 @@ Err_Renamed:
 
         Dim mFind As String = ""
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         mFind = "DELETE FROM CES_TABSAL_NIVEL"
 
@@ -780,7 +780,7 @@ Err_Renamed:
 
         Exit Sub
 
-Err_Renamed:
+TrataErro:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Método: Exclui", 0)
 
@@ -877,7 +877,7 @@ Err_Renamed:
     End Sub
     Private Sub sMoveNivel()
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         If mvarDset Is Nothing Then
             mvarRetorno = 1
@@ -895,7 +895,7 @@ Err_Renamed:
 
         Exit Sub
 
-Err_Renamed:
+TrataErro:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Método: MoveNivel", 0)
 
@@ -911,7 +911,7 @@ Err_Renamed:
 
         Dim mFind As String
 
-        On Error GoTo Err_Renamed
+        On Error GoTo TrataErro
 
         mFind = "SELECT DISTINCT NroNivel "
         mFind = mFind & " FROM CES_TABSAL_NIVEL "
@@ -930,7 +930,7 @@ Err_Renamed:
 Sair:
         Exit Function
 
-Err_Renamed:
+TrataErro:
 
         Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Busca Níveis", 0)
         mvarRetorno = 2
