@@ -145,7 +145,7 @@ Exit_Err_sBuscaProgramacao:
 		Exit Sub
 		
 Err_sBuscaProgramacao: 
-		Dim tmpVar As Short = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Busca Dados do Cargo Proposto", 0)
+		CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Busca Dados do Cargo Proposto", 0)
         Resume Exit_Err_sBuscaProgramacao
 	End Sub
 	

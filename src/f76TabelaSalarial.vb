@@ -78,7 +78,7 @@ Sair:
        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
        Exit Sub
 TrataErro:
-       Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Ativação", 0)
+       oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Ativação", 0)
        Resume Sair
    End Sub
 
@@ -114,7 +114,7 @@ Sair:
        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
        Exit Sub
 TrataErro:
-       Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Atualização", 0)
+       oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Atualização", 0)
        Resume Sair
    End Sub
 
@@ -206,7 +206,7 @@ TrataErro:
 Sair:
        Exit Sub
 TrataErro:
-       Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Carrega Grupos", 0)
+       oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Carrega Grupos", 0)
        Resume Sair
    End Sub
 
@@ -268,7 +268,7 @@ Sair:
        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
        Exit Sub
 TrataErro:
-       Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Carrega Tabelas", 0)
+       oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Carrega Tabelas", 0)
        Resume Sair
    End Sub
 
@@ -308,7 +308,7 @@ TrataErro:
    End Sub
 
    Private Sub PL1_TrapError(ByVal Tipo As Short, ByVal CodErro As Integer, ByVal Descricao As String, ByVal OndeOcorreu As String) Handles PL1.TrapError
-       Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(CodErro, Descricao, MsgBoxStyle.Critical, "Picklist", Tipo)
+       oErr.CR_ExibeErros(CodErro, Descricao, MsgBoxStyle.Critical, "Picklist", Tipo)
        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
    End Sub
 
@@ -424,12 +424,12 @@ TrataErro:
                Exit Sub
            Else
                If Trim(txCodTabela.Text) = "" Then
-                   Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(13, "", MsgBoxStyle.Critical, "Crítica", 1)
+                   oErr.CR_ExibeErros(13, "", MsgBoxStyle.Critical, "Crítica", 1)
                    txCodTabela.SetFocus()
                    Exit Sub
                End If
                If Trim(txDenominacao.Text) = "" Then
-                   Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(14, "", MsgBoxStyle.Critical, "Crítica", 1)
+                   oErr.CR_ExibeErros(14, "", MsgBoxStyle.Critical, "Crítica", 1)
                    txDenominacao.SetFocus()
                    Exit Sub
                End If
@@ -437,7 +437,7 @@ TrataErro:
                ' parameter 4 is 1.
                If P_tbsParGbl4 = 1 Then
                    If Trim(txCodSind.Text) = "" Then
-                       Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(346, "", MsgBoxStyle.Critical, "Crítica", 1)
+                       oErr.CR_ExibeErros(346, "", MsgBoxStyle.Critical, "Crítica", 1)
                        cmdPList.SetFocus()
                        Exit Sub
                    End If
@@ -457,7 +457,7 @@ TrataErro:
                    ' Codes above 2 are shown as errors. A return of 1 or 2 gives no message and
                    ' leaves the edit open without reloading the tree.
                    If .Retorno > 2 Then
-                       Dim VbMsgBoxResult1 As MsgBoxResult = oErr.CR_ExibeErros(.Retorno, "", MsgBoxStyle.Critical, "Salva", 1)
+                       oErr.CR_ExibeErros(.Retorno, "", MsgBoxStyle.Critical, "Salva", 1)
                    ElseIf .Retorno = 0 Then
                        oAudit.CR_Registra("Tabelas Salariais/" &
                            If(liModoEdicao = 1, "Inclui", "Edita") & "/Tabela: " & sCodTabela)
@@ -506,8 +506,7 @@ Sair:
 
 TrataFClicado:
        lfLoading = False
-       Dim VbMsgBoxResult6 As MsgBoxResult
-       VbMsgBoxResult6 = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Operação", 0)
+       oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Operação", 0)
        Resume Sair
 
    End Sub
@@ -544,7 +543,7 @@ TrataFClicado:
 Sair:
        Exit Sub
 TrataErro:
-       Dim VbMsgBoxResult As MsgBoxResult = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Seleção", 0)
+       oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Seleção", 0)
        Resume Sair
    End Sub
    ''' <summary>

@@ -131,7 +131,7 @@ Friend Class o76GratIndividual
 
 		' Without a connection, error 1002 is shown and nothing is queried.
 		If mvarCn Is Nothing Then
-			Dim tmp0 As Short = oErr.CR_ExibeErros(1002, "", 16, "Método: MontaSet", 1)
+			oErr.CR_ExibeErros(1002, "", 16, "Método: MontaSet", 1)
 			mvarRetorno = 2
 			Exit Sub
 		End If
@@ -174,7 +174,7 @@ Friend Class o76GratIndividual
 		Exit Sub
 
 MontaSet_Err:
-		Dim tmp1 As Short = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: MontaSet", 0)
+		oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: MontaSet", 0)
 		mvarRetorno = 2
 
 	End Sub
@@ -207,13 +207,13 @@ MontaSet_Err:
 			If pModo = 1 Then
 				vInclui = 1
 			Else
-				Dim tmp0 As Short = oErr.CR_ExibeErros(45, "", 16, "Método: Salva", 1)
+				oErr.CR_ExibeErros(45, "", 16, "Método: Salva", 1)
 				mvarRetorno = 2
 				Exit Sub
 			End If
 		Else
 			If pModo = 1 Then
-				Dim tmp1 As Short = oErr.CR_ExibeErros(15, "", 16, "Método: Salva", 1)
+				oErr.CR_ExibeErros(15, "", 16, "Método: Salva", 1)
 				mvarRetorno = 2
 				Exit Sub
 			Else
@@ -248,7 +248,7 @@ Salva_Sai:
 		Exit Sub
 
 Salva_Err:
-		Dim tmp2 As Short = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: Salva", 0)
+		oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: Salva", 0)
 		mvarRetorno = 2
 		Resume Salva_Sai
 
@@ -312,7 +312,7 @@ MoveDados_Sai:
 		Exit Sub
 
 MoveDados_Err:
-		Dim tmp0 As Short = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: MoveDados", 0)
+		oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: MoveDados", 0)
 		mvarRetorno = 2
 
 	End Sub
@@ -337,7 +337,7 @@ MoveDados_Err:
 		Exit Sub
 
 Exclui_Err:
-		Dim tmp0 As Short = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: Exclui", 0)
+		oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: Exclui", 0)
 		mvarRetorno = 2
 
 	End Sub
