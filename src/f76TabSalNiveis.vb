@@ -139,6 +139,7 @@ Partial Friend Class f76TabSalNiveis
     Private Sub cmdGera_Click() Handles cmdGera.Click
         Dim itens_max As Short
         Dim x As Short
+        Dim iNivel As Short
         Dim valor As Double, delta As Double
 
         ' With Resume Next, a failed call does not stop the run. Only the input checks, the Retorno
@@ -178,7 +179,7 @@ Partial Friend Class f76TabSalNiveis
         
         Err.Clear()
         itens_max = CShort(txNroNiveis.Text)
-        x = CShort(txNivel.Text)
+        iNivel = CShort(txNivel.Text)
         If Err.Number <> 0 Then
             CR77Lib.oErr.CR_Msg(168, 16, "Crítica")
             Exit Sub
@@ -202,7 +203,7 @@ Partial Friend Class f76TabSalNiveis
             .ExcluiNiveis()
             If .Retorno = 2 Then GoTo SAIDA
             'Salva o primeiro nível
-            .NroNivel = CShort(txNivel.Text)
+            .NroNivel = iNivel
             .ValorNivel = valor
             'Tratando caso seja alteração do primeiro nível
             If .BuscaChave() Then
