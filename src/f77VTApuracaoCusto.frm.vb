@@ -149,7 +149,7 @@ Partial Class f77VTApuracaoCusto
                         vtFFolhaAprop(i) = VB.Left(grCotF.Text, indice - 1) & VB.Right(grCotF.Text, 2)
                         ' Dates are compared as "yyyy/mm/dd" strings, so text order matches date
                         ' order.
-                        If Format6(Me.txeDataInicio.Text, "yyyy/mm/dd", 0, 0) > Format6(vtFDtFimVigencia(i), "yyyy/mm/dd", 0, 0) And Format6(Me.txeDataFinal.Text, "yyyy/mm/dd", 0, 0) < Format6(vtFDtInicVigencia(i), "yyyy/mm/dd", 0, 0) Then
+                        If Format6(Me.txeDataInicio.Text, "yyyy/mm/dd", 0, 0) > Format6(vtFDtFimVigencia(i), "yyyy/mm/dd", 0, 0) Or Format6(Me.txeDataFinal.Text, "yyyy/mm/dd", 0, 0) < Format6(vtFDtInicVigencia(i), "yyyy/mm/dd", 0, 0) Then
                             MsgBox6("O período de apuração difere das datas de vigência da folha!!", MsgBoxStyle.Information, "Crítica  Folha: " & vtFCodFolha(i))
                             Exit Sub
                         End If

@@ -608,6 +608,33 @@ Public Class ValeTransporteTests
         End Try
     End Sub
 
+    ' Criterion Folha de Benefícios: a marked sheet in force only in November is refused for December.
+    <Fact>
+    Public Sub J32_Apuracao_recusa_folha_fora_do_periodo()
+        Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Yes)
+        Try
+            Pessoa()
+            Folha()
+            Executa("UPDATE PARAMETRO_CALCULO SET pclDtInicVigencia = ?, pclDtFimVigencia = ? WHERE pclCodEmpresa = ?", New Date(2026, 11, 1), New Date(2026, 11, 30), EMP)
+            Executa("DELETE FROM RUBRICA_VINCULO WHERE rbvCodEmpresa = ?", EMP)
+            Executa("INSERT INTO RUBRICA_VINCULO (rbvCodEmpresa, rbvCodRubrica, rbvNome) VALUES (?, '777', 'DiasVTrans')", EMP)
+            Dim f = Menu(Of PelmeRa.f77VTApuracaoCusto)(mdi.mnuVTOpc(6))
+            f.opOpcAtual(0).Value = True
+            f.chkTpPessoa.Value = 1
+            f.txeDataInicio.Text = "01/12/2026"
+            f.txeDataFinal.Text = "31/12/2026"
+            f.opCrtApur(3).Value = True
+            f.grCotF.Row = 1
+            Chama(f, "grCotF_Click")
+            Avisos.Clear()
+            Clica(f.cmdAtualiz)
+            Assert.Equal("O período de apuração difere das datas de vigência da folha!!", Avisos.Single())
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ?", EMP)))
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     ' A sheet of type 6 shown as "Compl." in the grids is read back as complementary (1), not normal.
     <Fact>
     Public Sub CaracFolha_tipo_6_volta_como_complementar()
