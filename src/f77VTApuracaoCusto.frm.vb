@@ -187,8 +187,14 @@ Partial Class f77VTApuracaoCusto
         If indice = -1 Then GoTo Saida
         vrDtPesq = vT.DtPesq
 
-        ' Previous results for the company are deleted before the transaction starts. Failing here
-        ' reaches Saida while vFechaTela is still 0, so no rollback is attempted.
+        ' Previous results for the company are deleted inside the transaction, so a failure anywhere
+        ' later rolls the deletes back at Saida. When BDClasse is 2, no explicit transaction is
+        ' opened. vFechaTela = -1 tells Saida that a rollback is needed.
+        If HSIS.BDClasse <> 2 Then
+            HSIS.BDConexao.BeginTrans()
+        End If
+        vFechaTela = -1
+
         oVlTrIn.CodEmpresa = HSIS.CodEmpresa
         oVlTrIn.Exclui()
         If oVlTrIn.Retorno Then GoTo Saida
@@ -239,13 +245,6 @@ Partial Class f77VTApuracaoCusto
         strSql = strSql & " ORDER BY mteCodPessoa ASC"
 
         dset = HSIS.BDConexao.Execute(strSql, , 0)
-
-        ' When BDClasse is 2, no explicit transaction is opened. vFechaTela = -1 tells Saida that
-        ' a rollback is needed.
-        If HSIS.BDClasse <> 2 Then
-            HSIS.BDConexao.BeginTrans()
-        End If
-        vFechaTela = -1
 
         ' Each sheet's lot is written with third argument 1 before the loop and its totals are
         ' cleared. Those totals go into the closing fGravaLote call after the loop.

@@ -413,6 +413,11 @@ Public Class ValeTransporteTests
             Assert.Equal(198.0, CDbl(Valor("SELECT SUM(movValor) FROM MOVIMENTO WHERE movCodEmpresa = ? AND movCodPessoa = ? AND movCodRubrica = '501'", EMP, 990401)))
             Assert.Equal("DL1", Valor("SELECT movIdentProces FROM MOVIMENTO WHERE movCodEmpresa = ? AND movCodPessoa = ?", EMP, 990401))
             Assert.Equal(198.0, CDbl(Valor("SELECT mltTotalLote FROM MOVIMENTO_LOTE WHERE mltCodEmpresa = ? AND mltCodLote = 'DL1'", EMP)))
+            ' A second run, refused because lot DL1 is already there, keeps the earlier results.
+            Avisos.Clear()
+            Clica(f.cmdAtualiz)
+            Assert.Contains("Registro já cadastrado.", Avisos)
+            Assert.Equal(44.0, CDbl(Valor("SELECT vtiQtdeVales FROM VALE_TRANSP_INDIV WHERE vtiCodEmpresa = ? AND vtiCodPessoa = ? AND vtiCodLinha = ?", EMP, 990401, "D30")))
         Finally
             Fecha()
         End Try
