@@ -829,7 +829,7 @@ VerPl:
                     grCot.Col = 7
                     vtFolhaAprop(dRet) = Microsoft.VisualBasic.Left(grCot.Text, InStr(grCot.Text, ".") - 1) & Microsoft.VisualBasic.Right(grCot.Text, 2)
 
-                    If VB6Methods.Format6(txeDataInicio.Text, "yyyy/mm/dd", 0, 0) > VB6Methods.Format6(vtDtFimVigencia(dRet), "yyyy/mm/dd", 0, 0) And VB6Methods.Format6(txeDataFinal.Text, "yyyy/mm/dd", 0, 0) < VB6Methods.Format6(vtDtInicVigencia(dRet), "yyyy/mm/dd", 0, 0) Then
+                    If VB6Methods.Format6(txeDataInicio.Text, "yyyy/mm/dd", 0, 0) > VB6Methods.Format6(vtDtFimVigencia(dRet), "yyyy/mm/dd", 0, 0) Or VB6Methods.Format6(txeDataFinal.Text, "yyyy/mm/dd", 0, 0) < VB6Methods.Format6(vtDtInicVigencia(dRet), "yyyy/mm/dd", 0, 0) Then
                         VB6Methods.MsgBox6("O período de apuração difere das datas de vigência da folha!!", MsgBoxStyle.Information, "Crítica  Folha: " & vtCodFolha(dRet))
                         Exit Sub
                     End If

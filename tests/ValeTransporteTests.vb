@@ -494,7 +494,8 @@ Public Class ValeTransporteTests
             Fecha()
         End Try
     End Sub
-    ' Refusals: a period over two months (map), a zero purchase, a line code that does not exist.
+    ' Refusals: a period over two months (map), a marked sheet valid wholly outside the period (map), a
+    ' zero purchase, a line code that does not exist.
     <Fact>
     Public Sub Criticas_recusam_sem_gravar()
         Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Ok)
@@ -506,6 +507,20 @@ Public Class ValeTransporteTests
             m.txeDataFinal.Text = "05/01/2027"
             Botao(m.CRTBAR1, "IMPRIME")
             Assert.Equal("Período de apuraçao não pode envolver mais de dois meses!", Avisos.Single())
+            Assert.Empty(Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)())
+
+            ' Map by a marked sheet whose validity (November) lies wholly before the period (December).
+            Folha()
+            Executa("UPDATE PARAMETRO_CALCULO SET pclDtInicVigencia = ?, pclDtFimVigencia = ? WHERE pclCodEmpresa = ?", New Date(2026, 11, 1), New Date(2026, 11, 30), EMP)
+            Executa("DELETE FROM RUBRICA_VINCULO WHERE rbvCodEmpresa = ?", EMP)
+            Executa("INSERT INTO RUBRICA_VINCULO (rbvCodEmpresa, rbvCodRubrica, rbvNome) VALUES (?, '777', 'DiasVTrans')", EMP)
+            Avisos.Clear()
+            m = Mapa(mdi, 3)
+            m.grCot.Row = 1
+            Chama(m, "grCot_Click")
+            Botao(m.CRTBAR1, "IMPRIME")
+            Assert.Equal("O período de apuração difere das datas de vigência da folha!!", Avisos.Single())
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM VALE_TRANSP_INDIV WHERE vtiCodPessoa = ?", 990401)))
             Assert.Empty(Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)())
 
             Avisos.Clear()
