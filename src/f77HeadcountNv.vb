@@ -1566,8 +1566,8 @@ TrataErro:
             End If
         Else
             ' Only the cumulative report receives the number of competences and the final month.
-            Report1.SetFormula("NrComp=" & NrCompet, 5)
-            Report1.SetFormula("MesFinal=" & Month(dtFim), 6)
+            Report1.SetFormula("NrComp=" & NrCompet, 6)
+            Report1.SetFormula("MesFinal=" & Month(dtFim), 7)
             Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rchdca", False, 0)
             If Not Report1.Action(1) Then
                 lRetorno = CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)

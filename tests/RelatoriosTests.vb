@@ -340,6 +340,7 @@ Public Class RelatoriosTests
             Assert.Contains("rchdca", s)
             Assert.Contains("NrComp=2", s)
             Assert.Contains("MesFinal=12", s)
+            Assert.Contains("I_PacRelTime", s)
             Dim rs As ADODB.Recordset = CR77LibLogin.fConsulta("SELECT cghCodPessoa, cghQtdAtivos, cghQtdAdmitidos, cghQtdDemitidos FROM HEADCOUNT WHERE cghCodEmpresa = 'E01' ORDER BY cghCodPessoa")
             Dim l As New List(Of String)
             Do While Not rs.EOF
