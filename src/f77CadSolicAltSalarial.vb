@@ -155,10 +155,12 @@ Partial Class f77CadSolicAltSalarial
 		End With
 		
 		'Carrega o combo de Exibição por intervalo cfme o enum de seleção
+		cbSituacao.Clear()
 		cbSituacao.AddItem("Aberta")
 		cbSituacao.AddItem("Aprovada")
 		cbSituacao.AddItem("Não Aprovada")
 		'Colcoca na combo Select o último ítem da combo adicionado (Todos).
+		cbSelSituacao.Clear()
 		cbSelSituacao.AddItem("Aberta")
 		cbSelSituacao.AddItem("Aprovada")
 		cbSelSituacao.AddItem("Não Aprovada")

@@ -833,6 +833,20 @@ Public Class CadastrosTests
         End Try
     End Sub
 
+    ' The list opened as a program opens it, through Exibe: each status combo holds its items once.
+    <Fact>
+    Public Sub J17_SolicAltSalarial_AbertaPorExibe_SituacoesUmaVez()
+        Inicia(MsgBoxResult.Yes)
+        Try
+            Dim f = PelmeRa.My.Forms.f77CadSolicAltSalarial
+            f.Exibe(False, 0)
+            Assert.Equal(3, f.cbSituacao.ListCount)
+            Assert.Equal(4, f.cbSelSituacao.ListCount)
+        Finally
+            Fecha()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J17_EscolhaDaEmpresa_OferecePedidosAbertos()
         Conecta()
