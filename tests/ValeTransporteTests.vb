@@ -422,13 +422,13 @@ Public Class ValeTransporteTests
             Fecha()
         End Try
     End Sub
-    ' Payroll sheet 01.02 (a benefit sheet) of D01 for December 2026.
-    Private Shared Sub Folha()
+    ' Payroll sheet 01.02 (a benefit sheet) of D01 for December 2026, in force in the month given (December by default).
+    Private Shared Sub Folha(Optional ByVal iMesVigencia As Integer = 12)
         Executa("DELETE FROM TIPO_FOLHA WHERE tpfCodEmpresa = ?", EMP)
         Executa("INSERT INTO TIPO_FOLHA (tpfCodEmpresa, tpfCodFolha, tpfDenominacao, tpfTipoFolha, tpfFolhaBeneficio) VALUES (?, '0102', 'Mensal', 1, '1')", EMP)
         Executa("DELETE FROM PARAMETRO_CALCULO WHERE pclCodEmpresa = ?", EMP)
         Executa("INSERT INTO PARAMETRO_CALCULO (pclCodEmpresa, pclCodFolha, pclCaracFolha, pclDataCompetencia, pclDtInicVigencia, pclDtFimVigencia, pclValidFolha, pclReserva) VALUES (?, 102, 0, 202612, ?, ?, 0, ' 0102')",
-                EMP, New Date(2026, 12, 1), New Date(2026, 12, 31))
+                EMP, New Date(2026, iMesVigencia, 1), New Date(2026, iMesVigencia, Date.DaysInMonth(2026, iMesVigencia)))
     End Sub
 
     ' Criterion Folha de Benefícios: the days are the DiasVTrans rubric's references in the sheet.
@@ -510,8 +510,7 @@ Public Class ValeTransporteTests
             Assert.Empty(Application.OpenForms.OfType(Of RelatoriosStandIn.FPreviaRelatorio)())
 
             ' Map by a marked sheet whose validity (November) lies wholly before the period (December).
-            Folha()
-            Executa("UPDATE PARAMETRO_CALCULO SET pclDtInicVigencia = ?, pclDtFimVigencia = ? WHERE pclCodEmpresa = ?", New Date(2026, 11, 1), New Date(2026, 11, 30), EMP)
+            Folha(11)
             Executa("DELETE FROM RUBRICA_VINCULO WHERE rbvCodEmpresa = ?", EMP)
             Executa("INSERT INTO RUBRICA_VINCULO (rbvCodEmpresa, rbvCodRubrica, rbvNome) VALUES (?, '777', 'DiasVTrans')", EMP)
             Avisos.Clear()
@@ -634,8 +633,7 @@ Public Class ValeTransporteTests
         Dim mdi As PelmeRa.MDICSB = Inicia(EMP, "Empresa VT", "ADMVT", MsgBoxResult.Yes)
         Try
             Pessoa()
-            Folha()
-            Executa("UPDATE PARAMETRO_CALCULO SET pclDtInicVigencia = ?, pclDtFimVigencia = ? WHERE pclCodEmpresa = ?", New Date(2026, 11, 1), New Date(2026, 11, 30), EMP)
+            Folha(11)
             Executa("DELETE FROM RUBRICA_VINCULO WHERE rbvCodEmpresa = ?", EMP)
             Executa("INSERT INTO RUBRICA_VINCULO (rbvCodEmpresa, rbvCodRubrica, rbvNome) VALUES (?, '777', 'DiasVTrans')", EMP)
             Dim f = Menu(Of PelmeRa.f77VTApuracaoCusto)(mdi.mnuVTOpc(6))
